@@ -1,0 +1,1339 @@
+using System;
+using System.Windows.Forms;
+using System.Net;
+using KNet;
+using System.Reflection;
+using System.Runtime.CompilerServices;
+using Microsoft.VisualBasic;
+namespace KSearch
+{
+		public partial class frmKSearch : System.Windows.Forms.Form
+	{
+		#region "variables generales"
+
+		/// <summary>
+		/// This holds one adapter's description and its address, mask and gateway text, as filled
+		/// in by IniAdapters.
+		/// </summary>
+		public struct pInfoNet
+		{
+			public string sName;
+			public string sAddress;
+			public string sMask;
+			public string sGateWay;
+		}
+		#endregion
+
+		#region "Controles"
+
+		internal virtual System.Windows.Forms.PictureBox cIdioma07
+		{
+			get
+			{
+				return _cIdioma07;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				// The designer calls this setter. Unhooking from the old control before hooking
+				// the new one keeps exactly one Click handler on the current picture box. Every
+				// other event-wiring setter in this class follows the same pattern.
+				EventHandler eventHandler = cIdioma07_Click;
+				if (_cIdioma07 != null)
+				{
+					_cIdioma07.Click -= eventHandler;
+				}
+
+				_cIdioma07 = value;
+				if (_cIdioma07 != null)
+				{
+					_cIdioma07.Click += eventHandler;
+				}
+			}
+		}
+		internal virtual System.Windows.Forms.PictureBox cIdioma06
+		{
+			get
+			{
+				return _cIdioma06;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cIdioma06_Click;
+				if (_cIdioma06 != null)
+				{
+					_cIdioma06.Click -= eventHandler;
+				}
+
+				_cIdioma06 = value;
+				if (_cIdioma06 != null)
+				{
+					_cIdioma06.Click += eventHandler;
+				}
+			}
+		}
+		internal virtual System.Windows.Forms.PictureBox cIdioma05
+		{
+			get
+			{
+				return _cIdioma05;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cIdioma05_Click;
+				if (_cIdioma05 != null)
+				{
+					_cIdioma05.Click -= eventHandler;
+				}
+
+				_cIdioma05 = value;
+				if (_cIdioma05 != null)
+				{
+					_cIdioma05.Click += eventHandler;
+				}
+			}
+		}
+		internal virtual System.Windows.Forms.PictureBox cIdioma04
+		{
+			get
+			{
+				return _cIdioma04;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cIdioma04_Click;
+				if (_cIdioma04 != null)
+				{
+					_cIdioma04.Click -= eventHandler;
+				}
+
+				_cIdioma04 = value;
+				if (_cIdioma04 != null)
+				{
+					_cIdioma04.Click += eventHandler;
+				}
+			}
+		}
+		internal virtual System.Windows.Forms.PictureBox cIdioma03
+		{
+			get
+			{
+				return _cIdioma03;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cIdioma03_Click;
+				if (_cIdioma03 != null)
+				{
+					_cIdioma03.Click -= eventHandler;
+				}
+
+				_cIdioma03 = value;
+				if (_cIdioma03 != null)
+				{
+					_cIdioma03.Click += eventHandler;
+				}
+			}
+		}
+		internal virtual System.Windows.Forms.PictureBox cIdioma02
+		{
+			get
+			{
+				return _cIdioma02;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cIdioma02_Click;
+				if (_cIdioma02 != null)
+				{
+					_cIdioma02.Click -= eventHandler;
+				}
+
+				_cIdioma02 = value;
+				if (_cIdioma02 != null)
+				{
+					_cIdioma02.Click += eventHandler;
+				}
+			}
+		}
+		internal virtual System.Windows.Forms.PictureBox cIdioma01
+		{
+			get
+			{
+				return _cIdioma01;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cIdioma01_Click;
+				if (_cIdioma01 != null)
+				{
+					_cIdioma01.Click -= eventHandler;
+				}
+
+				_cIdioma01 = value;
+				if (_cIdioma01 != null)
+				{
+					_cIdioma01.Click += eventHandler;
+				}
+			}
+		}
+		internal virtual System.Windows.Forms.CheckBox autofill
+		{
+			get
+			{
+				return _autofill;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_autofill = value;
+			}
+		}
+
+		internal virtual System.Windows.Forms.Label lclasse
+		{
+			get
+			{
+				return _lclasse;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lclasse = value;
+			}
+		}
+		internal virtual System.Windows.Forms.DataGridView m_cFlexGrid1
+		{
+			get
+			{
+				return _m_cFlexGrid1;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				DataGridViewCellEventHandler eventHandler = cFlexGrid1_CellClick;
+				if (_m_cFlexGrid1 != null)
+				{
+					_m_cFlexGrid1.CellClick -= eventHandler;
+				}
+
+				_m_cFlexGrid1 = value;
+				if (_m_cFlexGrid1 != null)
+				{
+					_m_cFlexGrid1.CellClick += eventHandler;
+				}
+			}
+		}
+		internal virtual System.Windows.Forms.Label dllversion
+		{
+			get
+			{
+				return _dllversion;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_dllversion = value;
+			}
+		}
+		public virtual System.Windows.Forms.TabControl SSTab1
+		{
+			get
+			{
+				return _SSTab1;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_SSTab1 = value;
+			}
+		}
+		public virtual System.Windows.Forms.TabPage SSTab1_TabPage0
+		{
+			get
+			{
+				return _SSTab1_TabPage0;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_SSTab1_TabPage0 = value;
+			}
+		}
+		public virtual System.Windows.Forms.GroupBox cFrame_1
+		{
+			get
+			{
+				return _cFrame_1;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_cFrame_1 = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParBackUpHost
+		{
+			get
+			{
+				return _eParBackUpHost;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParBackUpHost = value;
+			}
+		}
+		public virtual System.Windows.Forms.GroupBox cFrame_2
+		{
+			get
+			{
+				return _cFrame_2;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_cFrame_2 = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParTOutTCP
+		{
+			get
+			{
+				return _eParTOutTCP;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParTOutTCP = value;
+			}
+		}
+		public virtual System.Windows.Forms.CheckBox chkComAllHost
+		{
+			get
+			{
+				return _chkComAllHost;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_chkComAllHost = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_11
+		{
+			get
+			{
+				return _lLabel_11;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_11 = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParRemTCP
+		{
+			get
+			{
+				return _eParRemTCP;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParRemTCP = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParRemUDP
+		{
+			get
+			{
+				return _eParRemUDP;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParRemUDP = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParRemHost
+		{
+			get
+			{
+				return _eParRemHost;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParRemHost = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParRemKSP
+		{
+			get
+			{
+				return _eParRemKSP;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParRemKSP = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_7
+		{
+			get
+			{
+				return _lLabel_7;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_7 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_9
+		{
+			get
+			{
+				return _lLabel_9;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_9 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_8
+		{
+			get
+			{
+				return _lLabel_8;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_8 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_6
+		{
+			get
+			{
+				return _lLabel_6;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_6 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_10
+		{
+			get
+			{
+				return _lLabel_10;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_10 = value;
+			}
+		}
+		public virtual System.Windows.Forms.GroupBox cFrame_0
+		{
+			get
+			{
+				return _cFrame_0;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_cFrame_0 = value;
+			}
+		}
+		public virtual System.Windows.Forms.GroupBox cFrame_3
+		{
+			get
+			{
+				return _cFrame_3;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_cFrame_3 = value;
+			}
+		}
+		internal virtual System.Windows.Forms.ComboBox networkcards
+		{
+			get
+			{
+				return _networkcards;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_networkcards = value;
+			}
+		}
+		internal virtual System.Windows.Forms.Button autoconfig
+		{
+			get
+			{
+				return _autoconfig;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = autoconfig_Click;
+				if (_autoconfig != null)
+				{
+					_autoconfig.Click -= eventHandler;
+				}
+
+				_autoconfig = value;
+				if (_autoconfig != null)
+				{
+					_autoconfig.Click += eventHandler;
+				}
+			}
+		}
+
+		public virtual System.Windows.Forms.TextBox eParDescrip
+		{
+			get
+			{
+				return _eParDescrip;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParDescrip = value;
+			}
+		}
+		public virtual System.Windows.Forms.RadioButton opDinamicIP
+		{
+			get
+			{
+				return _opDinamicIP;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_opDinamicIP = value;
+			}
+		}
+		public virtual System.Windows.Forms.RadioButton opStaticIP
+		{
+			get
+			{
+				return _opStaticIP;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_opStaticIP = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParNodeID
+		{
+			get
+			{
+				return _eParNodeID;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParNodeID = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParGateWay
+		{
+			get
+			{
+				return _eParGateWay;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParGateWay = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParNetMask
+		{
+			get
+			{
+				return _eParNetMask;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParNetMask = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox eParIPAddr
+		{
+			get
+			{
+				return _eParIPAddr;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_eParIPAddr = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_5
+		{
+			get
+			{
+				return _lLabel_5;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_5 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_4
+		{
+			get
+			{
+				return _lLabel_4;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_4 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_3
+		{
+			get
+			{
+				return _lLabel_3;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_3 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_2
+		{
+			get
+			{
+				return _lLabel_2;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_2 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lLabel_1
+		{
+			get
+			{
+				return _lLabel_1;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_1 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Button cmdSaveCFG
+		{
+			get
+			{
+				return _cmdSaveCFG;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cmdSaveCFG_Click;
+				if (_cmdSaveCFG != null)
+				{
+					_cmdSaveCFG.Click -= eventHandler;
+				}
+
+				_cmdSaveCFG = value;
+				if (_cmdSaveCFG != null)
+				{
+					_cmdSaveCFG.Click += eventHandler;
+				}
+			}
+		}
+
+		public virtual System.Windows.Forms.Button cmdLoadCFG
+		{
+			get
+			{
+				return _cmdLoadCFG;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cmdLoadCFG_Click;
+				if (_cmdLoadCFG != null)
+				{
+					_cmdLoadCFG.Click -= eventHandler;
+				}
+
+				_cmdLoadCFG = value;
+				if (_cmdLoadCFG != null)
+				{
+					_cmdLoadCFG.Click += eventHandler;
+				}
+			}
+		}
+
+		public virtual System.Windows.Forms.Button cmdFactoryCFG
+		{
+			get
+			{
+				return _cmdFactoryCFG;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cmdFactoryCFG_Click;
+				if (_cmdFactoryCFG != null)
+				{
+					_cmdFactoryCFG.Click -= eventHandler;
+				}
+
+				_cmdFactoryCFG = value;
+				if (_cmdFactoryCFG != null)
+				{
+					_cmdFactoryCFG.Click += eventHandler;
+				}
+			}
+		}
+
+		public virtual System.Windows.Forms.Button cmdAplica
+		{
+			get
+			{
+				return _cmdAplica;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cmdAplica_Click;
+				if (_cmdAplica != null)
+				{
+					_cmdAplica.Click -= eventHandler;
+				}
+
+				_cmdAplica = value;
+				if (_cmdAplica != null)
+				{
+					_cmdAplica.Click += eventHandler;
+				}
+			}
+		}
+
+		public virtual System.Windows.Forms.CheckBox chkCheckCfg
+		{
+			get
+			{
+				return _chkCheckCfg;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_chkCheckCfg = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label txtStatus
+		{
+			get
+			{
+				return _txtStatus;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_txtStatus = value;
+			}
+		}
+
+		public virtual System.Windows.Forms.Label lVersion
+		{
+			get
+			{
+				return _lVersion;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lVersion = value;
+			}
+		}
+
+		public virtual System.Windows.Forms.Button cmdCancel
+		{
+			get
+			{
+				return _cmdCancel;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cmdCancel_Click;
+				if (_cmdCancel != null)
+				{
+					_cmdCancel.Click -= eventHandler;
+				}
+
+				_cmdCancel = value;
+				if (_cmdCancel != null)
+				{
+					_cmdCancel.Click += eventHandler;
+				}
+			}
+		}
+
+		public virtual System.Windows.Forms.Button cmdBuscar
+		{
+			get
+			{
+				return _cmdBuscar;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = cmdBuscar_Click;
+				if (_cmdBuscar != null)
+				{
+					_cmdBuscar.Click -= eventHandler;
+				}
+
+				_cmdBuscar = value;
+				if (_cmdBuscar != null)
+				{
+					_cmdBuscar.Click += eventHandler;
+				}
+			}
+		}
+
+		public virtual System.Windows.Forms.CheckBox chkBroadCast
+		{
+			get
+			{
+				return _chkBroadCast;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_chkBroadCast = value;
+			}
+		}
+		public virtual System.Windows.Forms.Panel Picture2
+		{
+			get
+			{
+				return _Picture2;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_Picture2 = value;
+			}
+		}
+		public virtual System.Windows.Forms.PictureBox Picture1
+		{
+			get
+			{
+				return _Picture1;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_Picture1 = value;
+			}
+		}
+		public virtual System.Windows.Forms.Label lBravero
+		{
+			get
+			{
+				return _lBravero;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = lBravero_Click;
+				if (_lBravero != null)
+				{
+					_lBravero.Click -= eventHandler;
+				}
+
+				_lBravero = value;
+				if (_lBravero != null)
+				{
+					_lBravero.Click += eventHandler;
+				}
+			}
+		}
+
+		public virtual System.Windows.Forms.Label lLabel_0
+		{
+			get
+			{
+				return _lLabel_0;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_lLabel_0 = value;
+			}
+		}
+		internal virtual System.Windows.Forms.Timer Timer1
+		{
+			get
+			{
+				return _Timer1;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				EventHandler eventHandler = Timer1_Tick;
+				if (_Timer1 != null)
+				{
+					_Timer1.Tick -= eventHandler;
+				}
+
+				_Timer1 = value;
+				if (_Timer1 != null)
+				{
+					_Timer1.Tick += eventHandler;
+				}
+			}
+		}
+		internal virtual System.Windows.Forms.DataGridViewTextBoxColumn DataGridViewTextBoxColumn1
+		{
+			get
+			{
+				return _DataGridViewTextBoxColumn1;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_DataGridViewTextBoxColumn1 = value;
+			}
+		}
+
+		internal virtual System.Windows.Forms.DataGridViewTextBoxColumn DataGridViewTextBoxColumn2
+		{
+			get
+			{
+				return _DataGridViewTextBoxColumn2;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_DataGridViewTextBoxColumn2 = value;
+			}
+		}
+
+		internal virtual System.Windows.Forms.DataGridViewTextBoxColumn ksp
+		{
+			get
+			{
+				return _ksp;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_ksp = value;
+			}
+		}
+
+		internal virtual System.Windows.Forms.DataGridViewTextBoxColumn DataGridViewTextBoxColumn3
+		{
+			get
+			{
+				return _DataGridViewTextBoxColumn3;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_DataGridViewTextBoxColumn3 = value;
+			}
+		}
+
+		internal virtual System.Windows.Forms.DataGridViewTextBoxColumn ip
+		{
+			get
+			{
+				return _ip;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_ip = value;
+			}
+		}
+
+		internal virtual System.Windows.Forms.DataGridViewTextBoxColumn mac
+		{
+			get
+			{
+				return _mac;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_mac = value;
+			}
+		}
+		public virtual System.Windows.Forms.TextBox txtAddrIP
+		{
+			get
+			{
+				return _txtAddrIP;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				_txtAddrIP = value;
+			}
+		}
+		public virtual KNet.SLK m_oSLK
+		{
+			get
+			{
+				return _m_oSLK;
+			}
+
+			[MethodImpl(MethodImplOptions.Synchronized)]
+			set
+			{
+				// Handlers are detached from the old SLK instance before the field is replaced.
+				// Otherwise its events would still reach this form, and reassigning the same
+				// instance would attach each handler twice.
+				SLK.NodeTimeOutEventHandler NodeTimeOutEventHandler = m_oSLK_NodeTimeOut;
+				SLK.AnsConfigureEventHandler AnsConfigureEventHandler = m_oSLK_AnsConfigure;
+				SLK.AnsSearchEventHandler AnsSearchEventHandler = m_oSLK_AnsSearch;
+				if (_m_oSLK != null)
+				{
+					_m_oSLK.NodeTimeOut -= NodeTimeOutEventHandler;
+					_m_oSLK.AnsConfigure -= AnsConfigureEventHandler;
+					_m_oSLK.AnsSearch -= AnsSearchEventHandler;
+				}
+
+				// Assigning null, as the close handler does, detaches all three handlers and
+				// attaches nothing.
+				_m_oSLK = value;
+				if (_m_oSLK != null)
+				{
+					_m_oSLK.NodeTimeOut += NodeTimeOutEventHandler;
+					_m_oSLK.AnsConfigure += AnsConfigureEventHandler;
+					_m_oSLK.AnsSearch += AnsSearchEventHandler;
+				}
+			}
+		}
+		#endregion
+
+		#region  Eventos propios de los form.
+
+		/// <summary>
+		/// Se inicia el formulario colocamos en la mitad de la pantalla y cargamos los datos iniciales.
+		/// </summary>
+		/// <param name="sender"></param>
+		/// <param name="e"></param>
+		private void frmKSearch_Load(System.Object sender, System.EventArgs e)
+		{
+			//posicionamos al form en el centro de la pantalla			
+			Left = (int)System.Math.Round((System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width - Width) / (double)2);
+			// Centring uses the primary screen's working area, which excludes the taskbar. With a
+			// 1080-pixel working height and a 600-pixel form, Top is (1080 - 600) / 2 = 240.
+			Top = (int)System.Math.Round((System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height - Height) / (double)2);
+
+			// The "VER" prefix is stripped from the SLK version so the label reads "SLK - ver."
+			// followed by the bare version.
+			lclasse.Text = "SLK - ver." + Strings.Replace(m_oSLK.GetVersion().ToString(), "VER", "");
+			// This reads the assembly version from the file KNet.dll, resolved against the current
+			// directory. It throws if that file cannot be found there.
+			dllversion.Text = "KNet.dll - ver. " + AssemblyName.GetAssemblyName("KNet.dll").Version.ToString();
+
+			//¿El puerto esta abierto?
+			m_bOpenCom = false;
+
+			//Limpiamos la configuracion del equipo
+			ClearCfgEquip();
+
+			// Buttons stay disabled while the settings are cleared and the port is opened. This
+			// keeps user actions from running against a half-initialised state. They are enabled
+			// again at the end of Load.
+			bool bEnable = false;
+			SetEnableButton(ref bEnable);
+
+			//variable que indica el numero de busquedas (lo usamos para detener o no el timer)
+			m_iTOBuscar = 0;
+
+			//Iniciamos el timer para hacer las busquedas
+			Timer1.Interval = 100;
+			// The 100 ms timer drives the searches. m_iTOBuscar is reset first so the tick handler
+			// starts counting searches from zero.
+			Timer1.Enabled = true;
+
+			// The default target is the limited broadcast address. Any command-line text replaces
+			// it as given, with no format check here.
+			txtAddrIP.Text = "255.255.255.255";
+			// A null result from Command() is treated the same as an empty string, so the
+			// broadcast default is kept.
+			if ((Interaction.Command() ?? "") != (""))
+			{
+				txtAddrIP.Text = Interaction.Command();
+			}
+
+			m_oToolTip = new System.Windows.Forms.ToolTip();
+
+			// LoadMis and IniMis run before the first clear, so the clear works on the settings
+			// those two calls prepare.
+			LoadMis();
+			IniMis();
+			cmdClear_Click();
+
+			ExeOpenPort();
+			if (m_bOpenCom)
+			{
+				// The settings are cleared a second time only when the port actually opened. This
+				// way the cleared state reflects an open connection.
+				cmdClear_Click();
+			}
+
+			bEnable = true;
+			SetEnableButton(ref bEnable);
+		}
+
+		private void frmKManager_FormClosed(object sender, System.Windows.Forms.FormClosedEventArgs e)
+		{
+			m_oToolTip = null;
+			//cerramos el puerto
+			m_oSLK.ClosePort();
+			m_oSLK = null;
+		}
+		#endregion
+
+		#region "Lectura de parametros de configuracion de red"
+		/// <summary>
+		/// Indicamos los datos de configuracion de respetito a los
+		/// adpatadores disponibles de la tarjeta de red.
+		/// </summary>
+		/// <remarks></remarks>
+		public void IniAdapters()
+		{
+			int i = 0;
+			// Adapter entries are stored by position in the same order as the combo box items.
+			// Index i of myNetCfg matches index i of networkcards.
+			pInfoNet[] myNetCfg = new pInfoNet[11];
+			System.Net.NetworkInformation.NetworkInterface[] @interface = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces();
+			System.Net.NetworkInformation.IPInterfaceProperties properties = null;
+			networkcards.Items.Clear();
+			// The device count is reset whenever the adapter list is rebuilt.
+			iNumEquip = 0;
+
+			foreach (var adapter in @interface)
+			{
+				// The address, mask and gateway fields hold the ToString result of the whole
+				// collections. They are not individual address strings. Only sName is shown in the
+				// combo box.
+				properties = adapter.GetIPProperties();
+				myNetCfg[i].sName = adapter.Description;
+				myNetCfg[i].sAddress = properties.DnsAddresses.ToString();
+				myNetCfg[i].sMask = properties.UnicastAddresses.ToString();
+				myNetCfg[i].sGateWay = properties.GatewayAddresses.ToString();
+				networkcards.Items.Add(myNetCfg[i].sName);
+				i += 1;
+			}
+
+		}
+
+		/// <summary>
+		/// Obtenemos las direcciones IP del equipo
+		/// </summary>
+		/// <remarks></remarks>
+		public bool GetIPAddress()
+		{
+			string stringBuilder = "";
+			int i = 0;
+			int j;
+			System.Net.IPAddress[] ipAddress;
+			System.Net.IPHostEntry ipHostInfo;
+
+			object hostName = System.Net.Dns.GetHostName();
+
+			stringBuilder = "";
+			Type argipAddress = typeof(System.Net.Dns);
+			// GetHostEntry is called through Visual Basic late binding with the host name passed
+			// as an object. The result is cast back to IPHostEntry.
+			ipHostInfo = (IPHostEntry)Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet(null, argipAddress, "GetHostEntry", new object[] { hostName }, null, null, null);
+
+			ipAddress = ipHostInfo.AddressList;
+			i = 0;
+
+			var loopTo = ipAddress.GetUpperBound(0);
+			for (j = 0; j <= loopTo; j++)
+			{
+				stringBuilder = stringBuilder + ipAddress[j].ToString();
+				// Each host address is written to laninterfaces at the same index as in
+				// AddressList. The array must have at least as many slots as the host has
+				// addresses.
+				laninterfaces[j] = stringBuilder;
+				stringBuilder = "";
+			}
+
+			// This method always returns true. Failures surface only as exceptions from the DNS
+			// calls or the array writes.
+			return true;
+		}
+
+		/// <summary>
+		/// Indicamos las puertas de enlace de nuestros adaptadores de red
+		/// </summary>
+		/// <remarks></remarks>
+		private bool gatewaydefault()
+		{
+			string stringBuilder;
+			System.Net.NetworkInformation.NetworkInterface[] @interface = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces();
+
+			System.Net.NetworkInformation.IPInterfaceProperties properties = null;
+			System.Net.NetworkInformation.GatewayIPAddressInformationCollection add = null;
+
+			stringBuilder = "";
+			foreach (var adapter in @interface)
+			{
+				properties = adapter.GetIPProperties();
+				add = properties.GatewayAddresses;
+				// The index restarts at zero for every adapter. Gateways of later adapters
+				// therefore overwrite earlier entries at the same position in langateways.
+				int i = 0;
+				foreach (var dns in add)
+				{
+					stringBuilder = dns.Address.ToString();
+					langateways[i] = stringBuilder;
+					stringBuilder = "";
+					i += 1;
+				}
+
+			}
+			// This method always returns true, whatever gateways are found.
+			return true;
+		}
+
+		/// <summary>
+		/// Comprobacion de la mascara de red.
+		/// </summary>
+		/// <param name="bMask"></param>
+		/// <returns></returns>
+		/// <remarks></remarks>
+		private byte CheckNetMask(byte[] bMask)
+		{
+			byte bRet;
+			int i = 0;
+			bRet = 0;
+
+			//comprobamos que las direcciones con 255 están bien
+			while (bMask[i] == 255 & i < 4)
+				i += 1;
+
+			if ((!(bMask[i] == 254) & !(bMask[i] == 252) & !(bMask[i] == 248) & !(bMask[i] == 240) & !(bMask[i] == 224) & !(bMask[i] == 192) & !(bMask[i] == 128) & !(bMask[i] == 0)))
+			{
+				//Error sintaxis del octeto de red 
+				bRet = 1;
+			}
+			else
+			{
+				i += 1;
+				while (i < 4 && bMask[i] == 0)
+					i += 1;
+
+				if (i != 4)
+				{
+					bRet = 2;
+				}
+
+			}
+			// Callers can tell the two failure kinds apart by the code: 1 means a bad boundary
+			// octet, 2 means stray bits after it.
+			return bRet;
+		}
+	}
+	#endregion
+}
