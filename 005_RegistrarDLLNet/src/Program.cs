@@ -195,7 +195,7 @@ namespace RegistrarDLLNet
             string p_str_CarpetaRaiz = Directory.GetParent(p_str_CarpetaActiva).FullName;
 
 
-            string p_str_RegAsmPlatform = RuntimeEnvironment.GetRuntimeDirectory();
+            string p_str_RegAsmPlatform = RuntimeEnvironment.GetRuntimeDirectory().TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
             string p_str_MsgError = string.Empty;
             string CarpetaDLLs = string.Empty;
 
@@ -217,9 +217,9 @@ namespace RegistrarDLLNet
             {
                 #region Registrar control
 
-                // GetRuntimeDirectory returns the path with a trailing separator, which is why
-                // plain concatenation gives a valid regasm path. The regasm used is the one of the
-                // runtime and bitness running this program.
+                // p_str_RegAsmPlatform always ends with a separator (GetRuntimeDirectory gives one
+                // on .NET Framework, none on Mono), so plain concatenation gives a valid regasm path.
+                // The regasm used is the one of the runtime and bitness running this program.
                 if (!File.Exists(p_str_RegAsmPlatform + "regasm.exe"))
                 {
                     throw new Exception("Imposible Registrar, falta ejecutable regasm");
