@@ -1202,8 +1202,9 @@ namespace KSearch
 			int i = 0;
 			// Adapter entries are stored by position in the same order as the combo box items.
 			// Index i of myNetCfg matches index i of networkcards.
-			pInfoNet[] myNetCfg = new pInfoNet[11];
+			pInfoNet[] myNetCfg;
 			System.Net.NetworkInformation.NetworkInterface[] @interface = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces();
+			myNetCfg = new pInfoNet[@interface.Length];
 			System.Net.NetworkInformation.IPInterfaceProperties properties = null;
 			networkcards.Items.Clear();
 			// The device count is reset whenever the adapter list is rebuilt.
@@ -1310,10 +1311,10 @@ namespace KSearch
 			bRet = 0;
 
 			//comprobamos que las direcciones con 255 están bien
-			while (bMask[i] == 255 & i < 4)
+			while (i < 4 && bMask[i] == 255)
 				i += 1;
 
-			if ((!(bMask[i] == 254) & !(bMask[i] == 252) & !(bMask[i] == 248) & !(bMask[i] == 240) & !(bMask[i] == 224) & !(bMask[i] == 192) & !(bMask[i] == 128) & !(bMask[i] == 0)))
+			if (i < 4 && (!(bMask[i] == 254) & !(bMask[i] == 252) & !(bMask[i] == 248) & !(bMask[i] == 240) & !(bMask[i] == 224) & !(bMask[i] == 192) & !(bMask[i] == 128) & !(bMask[i] == 0)))
 			{
 				//Error sintaxis del octeto de red 
 				bRet = 1;
@@ -1324,7 +1325,7 @@ namespace KSearch
 				while (i < 4 && bMask[i] == 0)
 					i += 1;
 
-				if (i != 4)
+				if (i < 4)
 				{
 					bRet = 2;
 				}
@@ -1334,6 +1335,425 @@ namespace KSearch
 			// octet, 2 means stray bits after it.
 			return bRet;
 		}
+
+		#region "Miembros de la busqueda y configuracion de terminales"
+
+		// Idiomas: un fichero de mensajes MisI0N.dat y su bandera MisI0N.bmp por idioma, junto al exe
+		private const int MAX_IDIOMA = 7;
+		// Busquedas que lanza el timer antes de dar por terminada la busqueda (time-out)
+		private const int MAX_BUSCAR = 3;
+		private const string BROADCAST = "255.255.255.255";
+
+		private string[,] m_sMisApli = new string[MAX_IDIOMA, 800];
+		private int m_iNumIdioma = 1;
+		private bool m_bOpenCom;
+		private int m_iTOBuscar;
+		private System.Windows.Forms.ToolTip m_oToolTip;
+		private int iNumEquip;
+		// MAC del terminal elegido en la rejilla, al que se envia la configuracion
+		private string m_sMAC = "";
+		private string[] laninterfaces = new string[256];
+		private string[] langateways = new string[256];
+
+		public frmKSearch()
+		{
+			InitializeComponent();
+			m_oSLK = new KNet.SLK();
+		}
+
+		private void LoadMis()
+		{
+			string xSourcePath = AppDomain.CurrentDomain.BaseDirectory;
+			int iNumIdioma = 0;
+			System.Windows.Forms.PictureBox[] cFlags = { cIdioma01, cIdioma02, cIdioma03, cIdioma04, cIdioma05, cIdioma06, cIdioma07 };
+
+			for (int iCount = MAX_IDIOMA; iCount >= 1; iCount--)
+			{
+				string strIni = System.IO.Path.Combine(xSourcePath, "MisI0" + iCount + ".dat");
+				string strBmp = System.IO.Path.Combine(xSourcePath, "MisI0" + iCount + ".bmp");
+				// Un idioma se carga solo si estan su .dat y su .bmp
+				if (!System.IO.File.Exists(strIni) || !System.IO.File.Exists(strBmp))
+				{
+					continue;
+				}
+
+				using (System.IO.StreamReader oFile = new System.IO.StreamReader(strIni))
+				{
+					// Mensajes numerados desde 1, como mucho 799; una linea acabada en "~" sigue en la siguiente
+					int iNumLin = 1;
+					string sInData;
+					while (iNumLin < 800 && (sInData = oFile.ReadLine()) != null)
+					{
+						while (sInData.EndsWith("~") && !oFile.EndOfStream)
+						{
+							sInData = sInData + oFile.ReadLine();
+						}
+						m_sMisApli[iNumIdioma, iNumLin] = sInData.Replace("~", "\r\n");
+						iNumLin += 1;
+					}
+				}
+				cFlags[iNumIdioma].Image = new System.Drawing.Bitmap(strBmp);
+				iNumIdioma += 1;
+			}
+
+			m_iNumIdioma = 1;
+			// El idioma que coincide con la cultura del usuario (mensaje 2, p. ej. "es"); si no, el primero
+			string strCulture = System.Threading.Thread.CurrentThread.CurrentUICulture.TwoLetterISOLanguageName;
+			for (int i = iNumIdioma; i >= 1; i--)
+			{
+				if (m_sMisApli[i - 1, 2] == strCulture)
+				{
+					m_iNumIdioma = i;
+					break;
+				}
+			}
+		}
+
+		private string GetMis(int iNumMis)
+		{
+			return m_sMisApli[m_iNumIdioma - 1, iNumMis] ?? "";
+		}
+
+		private void IniMis()
+		{
+			System.Windows.Forms.PictureBox[] cFlags = { cIdioma01, cIdioma02, cIdioma03, cIdioma04, cIdioma05, cIdioma06, cIdioma07 };
+			for (int i = 0; i < MAX_IDIOMA; i++)
+			{
+				m_oToolTip.SetToolTip(cFlags[i], m_sMisApli[i, 1]);
+			}
+
+			Text = GetMis(3);
+			SSTab1_TabPage0.Text = GetMis(4);
+			cFrame_0.Text = GetMis(5);
+			cFrame_1.Text = GetMis(6);
+			cFrame_2.Text = GetMis(7);
+			cFrame_3.Text = GetMis(8);
+			System.Windows.Forms.Control[] cTexts = { lLabel_0, lLabel_1, lLabel_2, lLabel_3, lLabel_4, lLabel_5, lLabel_6, lLabel_7, lLabel_8, lLabel_9, lLabel_10, lLabel_11,
+				opDinamicIP, opStaticIP, chkComAllHost, chkCheckCfg, chkBroadCast, autofill, autoconfig, cmdBuscar, cmdAplica, cmdFactoryCFG, cmdSaveCFG, cmdLoadCFG, cmdCancel };
+			for (int i = 0; i < cTexts.Length; i++)
+			{
+				cTexts[i].Text = GetMis(9 + i);
+			}
+			System.Windows.Forms.DataGridViewColumn[] cCols = { ksp, ip, mac, DataGridViewTextBoxColumn1, DataGridViewTextBoxColumn2, DataGridViewTextBoxColumn3 };
+			for (int i = 0; i < cCols.Length; i++)
+			{
+				cCols[i].HeaderText = GetMis(34 + i);
+			}
+			lVersion.Text = GetMis(57) + " " + typeof(frmKSearch).Assembly.GetName().Version;
+			lBravero.Text = GetMis(58);
+		}
+
+		private void SelectIdioma(int iNum)
+		{
+			int iOld = m_iNumIdioma;
+			m_iNumIdioma = iNum;
+			// Sin fichero para ese idioma se queda el actual
+			if (GetMis(1) == "")
+			{
+				m_iNumIdioma = iOld;
+			}
+			IniMis();
+		}
+
+		private void cIdioma01_Click(object sender, EventArgs e) { SelectIdioma(1); }
+		private void cIdioma02_Click(object sender, EventArgs e) { SelectIdioma(2); }
+		private void cIdioma03_Click(object sender, EventArgs e) { SelectIdioma(3); }
+		private void cIdioma04_Click(object sender, EventArgs e) { SelectIdioma(4); }
+		private void cIdioma05_Click(object sender, EventArgs e) { SelectIdioma(5); }
+		private void cIdioma06_Click(object sender, EventArgs e) { SelectIdioma(6); }
+		private void cIdioma07_Click(object sender, EventArgs e) { SelectIdioma(7); }
+
+		private System.Windows.Forms.TextBox[] CfgFields()
+		{
+			return new System.Windows.Forms.TextBox[] { eParDescrip, eParNodeID, eParIPAddr, eParNetMask, eParGateWay, eParRemHost, eParRemKSP, eParRemUDP, eParRemTCP, eParTOutTCP, eParBackUpHost };
+		}
+
+		private void ClearCfgEquip()
+		{
+			foreach (System.Windows.Forms.TextBox oField in CfgFields())
+			{
+				oField.Text = "";
+			}
+			opDinamicIP.Checked = false;
+			opStaticIP.Checked = false;
+			chkComAllHost.Checked = false;
+			m_sMAC = "";
+		}
+
+		private void SetEnableButton(ref bool bEnable)
+		{
+			cmdBuscar.Enabled = bEnable;
+			cmdAplica.Enabled = bEnable;
+			cmdFactoryCFG.Enabled = bEnable;
+			cmdSaveCFG.Enabled = bEnable;
+			cmdLoadCFG.Enabled = bEnable;
+			autoconfig.Enabled = bEnable;
+		}
+
+		private void cmdClear_Click()
+		{
+			m_cFlexGrid1.Rows.Clear();
+			ClearCfgEquip();
+			IniAdapters();
+		}
+
+		private void ExeOpenPort()
+		{
+			m_bOpenCom = m_oSLK.OpenPort() == 0;
+			txtStatus.Text = m_bOpenCom ? GetMis(40) : GetMis(41);
+		}
+
+		/// <summary>
+		/// Propone para el terminal una IP libre en la red del adaptador elegido, con su mascara
+		/// y la puerta de enlace por defecto del equipo.
+		/// </summary>
+		private void autoconfig_Click(object sender, EventArgs e)
+		{
+			if (networkcards.SelectedIndex < 0)
+			{
+				txtStatus.Text = GetMis(52);
+				return;
+			}
+			System.Net.NetworkInformation.NetworkInterface adapter = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()[networkcards.SelectedIndex];
+			GetIPAddress();
+			gatewaydefault();
+			foreach (System.Net.NetworkInformation.UnicastIPAddressInformation oAddr in adapter.GetIPProperties().UnicastAddresses)
+			{
+				if (oAddr.Address.AddressFamily != System.Net.Sockets.AddressFamily.InterNetwork)
+				{
+					continue;
+				}
+				// No se propone una IP del equipo ni de un terminal encontrado
+				System.Collections.Generic.List<string> lUsed = new System.Collections.Generic.List<string>(laninterfaces);
+				lUsed.Add(oAddr.Address.ToString());
+				foreach (DataGridViewRow oRow in m_cFlexGrid1.Rows)
+				{
+					lUsed.Add(Convert.ToString(oRow.Cells[ip.Index].Value));
+				}
+				byte[] bAddr = oAddr.Address.GetAddressBytes();
+				int n = 0;
+				do
+				{
+					bAddr[3] = (byte)(bAddr[3] % 254 + 1);
+				} while (lUsed.Contains(new IPAddress(bAddr).ToString()) && ++n < 254);
+
+				opStaticIP.Checked = true;
+				eParIPAddr.Text = new IPAddress(bAddr).ToString();
+				eParNetMask.Text = oAddr.IPv4Mask.ToString();
+				eParGateWay.Text = langateways[0] ?? "";
+				return;
+			}
+		}
+
+		private void cmdBuscar_Click(object sender, EventArgs e)
+		{
+			m_cFlexGrid1.Rows.Clear();
+			iNumEquip = 0;
+			m_iTOBuscar = 0;
+			Timer1.Enabled = true;
+		}
+
+		/// <summary>
+		/// Cada tick lanza una busqueda, hasta MAX_BUSCAR; el tick siguiente la da por terminada.
+		/// </summary>
+		private void Timer1_Tick(object sender, EventArgs e)
+		{
+			if (m_bOpenCom && m_iTOBuscar < MAX_BUSCAR)
+			{
+				m_iTOBuscar += 1;
+				m_oSLK.Search(chkBroadCast.Checked ? BROADCAST : txtAddrIP.Text.Trim());
+				txtStatus.Text = GetMis(42);
+				return;
+			}
+			Timer1.Enabled = false;
+			if (m_bOpenCom)
+			{
+				txtStatus.Text = iNumEquip > 0 ? GetMis(43) + " " + iNumEquip : GetMis(44);
+			}
+		}
+
+		private void m_oSLK_AnsSearch(string MAC, string IPAddr, byte NodeId, string Descrip, byte DHCP, string NetMask, string GateWay, string RemHost, int RemKSP, int RemUDP, int RemTCP, int TOutTCP, string BackUpHost, byte ComAllHost)
+		{
+			// Un terminal que responde a varias busquedas ocupa una sola fila
+			DataGridViewRow oRow = null;
+			foreach (DataGridViewRow oFound in m_cFlexGrid1.Rows)
+			{
+				if (Convert.ToString(oFound.Cells[mac.Index].Value) == MAC)
+				{
+					oRow = oFound;
+				}
+			}
+			if (oRow == null)
+			{
+				oRow = m_cFlexGrid1.Rows[m_cFlexGrid1.Rows.Add()];
+				iNumEquip += 1;
+			}
+			oRow.SetValues(NodeId, IPAddr, MAC, Descrip, NetMask, GateWay);
+			oRow.Tag = new string[] { Descrip, NodeId.ToString(), IPAddr, NetMask, GateWay, RemHost, RemKSP.ToString(), RemUDP.ToString(), RemTCP.ToString(), TOutTCP.ToString(), BackUpHost, DHCP.ToString(), ComAllHost.ToString() };
+		}
+
+		private void cFlexGrid1_CellClick(object sender, DataGridViewCellEventArgs e)
+		{
+			if (e.RowIndex < 0)
+			{
+				return;
+			}
+			DataGridViewRow oRow = m_cFlexGrid1.Rows[e.RowIndex];
+			string[] sCfg = (string[])oRow.Tag;
+			System.Windows.Forms.TextBox[] oFields = CfgFields();
+			for (int i = 0; i < oFields.Length; i++)
+			{
+				oFields[i].Text = sCfg[i];
+			}
+			opDinamicIP.Checked = sCfg[11] == "1";
+			opStaticIP.Checked = !opDinamicIP.Checked;
+			chkComAllHost.Checked = sCfg[12] == "1";
+			m_sMAC = Convert.ToString(oRow.Cells[mac.Index].Value);
+			if (autofill.Checked)
+			{
+				autoconfig_Click(autoconfig, EventArgs.Empty);
+			}
+		}
+
+		private void cmdAplica_Click(object sender, EventArgs e)
+		{
+			if (m_sMAC == "")
+			{
+				txtStatus.Text = GetMis(45);
+				return;
+			}
+			string[] sMask = eParNetMask.Text.Trim().Split('.');
+			byte[] bMask = new byte[4];
+			byte bCheck = (byte)(sMask.Length == 4 ? 0 : 1);
+			for (int i = 0; i < 4 && bCheck == 0; i++)
+			{
+				if (!byte.TryParse(sMask[i], out bMask[i]))
+				{
+					bCheck = 1;
+				}
+			}
+			if (bCheck == 0)
+			{
+				bCheck = CheckNetMask(bMask);
+			}
+			if (bCheck != 0)
+			{
+				txtStatus.Text = GetMis(45 + bCheck);
+				return;
+			}
+
+			bool bEnable = false;
+			SetEnableButton(ref bEnable);
+			txtStatus.Text = GetMis(48);
+			m_oSLK.Configure(m_sMAC, eParIPAddr.Text.Trim(), (byte)Conversion.Val(eParNodeID.Text), eParDescrip.Text, (byte)(opDinamicIP.Checked ? 1 : 0), eParNetMask.Text.Trim(), eParGateWay.Text.Trim(), eParRemHost.Text.Trim(),
+				(int)Conversion.Val(eParRemKSP.Text), (int)Conversion.Val(eParRemUDP.Text), (int)Conversion.Val(eParRemTCP.Text), (int)Conversion.Val(eParTOutTCP.Text), eParBackUpHost.Text.Trim(), (byte)(chkComAllHost.Checked ? 1 : 0));
+		}
+
+		private void m_oSLK_AnsConfigure(string MAC, byte Result)
+		{
+			bool bEnable = true;
+			SetEnableButton(ref bEnable);
+			txtStatus.Text = Result == 0 ? GetMis(49) : GetMis(50);
+			// Se vuelve a buscar para ver en la rejilla la configuracion que tiene el terminal
+			if (Result == 0 && chkCheckCfg.Checked)
+			{
+				cmdBuscar_Click(cmdBuscar, EventArgs.Empty);
+			}
+		}
+
+		private void m_oSLK_NodeTimeOut()
+		{
+			bool bEnable = true;
+			SetEnableButton(ref bEnable);
+			txtStatus.Text = GetMis(51);
+		}
+
+		private void cmdFactoryCFG_Click(object sender, EventArgs e)
+		{
+			eParDescrip.Text = "KNet";
+			eParNodeID.Text = "1";
+			opDinamicIP.Checked = true;
+			opStaticIP.Checked = false;
+			eParNetMask.Text = "255.255.255.0";
+			eParGateWay.Text = "";
+			eParRemHost.Text = "";
+			eParRemKSP.Text = "10001";
+			eParRemUDP.Text = "10002";
+			eParRemTCP.Text = "10003";
+			eParTOutTCP.Text = "60";
+			eParBackUpHost.Text = "";
+			chkComAllHost.Checked = true;
+			txtStatus.Text = GetMis(55);
+		}
+
+		/// <summary>
+		/// Guarda la configuracion de los campos en un fichero de texto, una linea nombre=valor por campo.
+		/// </summary>
+		private void cmdSaveCFG_Click(object sender, EventArgs e)
+		{
+			SaveFileDialog dlgFile = new SaveFileDialog();
+			dlgFile.Filter = GetMis(56);
+			if (dlgFile.ShowDialog(this) != DialogResult.OK)
+			{
+				return;
+			}
+			System.Collections.Generic.List<string> lLines = new System.Collections.Generic.List<string>();
+			foreach (System.Windows.Forms.TextBox oField in CfgFields())
+			{
+				lLines.Add(oField.Name + "=" + oField.Text);
+			}
+			lLines.Add(opDinamicIP.Name + "=" + opDinamicIP.Checked);
+			lLines.Add(chkComAllHost.Name + "=" + chkComAllHost.Checked);
+			System.IO.File.WriteAllLines(dlgFile.FileName, lLines.ToArray());
+			txtStatus.Text = GetMis(53);
+		}
+
+		private void cmdLoadCFG_Click(object sender, EventArgs e)
+		{
+			OpenFileDialog dlgFile = new OpenFileDialog();
+			dlgFile.Filter = GetMis(56);
+			if (dlgFile.ShowDialog(this) != DialogResult.OK)
+			{
+				return;
+			}
+			System.Windows.Forms.TextBox[] oFields = CfgFields();
+			foreach (string sLine in System.IO.File.ReadAllLines(dlgFile.FileName))
+			{
+				int iPos = sLine.IndexOf('=');
+				if (iPos < 0)
+				{
+					continue;
+				}
+				string sName = sLine.Substring(0, iPos);
+				string sValue = sLine.Substring(iPos + 1);
+				System.Windows.Forms.TextBox oField = Array.Find(oFields, x => x.Name == sName);
+				if (oField != null)
+				{
+					oField.Text = sValue;
+				}
+				else if (sName == opDinamicIP.Name)
+				{
+					opDinamicIP.Checked = sValue == bool.TrueString;
+					opStaticIP.Checked = !opDinamicIP.Checked;
+				}
+				else if (sName == chkComAllHost.Name)
+				{
+					chkComAllHost.Checked = sValue == bool.TrueString;
+				}
+			}
+			txtStatus.Text = GetMis(54);
+		}
+
+		private void cmdCancel_Click(object sender, EventArgs e)
+		{
+			Close();
+		}
+
+		private void lBravero_Click(object sender, EventArgs e)
+		{
+			txtStatus.Text = GetMis(3) + " - " + lVersion.Text + " - " + lclasse.Text + " - " + dllversion.Text;
+		}
+		#endregion
 	}
 	#endregion
 }
