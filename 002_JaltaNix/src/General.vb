@@ -42,7 +42,7 @@ Public Module General
 
             ' Looks in the current working directory, which need not be the executable's folder.
             ' Dir returns an empty string when the file is absent.
-            If Dir(System.Environment.CurrentDirectory + "\" + "TerminalAM.cnt") <> "" Then
+            If Dir(System.IO.Path.Combine(System.Environment.CurrentDirectory, "TerminalAM.cnt")) <> "" Then
                 Return True
             Else
                 Return False

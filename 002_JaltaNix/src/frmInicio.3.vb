@@ -27,7 +27,7 @@ Partial Public Class frmInicio
     Catch ex As Exception
       ' Errors are reported here and not rethrown, so a failure during activation leaves the
       ' window open.
-      IxraDex.UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Activando Formulario", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+      AmAccesos.UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Activando Formulario", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
     End Try
   End Sub
 
@@ -44,13 +44,13 @@ Partial Public Class frmInicio
       ' The icon comes from the project resources.
       Me.Icon = My.Resources.AMS
     Catch ex As Exception
-      IxraDex.UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Cargando Formulario", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+      AmAccesos.UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Cargando Formulario", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
     End Try
     Try
       ' Poner el color de fondo de las pestañas a blanco
       PonerFondoBlanco()
     Catch ex As Exception
-      IxraDex.UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Cargando Formulario", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+      AmAccesos.UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Cargando Formulario", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
     End Try
 
   End Sub
@@ -63,7 +63,7 @@ Partial Public Class frmInicio
       Funciones = Nothing
       oPermisosUsuario = Nothing
     Catch ex As Exception
-      IxraDex.UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "frmInicio_FormClosing", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+      AmAccesos.UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "frmInicio_FormClosing", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
     End Try
   End Sub
 
