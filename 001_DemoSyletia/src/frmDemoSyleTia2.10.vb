@@ -15,26 +15,6 @@ Partial Public Class frmDemoSyleTia2
 #Region "SyleTia2"
 
     ''' <summary>
-    ''' Base message numbers for the offline-function tab. Each group reads consecutive numbers from
-    ''' its base, so the ranges must not overlap: labels use 260-261, frames 270-280, check and
-    ''' option captions 285-290, button captions 295-325, button tooltips 335-365, field tooltips
-    ''' 375-386, tab pages 390-392 and grid headers 400-406. When adding a control to a group, keep
-    ''' its last number below the next base.
-    ''' </summary>
-    Const OF_INI_MIS_LABEL As Integer = 260
-    Const OF_INI_MIS_FRAME As Integer = 270
-    Const OF_INI_MIS_CHECK As Integer = 285
-    Const OF_INI_MIS_CMD As Integer = 295
-    ''' <summary>
-    ''' Button tooltips follow the same order as the button captions, so CMD + n and TIP_CMD + n
-    ''' describe the same button. For example, OF_cmdGetTALog uses 303 for its caption and 343 for
-    ''' its tooltip.
-    ''' </summary>
-    Const OF_INI_MIS_TIP_CMD As Integer = 335
-    Const OF_INI_MIS_TIP_EDIT As Integer = 375
-    Const OF_INI_MIS_TAB As Integer = 390
-
-    ''' <summary>
     ''' Fills the captions and tooltips of the offline-function tab from the message table. Grid
     ''' columns 0-6 and tab pages 0-2 are indexed directly. The grid therefore needs at least seven
     ''' columns and SSTab2 at least three pages, or the indexer throws.

@@ -565,7 +565,7 @@ Partial Public Class frmDemoSyleTia2 : Inherits System.Windows.Forms.Form
                             ' query follows a capture.
                             m_bGetQuality = False
 
-                            BioNET.OutputUART(1, "FIM68", "")
+                            BioKSP.OutputUART(uiAppId, uiNodeId, 1, "FIM68", "")
                         End If
                     Case 2
                         If chkModoAuto.CheckState = CheckState.Checked Or m_bUserIdentifyBM2 Then

@@ -317,9 +317,11 @@ fin:
 
     Public Function findSDK() As UInteger
         Dim lRes As Integer = 1
-        ' Returns 1 only when both DLLs exist at these fixed paths.
-        If System.IO.File.Exists("c:\windows\system32\nsearch.dll") _
-            And System.IO.File.Exists("c:\windows\system32\NBioBSP.dll") Then
+        ' Returns 1 only when both DLLs exist in the system folder (the program's folder where
+        ' there is none).
+        Dim sDir As String = If(Environment.SystemDirectory <> "", Environment.SystemDirectory, My.Application.Info.DirectoryPath)
+        If System.IO.File.Exists(System.IO.Path.Combine(sDir, "nsearch.dll")) _
+            And System.IO.File.Exists(System.IO.Path.Combine(sDir, "NBioBSP.dll")) Then
             lRes = 1
         Else
             lRes = 0

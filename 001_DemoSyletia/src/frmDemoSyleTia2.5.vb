@@ -200,6 +200,7 @@ end_load:
     End Sub
 
     Private Sub BioKSP_AnsActivateDigitalOutput(ByVal uiAppId As System.Byte, ByVal uiNodeId As System.Byte) Handles BioKSP.AnsActivateDigitalOutput
+        bEspAnsActDigOut = False
         SetTextEvent_KSP(uiAppId, uiNodeId, "ActivateDigitalOutput")
     End Sub
 

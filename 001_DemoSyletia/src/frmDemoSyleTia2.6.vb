@@ -325,7 +325,7 @@ Partial Public Class frmDemoSyleTia2
             iResul = BioKSP.DisableOptBar(iAppID, iNodeID)
             ' vTimeIni starts the clock before capture. UserIdentify splits the elapsed time into
             ' scan (up to vTimeMid) and search (up to vTimeFin).
-            vTimeIni = Timer
+            vTimeIni = DateAndTime.Timer
             ' Raised before capture starts, so it is already set when the capture result is
             ' handled.
             m_bUserIdentifyBM2 = True
@@ -338,7 +338,7 @@ Partial Public Class frmDemoSyleTia2
             tTOutFinMis = 60
             Dim resp As Byte
             resp = BioNET.DisableOptBar()
-            vTimeIni = Timer
+            vTimeIni = DateAndTime.Timer
             m_bUserIdentifyBM2 = True
             cmdGetMinutiae_Click(cmdGetMinutiae, New System.EventArgs())
         End If
@@ -352,7 +352,7 @@ Partial Public Class frmDemoSyleTia2
         Dim vResul As String = ""
         Dim sUserFIR As NITGEN.SDK.NBioBSP.NBioAPI.Type.HFIR = Nothing
 
-        vTimeMid = Timer()
+        vTimeMid = DateAndTime.Timer()
         ' Only a successful conversion (return 0) goes on to identify. On failure, neither welcome
         ' nor refusal is shown and the timing boxes stay unchanged.
         If NSDK.NDSK_SyleTiaFP2NSearchFP(sUserFP, "", sUserFIR) = 0 Then
@@ -372,7 +372,7 @@ Partial Public Class frmDemoSyleTia2
         Dim vResul As String = ""
         Dim sUserFIR As NITGEN.SDK.NBioBSP.NBioAPI.Type.HFIR = Nothing
 
-        vTimeMid = Timer()
+        vTimeMid = DateAndTime.Timer()
         If NSDK.NDSK_SyleTiaFP2NSearchFP(sUserFP, "", sUserFIR) = 0 Then
             vResul = UserIdentify(sUserFIR)
             If vResul <> "----" Then
@@ -391,7 +391,7 @@ Partial Public Class frmDemoSyleTia2
 
         vResul = NSDK.NDSK_IdentifyUser(sUserFIR, CShort(5))
 
-        vTimeFin = Timer()
+        vTimeFin = DateAndTime.Timer()
         txtTimeScan.Text = Str(vTimeMid - vTimeIni)
         txtTimeSearch.Text = Str(vTimeFin - vTimeMid)
         txtTimeTotal.Text = Str(vTimeFin - vTimeIni)

@@ -15,7 +15,7 @@ Partial Public Class frmDemoSyleTia2
         iNumIdioma = 0
         ' A root path such as "C:\" already ends in a backslash.
         If Len(xSourcePath) > 3 Then
-            xSourcePath = xSourcePath & "\"
+            xSourcePath = xSourcePath & System.IO.Path.DirectorySeparatorChar
         End If
 
         For iCount = MAX_IDIOMA To 1 Step -1
