@@ -328,8 +328,10 @@ Partial Public Class frmConfiguracion
 
         Try
             'Compruebo si el programa tiene acceso Escritura y Localización
-            f = New FileIOPermission(FileIOPermissionAccess.Write Or FileIOPermissionAccess.PathDiscovery, txtUbicacion.Text.Trim)
-            f.Demand()
+            If txtUbicacion.Text.Trim <> String.Empty Then
+                f = New FileIOPermission(FileIOPermissionAccess.Write Or FileIOPermissionAccess.PathDiscovery, txtUbicacion.Text.Trim)
+                f.Demand()
+            End If
             resultado = True
         Catch ex As Exception
             iErrores += 1
@@ -348,7 +350,7 @@ Partial Public Class frmConfiguracion
                 iErrores += 1
             End Try
         Else
-            funciones.MensajeCrítico("Revise los permisos. No se tiene acceso de escritura sobre " & txtUbicacion.Text.Trim)
+            JaltaNix.Utilidades.Funciones.MensajeCrítico("Revise los permisos. No se tiene acceso de escritura sobre " & txtUbicacion.Text.Trim)
         End If
 
         Try

@@ -385,7 +385,7 @@ Partial Public Class frmPrincipal
                 ' reaches a form whose controller reference is already Nothing.
                 RemoveHandler EnlaceControlador.ActualizarEstado, AddressOf MostrarEstadoSubproceso
                 RemoveHandler EnlaceControlador.ActualizarEstadoSporttia, AddressOf MostrarEstadoSubprocesoSporttia
-                RemoveHandler EnlaceControlador.ComprobarEstadoConexiones, AddressOf ComprobarEstado
+                RemoveHandler EnlaceControlador.ComprobarEstadoConexiones, AddressOf ComprobarEstadoConexiones
                 RemoveHandler EnlaceControlador.MostrarCodigoBarras, AddressOf MostrarCodigoBarrasSubproceso
                 RemoveHandler EnlaceControlador.RegistrarAcceso, AddressOf AñadirLineaAccesos
                 RemoveHandler EnlaceControlador.RegistrarEstadisticaConexion, AddressOf RegistrarEstadisticaConexion
@@ -719,7 +719,7 @@ Partial Public Class frmPrincipal
                 ' while it starts already reach the form.
                 AddHandler EnlaceControlador.ActualizarEstado, AddressOf Me.MostrarEstadoSubproceso
                 AddHandler EnlaceControlador.ActualizarEstadoSporttia, AddressOf Me.MostrarEstadoSubprocesoSporttia
-                AddHandler EnlaceControlador.ComprobarEstadoConexiones, AddressOf Me.ComprobarEstado
+                AddHandler EnlaceControlador.ComprobarEstadoConexiones, AddressOf Me.ComprobarEstadoConexiones
                 AddHandler EnlaceControlador.MostrarCodigoBarras, AddressOf Me.MostrarCodigoBarrasSubproceso
                 AddHandler EnlaceControlador.RegistrarAcceso, AddressOf Me.AñadirLineaAccesos
 

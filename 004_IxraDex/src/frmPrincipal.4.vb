@@ -1,7 +1,7 @@
 Imports System.Collections.Concurrent
 Imports System.Data.SqlClient
 Imports JaltaNix
-Imports JaltaNix.IxraDex
+Imports JaltaNix.AmAccesos
 Imports Janus.Windows.GridEX
 Imports C1.Win.C1FlexGrid
 

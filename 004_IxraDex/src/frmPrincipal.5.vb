@@ -1,8 +1,8 @@
 #Region "Imports"
 
 Imports Janus.Windows.GridEX
-Imports JaltaNix.IxraDex
-Imports JaltaNix.IxraDex.TiposGenerales
+Imports JaltaNix.AmAccesos
+Imports JaltaNix.AmAccesos.TiposGenerales
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
 Imports Janus.Windows.UI.Dock
@@ -570,6 +570,14 @@ Partial Public Class frmPrincipal
 #End Region
 
 #Region "EstadisticasConexion"
+    Private Sub RegistrarEstadisticaAcceso(ByVal TipoDispositivo As String, ByVal TipoEstadistica As Integer, ByVal Unidades As Long)
+        AñadirEstadisticaAcceso(TipoDispositivo, TipoEstadistica, Unidades)
+    End Sub
+
+    Private Sub RegistrarEstadisticaConexion(ByVal Terminal As String, ByVal TipoEstadistica As Integer, ByVal Unidades As Long)
+        AñadirEstadisticaConexion(Terminal, TipoEstadistica, Unidades)
+    End Sub
+
     ''' <summary>
     ''' The dictionary is keyed by terminal. Unlike the access statistics, these codes start at 0: 0
     ''' is TestsConexion, 1 is ErroresConexion, 2 is Reseteos and 3 is Reconexiones. Other values

@@ -4,8 +4,8 @@ Imports C1.Win.C1FlexGrid
 Imports Janus.Windows.GridEX
 Imports Janus.Windows.UI.StateBar
 Imports JaltaNix.AmVariables
-Imports JaltaNix.IxraDex
-Imports JaltaNix.IxraDex.UtilidadesAccesos
+Imports JaltaNix.AmAccesos
+Imports JaltaNix.AmAccesos.UtilidadesAccesos
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports Janus.Windows.UI.Dock
 

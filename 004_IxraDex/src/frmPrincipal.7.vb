@@ -15,18 +15,6 @@ Partial Public Class frmPrincipal
 
 #End Region
 
-#Region "Delegados"
-
-  Private Delegate Sub AñadirLineaAccesoCallBack(ByVal Autorizado As Boolean, ByVal CodTerminal As Long, ByVal Terminal As String, ByVal CodLector As Long, ByVal Lector As String, ByVal CodPersonal As Long, ByVal NombrePersonal As String, ByVal Fecha As Date, ByVal RutaFoto As String, ByVal MotivoRechazo As Declaraciones.eMotivoRechazo, ByVal Maestra As Boolean, ByVal Entrada As Boolean)
-  Private Delegate Sub MostrarActualizarCallBack(ByVal Mensaje As String)
-  Private Delegate Sub MostrarCodigoCallBack(ByVal Codigo As String)
-  Private Delegate Sub MostrarEstadisticasAccesoCallBack()
-  Private Delegate Sub MostrarEstadisticasConexionCallBack()
-  Private Delegate Sub MostrarEstadoCallBack(ByVal Mensaje As String)
-  Private Delegate Sub MostrarEstadoSporttiaCallBack(ByVal Estado As String)
-
-#End Region
-
 #Region "Métodos privados"
 
   ''' <summary>

@@ -1,5 +1,5 @@
-Imports JaltaNix.IxraDex
-Imports JaltaNix.IxraDex.UtilidadesAccesos
+Imports JaltaNix.AmAccesos
+Imports JaltaNix.AmAccesos.UtilidadesAccesos
 Imports System.IO
 Imports System.Reflection
 Imports Janus.Windows.GridEX
