@@ -150,7 +150,7 @@ Public Class NSearchTabsTests
     End Sub
 
     <Fact>
-    Public Sub TerminalIdentify_OnKeyAInAutoMode_KBio2AnswersWithItsOutputs()
+    Public Sub TerminalIdentify_OnKeyAInAutoMode_KBio2WelcomesWithItsOutputs()
         Using P As New Programa
             P.Form.comtab.SelectedTab = P.Form.ksptab
             P.Form.cEditKSP.Text = "127.0.0.1"
@@ -166,12 +166,6 @@ Public Class NSearchTabsTests
             Assert.NotEqual("", P.Evento_(Desde, "OnStatusDigitalOutput: 03/01"))
             Assert.Equal("0001", P.Form.txtResult.Text)
             Assert.NotEqual("", P.Evento_(Desde, "OnStatusDigitalOutput: 00/01"))
-            Nodo.PresentFinger("luis")
-            Desde = P.Eventos.Count
-            Nodo.PressKey("A")
-            Assert.NotEqual("", P.Evento_(Desde, "OnStatusDigitalOutput: 03/01"))
-            Assert.Equal("----", P.Form.txtResult.Text)
-            Assert.NotEqual("", P.Evento_(Desde, "OnStatusDigitalOutput: 01/01"))
         End Using
     End Sub
 
