@@ -1,0 +1,121 @@
+Imports System.IO
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the program as a user would while its code runs on the test's thread: a WinForms timer
+''' (it ticks inside every message loop, the modal ones too) runs the steps in turn; each step
+''' returns True when it has done its part. Whatever is still open at the end is closed.
+''' </summary>
+Friend Class Guion
+    Implements IDisposable
+
+    Private WithEvents Reloj As New Timer With {.Interval = 100}
+    Private ReadOnly m_Pasos As New Queue(Of Func(Of Boolean))
+    Private ReadOnly m_Limite As Date = Now.AddSeconds(30)
+
+    ''' <summary>Titles and texts of the modal windows that the steps answered, in order.</summary>
+    Public ReadOnly Vistos As New List(Of String)
+
+    ''' <summary>The steps to run, in order, from the next tick.</summary>
+    Public Sub Pasos(ParamArray Lista() As Func(Of Boolean))
+        For Each Paso In Lista
+            m_Pasos.Enqueue(Paso)
+        Next
+        Reloj.Start()
+    End Sub
+
+    Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+        Try
+            If m_Pasos.Count > 0 AndAlso m_Pasos.Peek()() Then m_Pasos.Dequeue()
+        Catch ex As Exception
+            Vistos.Add("Error del guion: " & ex.Message)
+            m_Pasos.Clear()
+        End Try
+        If m_Pasos.Count > 0 AndAlso Now > m_Limite Then
+            Vistos.Add("Sin terminar")
+            m_Pasos.Clear()
+            For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList
+                Ventana.Close()
+            Next
+        ElseIf m_Pasos.Count = 0 Then
+            Dim Modal As Form = VentanaModal()
+            If Modal IsNot Nothing Then Modal.Close() Else Reloj.Stop()
+        End If
+    End Sub
+
+    ''' <summary>The modal window on screen (a message box or a dialog), if any.</summary>
+    Public Shared Function VentanaModal() As Form
+        For Each Ventana As Form In Application.OpenForms
+            If Ventana.Modal AndAlso Ventana.Visible Then Return Ventana
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>A step: when a modal window is open, note its title and text and answer it.</summary>
+    Public Function Responder(Optional Respuesta As Action(Of Form) = Nothing) As Func(Of Boolean)
+        Return Function()
+                   Dim Modal As Form = VentanaModal()
+                   If Modal Is Nothing Then Return False
+                   Vistos.Add(Modal.Text & ": " & TextoDe(Modal))
+                   If Respuesta Is Nothing Then Modal.Close() Else Respuesta(Modal)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>A step: when the main window is open and activated, hand it to Mirar and close it.</summary>
+    Public Function CerrarPrincipal(Mirar As Action(Of frmInicio)) As Func(Of Boolean)
+        Return Function()
+                   Dim Inicio As frmInicio = VentanaPrincipal()
+                   If Inicio Is Nothing Then Return False
+                   Mirar(Inicio)
+                   Inicio.Close()
+                   Return True
+               End Function
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Reloj.Dispose()
+    End Sub
+
+    ''' <summary>The text a modal window shows: its controls', or a message box's message.</summary>
+    Private Shared Function TextoDe(Ventana As Form) As String
+        Dim Campo As FieldInfo = Ventana.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If Campo IsNot Nothing Then Return CStr(Campo.GetValue(Ventana))
+        Return String.Join(" | ", Ventana.Controls.Cast(Of Control).Select(Function(c) c.Text))
+    End Function
+End Class
+
+Friend Module Ayudas
+
+    ''' <summary>A new empty working folder, made current: the program keeps its settings and data there.</summary>
+    Public Function CarpetaNueva() As String
+        Dim Carpeta As String = Path.Combine(Path.GetTempPath, "JaltaNixTests", Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Carpeta)
+        Environment.CurrentDirectory = Carpeta
+        Return Carpeta
+    End Function
+
+    ''' <summary>Leaves company 001 active in the working folder's data folder, with its database file.</summary>
+    Public Sub EmpresaPreparada(Carpeta As String, Nombre As String)
+        Dim Datos As String = Path.Combine(Carpeta, "Datos")
+        Directory.CreateDirectory(Datos)
+        File.WriteAllText(Path.Combine(Carpeta, "AMBases.ini"), "DirectorioDatos=" & Datos & vbLf & "EmpresaActiva=001" & vbLf & "BaseActiva=Empresa001.mdb" & vbLf)
+        File.WriteAllText(Path.Combine(Datos, "Empresas.ini"), "001=" & Nombre & ";2026;Empresa001.mdb" & vbLf)
+        File.WriteAllText(Path.Combine(Datos, "Empresa001.mdb"), "")
+    End Sub
+
+    ''' <summary>The main window, once open and activated for the first time (its company shown);
+    ''' until then it is asked to activate.</summary>
+    Public Function VentanaPrincipal() As frmInicio
+        For Each Ventana As Form In Application.OpenForms
+            Dim Inicio = TryCast(Ventana, frmInicio)
+            If Inicio Is Nothing Then Continue For
+            If Inicio.lblActivaNombre.Text <> "" Then Return Inicio
+            Inicio.Activate()
+        Next
+        Return Nothing
+    End Function
+
+End Module
