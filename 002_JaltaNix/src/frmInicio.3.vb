@@ -350,7 +350,7 @@ Partial Public Class frmInicio
     MostrarInformeGruposPersonal()
   End Sub
 
-  Private Sub rbInfGruposPersonal(ByVal sender As System.Object, ByVal e As Janus.Windows.Ribbon.CommandEventArgs) Handles rbopcGrupos.Click, btnInfGrupos.Click
+  Private Sub rbInfGruposPersonal(ByVal sender As System.Object, ByVal e As Janus.Windows.Ribbon.CommandEventArgs) Handles rbopcInfGrupos.Click, btnInfGrupos.Click
     MostrarInformeGruposPersonal()
   End Sub
 

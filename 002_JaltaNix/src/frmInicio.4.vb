@@ -71,7 +71,7 @@ Partial Public Class frmInicio
                 End If
 
             End If
-            lblDetalle.Text &= TerminalServer & TipoBaseDatos
+            lblDetalle.Text = TerminalServer & TipoBaseDatos
         Catch excepTabla As Exception
             ' Errors are reported with the form name and the routine name so the message
             ' identifies where it happened.

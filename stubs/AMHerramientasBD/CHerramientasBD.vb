@@ -7,6 +7,7 @@ Imports Mono.Data.Sqlite
 Imports AMBasesAplicación
 Imports AMTiposBases
 Imports AMUsuarios
+Imports JaltaNix.AmAccesos
 
 Public Class CHerramientasBD
 
@@ -167,10 +168,13 @@ Public Class CHerramientasBD
         Return Empresas(Array.IndexOf(Nombres, Elegida))
     End Function
 
-    ''' <summary>Creates the database file when missing and adds the schema's tables that it lacks.</summary>
+    ''' <summary>Creates the database file when missing and adds the tables of the access
+    ''' database's schema (shipped in JaltaNix.AmAccesos) that it lacks.</summary>
     Private Shared Sub AplicarEsquema(ByVal Fichero As String)
-        Dim Esquema As String = File.ReadAllText(FicheroEsquema())
-        Esquema = Esquema.Replace("CREATE TABLE IF NOT EXISTS ", "CREATE TABLE ").Replace("CREATE TABLE ", "CREATE TABLE IF NOT EXISTS ")
+        Dim Esquema As String
+        Using Lector As New StreamReader(GetType(UtilidadesAccesos).Assembly.GetManifestResourceStream("EsquemaAccesos.sql"))
+            Esquema = Lector.ReadToEnd.Replace("CREATE TABLE ", "CREATE TABLE IF NOT EXISTS ")
+        End Using
         Using Conexion As New SqliteConnection("Data Source=" & Fichero)
             Conexion.Open()
             Using Orden As New SqliteCommand(Esquema, Conexion)
@@ -178,10 +182,6 @@ Public Class CHerramientasBD
             End Using
         End Using
     End Sub
-
-    Private Shared Function FicheroEsquema() As String
-        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Esquema.sql")
-    End Function
 
 End Class
 

@@ -25,7 +25,7 @@ Public Class GesUsuario
     ''' <summary>Opens the user-administration screen (plain) in the window passed in.</summary>
     Public Sub MostrarAdministrador(ByVal Formulario As Form, ByVal Usuario As CUsuarios)
         Dim Pantalla As New Form With {.Text = "Administrador de Usuarios", .Name = "Administrador de Usuarios"}
-        Pantalla.Controls.Add(New Label With {.Dock = DockStyle.Fill, .Text = "Usuario: " & Usuario.Nombre})
+        Pantalla.Controls.Add(New Label With {.Dock = DockStyle.Fill, .Text = "Usuario: " & Usuario.Nombre & vbCrLf & "Empresa: " & Usuario.NúmeroEmpresa & " " & Usuario.NombreEmpresa & " " & Usuario.AñoEmpresa})
         If Formulario.IsMdiContainer Then Pantalla.MdiParent = Formulario
         Pantalla.Show()
     End Sub

@@ -21,7 +21,7 @@ Public Class ArranqueTests
 
     <Fact>
     Public Sub ConEmpresaActiva_LaBarraDeEstadoMuestraUsuarioEmpresaAñoYNúmero()
-        EmpresaPreparada(CarpetaNueva(), "Talleres Norte")
+        EmpresaPreparada(CarpetaNueva(), "001=Talleres Norte")
         Dim Estado As String = ""
         Using G As New Guion
             G.Pasos(G.Responder(), G.CerrarPrincipal(Sub(f) Estado = String.Join("|", f.lblNombreUsuario.Text, f.lblActivaNombre.Text, f.lblActivaAño.Text, f.lblActivaEmpresa.Text)))
