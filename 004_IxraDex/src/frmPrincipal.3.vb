@@ -318,7 +318,7 @@ Partial Public Class frmPrincipal
 
 
             ' Desconectamos los puntos de control
-            EnlaceControlador.Parar(True)
+            If EnlaceControlador IsNot Nothing Then EnlaceControlador.Parar(True)
 
             ActivarBotonesPuntosControl(False)
 
@@ -456,7 +456,7 @@ Partial Public Class frmPrincipal
         Try
 
             Instruccion = New System.Text.StringBuilder()
-            Instruccion.Append("Select F.*,T.Nombre as NombreTerminal,L.Descripcion as NombreLector,T.CodPersonal as CodigoPersonal,T.Descripcion as NombrePersonal,T.Maestra from ((Fichajes as F left join Terminales as T ON F.CodTerminal=T.Codigo) LEFT JOIN Lectores as L ON F.CodTerminal=L.CodTerminal and F.CodLector=F.CodLector) LEFT JOIN Tarjetas as T ON F.CodTarjeta=T.Codigo where (1=1)")
+            Instruccion.Append("Select F.*,T.Nombre as NombreTerminal,L.Descripcion as NombreLector,Ta.CodPersonal as CodigoPersonal,Ta.Descripcion as NombrePersonal,Ta.Maestra from ((Fichajes as F left join Terminales as T ON F.CodTerminal=T.Codigo) LEFT JOIN Lectores as L ON F.CodTerminal=L.CodTerminal and F.CodLector=L.CodLector) LEFT JOIN Tarjetas as Ta ON F.CodTarjeta=Ta.Codigo where (1=1)")
 
             ' On the first poll, every event from midnight today onward is read. After that, only
             ' events strictly later than UltimaFechaModoVisor are read.
@@ -491,7 +491,7 @@ Partial Public Class frmPrincipal
                     Permitido = 0
 
                     If Byte.TryParse(FilaAux("Permitido").ToString(), PermitidoAux) Then
-                        Permitido = CByte(FilaAux("TipoTerminal").ToString())
+                        Permitido = PermitidoAux
                     End If
 
                     CodTerminal = 0
@@ -528,6 +528,7 @@ Partial Public Class frmPrincipal
                     If Not IsDBNull(FilaAux("Fecha")) Then
                         Date.TryParse(FilaAux("Fecha").ToString(), FechaAcceso)
                     End If
+                    If FechaAcceso > UltimaFechaModoVisor Then UltimaFechaModoVisor = FechaAcceso
 
                     MotivoRechazo = 0
                     If Not IsDBNull(FilaAux("MotivoRechazo")) Then
@@ -612,8 +613,8 @@ Partial Public Class frmPrincipal
 
                         AddHandler TemporizadorVisor.Tick, AddressOf Me.ActualizarDatosModoVisor
 
-                        ' IntervaloModoVisor is used directly as milliseconds.
-                        TemporizadorVisor.Interval = GesParametros.IntervaloModoVisor
+                        ' IntervaloModoVisor is in seconds; the timer counts milliseconds.
+                        TemporizadorVisor.Interval = GesParametros.IntervaloModoVisor * 1000
 
                         TemporizadorVisor.Enabled = True
 

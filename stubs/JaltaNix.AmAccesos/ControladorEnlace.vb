@@ -1,7 +1,8 @@
 ' Stand-in for the maker's ControladorEnlace, the engine that commands the terminals. It opens
-' nothing on the network: it works over the access database, reports the states of the links to
-' the terminal kinds found in Terminales, and raises its events on the caller's thread.
-' MarcarTerminalCaido stands for a terminal that stops (or starts again) answering.
+' nothing on the network: it works over the access database and reports the states of the links to
+' the terminal kinds found in Terminales. What the links report after Iniciar arrives once the call
+' has returned (posted to the creator's synchronization context); the other events are raised
+' during the call. MarcarTerminalCaido stands for a terminal that stops (or starts again) answering.
 Imports JaltaNix.AmAccesos.Declaraciones
 Imports JaltaNix.AmAccesos.TiposGenerales
 
@@ -34,6 +35,7 @@ Public Class ControladorEnlace
     Private DetalleRechazo As String = String.Empty
     Private Terminales As New DataTable
     Private ReadOnly Caidos As New HashSet(Of Long)
+    Private ReadOnly Contexto As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
 
     Private ReadOnly Property Tipo As Integer
         Get
@@ -56,13 +58,16 @@ Public Class ControladorEnlace
         If Activo Then
             Terminales = If(ObtenerTablaDatos(Conexion, Tipo, "Select Codigo,Nombre,TipoTerminal from Terminales where Codigo>0", Nothing, ""), New DataTable)
             RaiseEvent ActualizarEstado(String.Format("Controlador iniciado: {0} puntos de control", Terminales.Rows.Count))
-            For Each fila As DataRow In Terminales.Rows
-                RaiseEvent RegistrarEstadisticaConexion(fila("Nombre").ToString, If(Caidos.Contains(CLng(fila("Codigo"))), 1, 0), 1)
-            Next
         Else
             RaiseEvent ActualizarEstado("No hay conexión con la base de datos")
         End If
-        NotificarEstado(True)
+        Dim informe As Threading.SendOrPostCallback = Sub(estado)
+                                                          For Each fila As DataRow In Terminales.Rows
+                                                              RaiseEvent RegistrarEstadisticaConexion(fila("Nombre").ToString, If(Caidos.Contains(CLng(fila("Codigo"))), 1, 0), 1)
+                                                          Next
+                                                          NotificarEstado(True)
+                                                      End Sub
+        If Contexto Is Nothing Then informe(Nothing) Else Contexto.Post(informe, Nothing)
         Return Activo
     End Function
 

@@ -163,7 +163,7 @@ Public Module UtilidadesAccesos
 
     ''' <summary>Shows the message as a tool tip at the mouse for Duracion milliseconds; an empty message hides it.</summary>
     Public Sub MostrarErrorToolTipText(ByVal SuperTip As Janus.Windows.Common.JanusSuperTip, ByVal Mensaje As String, ByVal Duracion As Integer)
-        Dim formulario As Form = Form.ActiveForm
+        Dim formulario As Form = If(Form.ActiveForm, Application.OpenForms.Cast(Of Form).LastOrDefault)
         If formulario Is Nothing Then Exit Sub
         If String.IsNullOrEmpty(Mensaje) Then
             AvisoToolTip.Hide(formulario)

@@ -22,6 +22,7 @@ Public Class ArranqueTests
             Using Vigia As New Vigilante, Principal As New frmPrincipal
                 Principal.Show()
                 Activar(Principal)
+                Esperar(100)
                 Assert.Empty(Vigia.Vistos)
                 Assert.Equal("BBDD OK", Principal.lblBaseDatos.Text)
                 Assert.Equal("Controlador iniciado: 1 puntos de control", Principal.lblEstado.Text)

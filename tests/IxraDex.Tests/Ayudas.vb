@@ -25,7 +25,13 @@ Friend Class Vigilante
             If Not (Ventana.Modal AndAlso Ventana.Visible) OrElse Ventana.Tag Is Me Then Continue For
             Ventana.Tag = Me
             Vistos.Add(Ventana.Text & ": " & TextoDe(Ventana))
-            If Responder Is Nothing OrElse Not Responder(Ventana) Then Ventana.Close()
+            Dim Atendida As Boolean = False
+            Try
+                Atendida = Responder IsNot Nothing AndAlso Responder(Ventana)
+            Catch ex As Exception
+                Vistos.Add("Error al responder: " & ex.Message)
+            End Try
+            If Not Atendida Then Ventana.Close()
         Next
     End Sub
 
@@ -77,6 +83,51 @@ Friend Module Ayudas
             Ini.IniWrite(FicheroIni, Partes(0), Partes(1), Partes(2))
         Next
     End Sub
+
+    ''' <summary>Lets the program handle its pending messages (posted events, timers) for a while.</summary>
+    Public Sub Esperar(Milisegundos As Integer)
+        Dim Hasta As Date = Now.AddMilliseconds(Milisegundos)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Now < Hasta
+    End Sub
+
+    ''' <summary>The rows of the standard test database: three control points of three kinds, their readers, three cards.</summary>
+    Public ReadOnly DatosBase As String() = {
+        "INSERT INTO Terminales VALUES (1,'Puerta principal',1,13)",
+        "INSERT INTO Terminales VALUES (2,'Torno parking',1,14)",
+        "INSERT INTO Terminales VALUES (3,'Recepción',1,15)",
+        "INSERT INTO Lectores VALUES (1,1,'Entrada',1,'A1')",
+        "INSERT INTO Lectores VALUES (1,2,'Salida',2,'A2')",
+        "INSERT INTO Lectores VALUES (2,1,'Torno',1,'')",
+        "INSERT INTO Lectores VALUES (3,1,'Teclado',1,'')",
+        "INSERT INTO Tarjetas VALUES (1001,10,'Ana García',0,1,NULL)",
+        "INSERT INTO Tarjetas VALUES (1002,11,'Luis Pérez',0,0,NULL)",
+        "INSERT INTO Tarjetas VALUES (1003,12,'Eva Ruiz',0,1,'2020-01-01 00:00:00')"}
+
+    ''' <summary>Starts the program over the standard database plus Filas, with the ini keys given.</summary>
+    Public Function Arrancar(Filas As String(), ParamArray Claves() As String) As frmPrincipal
+        Configurado(BaseNueva(DatosBase.Concat(Filas).ToArray), Claves)
+        Dim Principal As New frmPrincipal
+        Principal.Show()
+        Activar(Principal)
+        Esperar(100)
+        Return Principal
+    End Function
+
+    ''' <summary>Types the text on the keyboard (the form previews the keys), then Enter.</summary>
+    Public Sub Teclear(Ventana As Form, Texto As String)
+        Dim Pulsar As MethodInfo = GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic)
+        For Each Tecla As Keys In Texto.Select(Function(c) CType(AscW(c), Keys)).Concat({Keys.Enter})
+            Pulsar.Invoke(Ventana, {New KeyEventArgs(Tecla)})
+        Next
+    End Sub
+
+    ''' <summary>One value read from the program's open database.</summary>
+    Public Function Consultar(Sql As String) As Object
+        Return UtilidadesAccesos.EjecutarConsultaPrimeraColumna(General.oConexion, 0, Sql)
+    End Function
 
     ''' <summary>Gives up the shared connection a test left open.</summary>
     Public Sub CerrarConexiones()
