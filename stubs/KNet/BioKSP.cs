@@ -46,7 +46,8 @@ namespace KNet
             AnsSwitchDigitalOutput, AnsSwitchRelay, AnsTestNodeLink, AnsWriteDisplay, AnsWriteDisplay2, ErrOpCode,
             FrameDelay, FrameError, NodeDisconnected, NodeTimeOut;
         public event Action<byte, byte, byte, string> AnsAutonomousIdentify, AnsGetConfigNet, AnsGetStatusReader;
-        public event Action<byte, byte, byte, byte, string> AnsAutonomousIdentifyV2, AnsInputUART, AnsUserGet;
+        public event Action<byte, byte, byte, byte, string> AnsAutonomousIdentifyV2, AnsUserGet;
+        public event Action<byte, byte, byte, string, string> AnsInputUART;
         public event Action<byte, byte, byte> AnsDelAllTALog, AnsDisableOptBar, AnsEnableOptBar, AnsLock,
             AnsOfflineMode, AnsOpticBarrier, AnsSetConfig, AnsSetConfigNet, AnsUserAdd, AnsUserChk, AnsUserDel,
             AnsUserDelAll, OnDigitalInput;

@@ -24,7 +24,8 @@ namespace KNet
             AnsSetCFG2, AnsSwitchBacklight, AnsSwitchDigitalOutput, AnsSwitchRelay, AnsTestNodeLink, AnsWriteDisplay,
             AnsWriteDisplay2, ErrOpCode, FrameDelay, FrameError, NodeTimeOut, TCPClose;
         public event Action<byte, string> AnsAutonomousIdentify, AnsGetConfigNet, AnsGetStatusReader;
-        public event Action<byte, byte, string> AnsAutonomousIdentifyV2, AnsInputUART, AnsUserGet;
+        public event Action<byte, byte, string> AnsAutonomousIdentifyV2, AnsUserGet;
+        public event Action<byte, string, string> AnsInputUART;
         public event Action<byte> AnsDelAllTALog, AnsDisableOptBar, AnsEnableOptBar, AnsLock, AnsOfflineMode,
             AnsOpticBarrier, AnsSetConfig, AnsSetConfigNet, AnsUserAdd, AnsUserChk, AnsUserDel, AnsUserDelAll,
             OnDigitalInput;

@@ -15,6 +15,8 @@ Friend Class Programa
     Public ReadOnly Form As frmDemoSyleTia2
     ''' <summary>Title and text of every message box that was closed, in order.</summary>
     Public ReadOnly Avisos As New List(Of String)
+    ''' <summary>Every text that the event box has shown, in order.</summary>
+    Public ReadOnly Eventos As New List(Of String)
     Private WithEvents Reloj As New Timer With {.Interval = 50}
 
     Public Sub New()
@@ -27,6 +29,7 @@ Friend Class Programa
         Next
         Reloj.Start()
         Form = DemoSyletia.My.MyProject.Forms.frmDemoSyleTia2
+        AddHandler Form.txtEvent.TextChanged, Sub() Eventos.Add(Form.txtEvent.Text)
         Form.Show()
         Esperar(Function() Form.dllversion.Text.StartsWith("KNet"))
     End Sub
@@ -57,13 +60,22 @@ Friend Class Programa
         Return Condicion()
     End Function
 
-    ''' <summary>Clicks the button (nothing happens when the user couldn't click it) and waits for the
-    ''' event box to show the answer.</summary>
-    Public Function Pulsar(Boton As Button, Optional Evento As String = Nothing) As String
-        Form.txtEvent.Text = ""
+    ''' <summary>Clicks the button (nothing happens when the user couldn't click it) and returns the
+    ''' first event shown after it that holds the given text ("" when none came).</summary>
+    Public Function Pulsar(Boton As Button, Evento As String) As String
+        Dim Desde = Eventos.Count
         Boton.PerformClick()
-        If Evento IsNot Nothing Then Esperar(Function() Form.txtEvent.Text.Contains(Evento))
-        Return Form.txtEvent.Text
+        Return Evento_(Desde, Evento)
+    End Function
+
+    ''' <summary>The first event from number Desde on that holds the text, waiting for it.</summary>
+    Public Function Evento_(Desde As Integer, Texto As String) As String
+        Dim Visto As String = Nothing
+        Esperar(Function()
+                    Visto = Eventos.Skip(Desde).FirstOrDefault(Function(e) e.Contains(Texto))
+                    Return Visto IsNot Nothing
+                End Function)
+        Return If(Visto, "")
     End Function
 
     ''' <summary>Clicks a control that has no PerformClick, such as a flag picture.</summary>
@@ -77,6 +89,45 @@ Friend Class Programa
         End Get
     End Property
 
+    ''' <summary>Clicks the button that opens a modal dialog of type T and runs the steps on the dialog
+    ''' once it shows, then closes it if it is still open.</summary>
+    Public Sub EnDialogo(Of T As Form)(Boton As Button, Pasos As Action(Of T))
+        Dim Fallo As Exception = Nothing
+        Dim Hecho As Boolean
+        Dim Espera As New Timer With {.Interval = 50}
+        AddHandler Espera.Tick, Sub()
+                                    Dim Dialogo = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Modal)
+                                    If Hecho OrElse Dialogo Is Nothing OrElse Not Dialogo.Visible Then Return
+                                    Hecho = True
+                                    Espera.Stop()
+                                    Try
+                                        Pasos(Dialogo)
+                                    Catch ex As Exception
+                                        Fallo = ex
+                                    End Try
+                                    If Not Dialogo.IsDisposed Then Dialogo.Close()
+                                End Sub
+        Espera.Start()
+        Boton.PerformClick()
+        Espera.Dispose()
+        If Fallo IsNot Nothing Then Throw New Exception("In the dialog: " & Fallo.Message, Fallo)
+    End Sub
+
+    ''' <summary>Answers an open save-file dialog with the file name, as a user types it and accepts.</summary>
+    Public Sub Guardar(Dialogo As Form, Fichero As String)
+        Dim Lista As New List(Of Control)
+        Dim Pila As New Stack(Of Control)({Dialogo})
+        While Pila.Count > 0
+            Dim C = Pila.Pop()
+            Lista.Add(C)
+            For Each H As Control In C.Controls
+                Pila.Push(H)
+            Next
+        End While
+        Lista.First(Function(c) c.GetType Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = Fichero
+        Lista.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+    End Sub
+
     ''' <summary>Opens the TCP link to the terminal at this machine's address.</summary>
     Public Sub AbrirTCP()
         Form.comtab.SelectedTab = Form.tcptab
@@ -88,8 +139,7 @@ Friend Class Programa
     ''' terminal has answered (the device buttons are enabled).</summary>
     Public Sub Preparar(Optional SetUp As Button = Nothing)
         AbrirTCP()
-        Pulsar(If(SetUp, Form.cmdSetUpSyleTia2))
-        Esperar(Function() Form.m_bSetUp AndAlso Form.txtEvent.Text.StartsWith("AnsGetFirmwareVersion"))
+        Pulsar(If(SetUp, Form.cmdSetUpSyleTia2), "AnsGetFirmwareVersion")
     End Sub
 
     ''' <summary>Opens the KSP UDP link and sets the terminal up as SyleTia2 over it.</summary>

@@ -68,7 +68,7 @@ Public Class StartJobsTests
         Using P As New Programa
             P.PrepararKSP()
             Assert.Equal(1, P.Form.comtab.TabPages.Count)
-            Assert.Equal("AppId: 14 NodeId: 1-->NodeConnected: 0x2.0", P.Form.txtEvent.Text)
+            Assert.Equal("AppId: 14 NodeId: 1-->NodeConnected: 0x2.0", P.Evento_(0, "NodeConnected"))
             Assert.Equal("SetUpSYLETIA2: 0", P.Form.txtStatus.Text)
             Assert.True(P.Form.cmdTestNodeLink.Enabled)
             Assert.Contains("NodeDisconnected", P.Pulsar(P.Form.cmdCloseKSP, "NodeDisconnected"))
@@ -106,7 +106,7 @@ Public Class StartJobsTests
     Public Sub SetUpKBio2OnLine_ShowsTheKBio2TextsAndItsFirmware()
         Using P As New Programa
             P.Preparar(P.Form.cmdSetUpKBio2On)
-            Assert.Equal("AnsGetFirmwareVersion3: 62/10/03", P.Form.txtEvent.Text)
+            Assert.Equal("AnsGetFirmwareVersion3: 62/10/03", P.Evento_(0, "AnsGetFirmwareVersion3"))
             Assert.Equal("Identificar usuario con KBio2", P.Form.cmdUserIdentifySyleTia2.Text)
             Assert.False(P.Form.cmdWrDisplay.Enabled)
             Assert.True(P.Form.frmEquipOn.Visible)
@@ -117,7 +117,7 @@ Public Class StartJobsTests
     Public Sub SetUpKBio2OffLine_ShowsTheOffLinePanel()
         Using P As New Programa
             P.Preparar(P.Form.OF_cmdSetUpKBio2)
-            Assert.Equal("AnsGetFirmwareVersion3: 63/10/03", P.Form.txtEvent.Text)
+            Assert.Equal("AnsGetFirmwareVersion3: 63/10/03", P.Evento_(0, "AnsGetFirmwareVersion3"))
             Assert.True(P.Form.frmEquipOff.Visible)
             Assert.False(P.Form.frmEquipOn.Visible)
             Assert.True(P.Form.OF_cmdLock.Enabled)
@@ -138,7 +138,9 @@ Public Class StartJobsTests
         Using P As New Programa
             P.Preparar()
             P.Form.fwversion = ""
-            Assert.Equal("AnsGetFirmwareVersion3: 61/10/03", P.Pulsar(P.Form.cmdHotReset, "AnsGetFirmwareVersion3"))
+            Dim Desde = P.Eventos.Count
+            Assert.Equal("AnsHotReset", P.Pulsar(P.Form.cmdHotReset, "AnsHotReset"))
+            Assert.Equal("AnsGetFirmwareVersion3: 61/10/03", P.Evento_(Desde, "AnsGetFirmwareVersion3"))
             Assert.Equal("61/10/03", P.Form.fwversion)
         End Using
     End Sub
@@ -159,7 +161,7 @@ Public Class StartJobsTests
             P.Preparar()
             Assert.Equal("OnStatusDigitalOutput: 00/01", P.Pulsar(P.Form.cmdActivate0, "OnStatusDigitalOutput: 00/01"))
             Assert.True(P.Terminal.Output(0))
-            Assert.True(Programa.Esperar(Function() P.Form.txtEvent.Text = "OnStatusDigitalOutput: 00/00"))
+            Assert.Equal("OnStatusDigitalOutput: 00/00", P.Evento_(0, "OnStatusDigitalOutput: 00/00"))
             Assert.Equal("OnStatusRelay: 00/01", P.Pulsar(P.Form.cmdActivateRele, "OnStatusRelay"))
             P.Terminal.SetDigitalInputs(5)
             Assert.Equal("OnDigitalInput: 05", P.Pulsar(P.Form.cmdTxDigitalInput, "OnDigitalInput"))
