@@ -63,6 +63,7 @@ Friend Class Programa
     ''' <summary>Clicks the button (nothing happens when the user couldn't click it) and returns the
     ''' first event shown after it that holds the given text ("" when none came).</summary>
     Public Function Pulsar(Boton As Button, Evento As String) As String
+        Form.txtEvent.Text = ""
         Dim Desde = Eventos.Count
         Boton.PerformClick()
         Return Evento_(Desde, Evento)
@@ -90,14 +91,15 @@ Friend Class Programa
     End Property
 
     ''' <summary>Clicks the button that opens a modal dialog of type T and runs the steps on the dialog
-    ''' once it shows, then closes it if it is still open.</summary>
-    Public Sub EnDialogo(Of T As Form)(Boton As Button, Pasos As Action(Of T))
+    ''' once it shows (and Listo says it is ready), then closes it if it is still open.</summary>
+    Public Sub EnDialogo(Of T As Form)(Boton As Button, Pasos As Action(Of T), Optional Listo As Func(Of T, Boolean) = Nothing)
         Dim Fallo As Exception = Nothing
         Dim Hecho As Boolean
         Dim Espera As New Timer With {.Interval = 50}
         AddHandler Espera.Tick, Sub()
                                     Dim Dialogo = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Modal)
                                     If Hecho OrElse Dialogo Is Nothing OrElse Not Dialogo.Visible Then Return
+                                    If Listo IsNot Nothing AndAlso Not Listo(Dialogo) Then Return
                                     Hecho = True
                                     Espera.Stop()
                                     Try
