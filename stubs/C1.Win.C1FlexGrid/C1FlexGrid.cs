@@ -25,7 +25,8 @@ namespace C1.Win.C1FlexGrid
         internal RowCollection(C1FlexGrid grid) { this.grid = grid; }
         public int Fixed { get; set; } = 1;
         public int Count { get { return grid.Grid.RowCount; } set { grid.Grid.RowCount = value; grid.Restyle(); } }
-        public int DefaultSize { get { return grid.Grid.RowTemplate.Height; } set { grid.Grid.RowTemplate.Height = value; } }
+        /// <summary>Kept only: rows keep the grid's own height, as Mono draws no text in rows as low as the designer's.</summary>
+        public int DefaultSize { get; set; }
     }
 
     public class ColumnCollection

@@ -5,6 +5,19 @@ Imports JaltaNix.AmAccesos
 
 Public Class AmCombo
 
+    ''' <summary>The picker window: Enter chooses the current row, wherever the focus is.</summary>
+    Private Class Ventana
+        Inherits Form
+
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If keyData = Keys.Enter Then
+                DialogResult = DialogResult.OK
+                Return True
+            End If
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
+    End Class
+
     Private Class CampoPicker
         Public Nombre As String
         Public Titulo As String
@@ -61,7 +74,7 @@ Public Class AmCombo
             MessageBox.Show("No se han podido leer los datos", Titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        Using formulario As New Form, buscar As New TextBox, rejilla As New DataGridView, aceptar As New Button, cancelar As New Button
+        Using formulario As New Ventana, buscar As New TextBox, rejilla As New DataGridView, aceptar As New Button, cancelar As New Button
             formulario.Text = Titulo
             formulario.Size = New Size(480, 400)
             formulario.StartPosition = FormStartPosition.CenterParent

@@ -112,7 +112,7 @@ namespace Janus.Windows.ExplorerBar
             base.OnLayout(levent);
             if (Groups == null) return;
             int needed = 8 + Groups.All.Where(g => g.Visible).Sum(g => 32 + (g.Expanded && g.ContainerControl != null ? g.ContainerHeight : 0));
-            int width = ClientSize.Width - 16 - (needed > ClientSize.Height && !VerticalScroll.Visible ? SystemInformation.VerticalScrollBarWidth : 0);
+            int width = ClientSize.Width - 16 - (needed > ClientSize.Height ? SystemInformation.VerticalScrollBarWidth : 0);
             int y = 8 + AutoScrollPosition.Y;
             foreach (var group in Groups.All)
             {

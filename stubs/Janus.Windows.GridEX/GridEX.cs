@@ -243,7 +243,7 @@ namespace Janus.Windows.GridEX
                     case "CheckBox": column = new DataGridViewCheckBoxColumn(); break;
                     case "Image":
                         column = new DataGridViewImageColumn { ImageLayout = DataGridViewImageCellLayout.Zoom };
-                        column.DefaultCellStyle.NullValue = null;
+                        column.DefaultCellStyle.NullValue = new Bitmap(1, 1);
                         break;
                     default: column = new DataGridViewTextBoxColumn(); break;
                 }

@@ -60,6 +60,11 @@ Friend Module Ayudas
         GetType(Form).GetMethod("OnActivated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ventana, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>A click on the control, as the mouse gives it.</summary>
+    Public Sub Clic(Control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>A new access database (SQLite, schema applied) holding the given rows; its path.</summary>
     Public Function BaseNueva(ParamArray Filas() As String) As String
         Dim Fichero As String = Path.Combine(Path.GetTempPath, "acc" & Guid.NewGuid.ToString("N") & ".mdb")

@@ -5,9 +5,15 @@ Public Class ConfiguracionTests
 
     <Fact>
     Public Sub Guardar_EscribeElIniCifradoYSeLeeAlVolver()
-        Dim BaseDatos As String = BaseNueva("INSERT INTO Terminales VALUES (4,'Recepción',1,6)")
-        File.Delete(FicheroIni)
-        Using Vigia As New Vigilante, Configuracion As New frmConfiguracion
+        Dim BaseDatos As String = BaseNueva("INSERT INTO Terminales VALUES (2,'Garaje',1,7)", "INSERT INTO Terminales VALUES (4,'Recepción',1,6)")
+        Configurado(BaseDatos)
+        Dim Picker As New Vigilante(Function(Ventana)
+                                        Dim Rejilla As DataGridView = Ventana.Controls.OfType(Of DataGridView).Single
+                                        Rejilla.CurrentCell = Rejilla.Rows.Cast(Of DataGridViewRow).Single(Function(f) f.Cells(1).Value.Equals("Recepción")).Cells(1)
+                                        Ventana.DialogResult = DialogResult.OK
+                                        Return True
+                                    End Function)
+        Using Vigia As Vigilante = Picker, Configuracion As New frmConfiguracion
             Configuracion.Show()
             Activar(Configuracion)
             Configuracion.bbUbicacion.Groups("Access").Selected = True
@@ -19,8 +25,10 @@ Public Class ConfiguracionTests
             Configuracion.txtPuertoTCP.Text = "3001"
             Configuracion.chkSoloVisor.Checked = True
             Configuracion.chkEntradaSalidaManual.Checked = True
-            Configuracion.txtTerminalEntradaManual.Text = "Recepción"
-            Configuracion.txtTerminalEntradaManual.Tag = 4L
+            Clic(Configuracion.txtTerminalEntradaManual)
+            Assert.Equal("Recepción", Configuracion.txtTerminalEntradaManual.Text)
+            Assert.Equal({"Buscar Puntos de Control: Ventana"}, Vigia.Vistos)
+            Vigia.Vistos.Clear()
             Configuracion.txtRutaCSVSincroDispID.Text = "/datos/tarjetas.csv"
             Configuracion.btnGuardar.PerformClick()
             Assert.Empty(Vigia.Vistos)
