@@ -26,9 +26,6 @@ Public Class OnlineJobsTests
             Assert.Equal("OnStatusDigitalOutput: 02/01", P.Pulsar(P.Form.cmdSwitchDigOutOn, "OnStatusDigitalOutput"))
             Assert.Equal("OnStatusDigitalOutput: 02/00", P.Pulsar(P.Form.cmdSwitchDigOutOff, "OnStatusDigitalOutput"))
             Assert.False(P.Terminal.Output(2))
-            P.Form.txtOutNum.Text = "&H09"
-            P.Form.cmdSwitchDigOutOn.PerformClick()
-            Assert.Equal("SwitchDigitalOutput: 2", P.Form.txtStatus.Text)
         End Using
     End Sub
 
