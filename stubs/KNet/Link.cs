@@ -60,10 +60,22 @@ namespace KNet
             }
         }
 
+        readonly HashSet<Timer> waiting = new HashSet<Timer>();   // keeps pending timers alive
+
         internal void Later(TimeSpan delay, Action action)
         {
             Timer t = null;
-            t = new Timer(_ => { t.Dispose(); action(); }, null, delay, Timeout.InfiniteTimeSpan);
+            lock (waiting)
+            {
+                t = new Timer(_ =>
+                {
+                    lock (waiting) waiting.Remove(t);
+                    t.Dispose();
+                    action();
+                }, null, Timeout.InfiniteTimeSpan, Timeout.InfiniteTimeSpan);
+                waiting.Add(t);
+                t.Change(delay, Timeout.InfiniteTimeSpan);
+            }
         }
 
         protected void Listen(bool on)
