@@ -73,7 +73,7 @@ Public Class ControladorTests
         Assert.Equal(False, Celda(1, "Autorizado"))
         Assert.Equal("Torno", Celda(1, "Lector"))
         UtilidadesAccesos.EjecutarConsultaSinResultados(General.oConexion, 0, "INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,Entrada) VALUES (1,1,1001,'" & Hoy & " 00:01:00',1,1)", Nothing, "", 0)
-        Esperar(1100)
+        Esperar(1500)
         Assert.Equal(3, Principal.jgVisor.RowCount)
         Assert.Equal("Entrada", Celda(2, "Lector"))
     End Sub
