@@ -346,7 +346,7 @@ namespace Janus.Windows.GridEX.EditControls
 
         public override string Text
         {
-            get { return Value.ToString(); }
+            get { return base.Text; }
             set
             {
                 int number;
