@@ -1,7 +1,9 @@
 // Stand-in for the NITGEN fingerprint SDK's .NET wrapper (NITGEN.SDK.NBioBSP), which can't be
 // had here. Only the members that the project's code calls are present.
 // - The USB reader is a plain stand-in: it reads the finger that a test or a try last set with
-//   NBioAPI.PlaceFinger; with none set, Capture and Enroll fail as a reader that timed out.
+//   NBioAPI.PlaceFinger, or else the one written in NBioFinger.txt in the current folder (the
+//   NBIO_FINGER environment variable names another file) as "NAME [QUALITY 1-5]", which it then
+//   deletes; with none set, Capture and Enroll fail as a reader that timed out.
 // - A FIR handle (HFIR) holds the template bytes; its text form is those bytes in Base64.
 // - NSearch does real 1:N identification in memory: a print matches the user whose stored
 //   template bytes equal its own; the database can be saved to and loaded from a file.
@@ -30,6 +32,20 @@ namespace NITGEN.SDK.NBioBSP
             lock (fingerLock) { nextFinger = template; nextQuality = quality; }
         }
 
+        /// <summary>The finger that a try of the running program lays on the reader: the same name
+        /// always gives the same template.</summary>
+        static void PlaceFingerFromFile()
+        {
+            string file = Environment.GetEnvironmentVariable("NBIO_FINGER") ?? "NBioFinger.txt";
+            if (!File.Exists(file)) return;
+            string[] words = File.ReadAllText(file).Split((char[])null, StringSplitOptions.RemoveEmptyEntries);
+            File.Delete(file);
+            if (words.Length == 0) return;
+            int quality;
+            if (words.Length < 2 || !int.TryParse(words[1], out quality)) quality = (int)Type.QUALITY.QUALITY_GOOD;
+            PlaceFinger(System.Text.Encoding.UTF8.GetBytes("finger:" + words[0]), (Type.QUALITY)quality);
+        }
+
         public void Dispose() { openedDevice = 0; }
 
         public short GetOpenedDeviceID() { return openedDevice; }
@@ -54,6 +70,7 @@ namespace NITGEN.SDK.NBioBSP
             if (openedDevice == 0) return Error.DEVICE_NOT_OPENED;
             lock (fingerLock)
             {
+                if (nextFinger == null) PlaceFingerFromFile();
                 if (nextFinger == null) return Error.CAPTURE_TIMEOUT;
                 fir = new Type.HFIR(nextFinger, nextQuality);
                 nextFinger = null;
