@@ -126,7 +126,7 @@ Public Class ControladorEnlace
         RaiseEvent MostrarCodigoBarras(Codigo)
         Dim codTarjeta As Long = 0
         Long.TryParse(Codigo.Trim, codTarjeta)
-        Dim tarjeta As DataTable = ObtenerTablaDatos(Conexion, Tipo, "Select Activa,FechaCaducidad,Maestra from Tarjetas where Codigo=" & codTarjeta, Nothing, "")
+        Dim tarjeta As DataTable = ObtenerTablaDatos(Conexion, Tipo, "Select Activa,FechaCaducidad,Maestra from Tarjetas where Codigo=@Codigo", New Dictionary(Of String, Object) From {{"@Codigo", codTarjeta}}, "")
         Dim motivo As eMotivoRechazo = eMotivoRechazo.NINGUNO
         Dim maestra As Boolean = False
         If tarjeta Is Nothing OrElse tarjeta.Rows.Count = 0 Then
@@ -144,7 +144,7 @@ Public Class ControladorEnlace
         Dim lector As DataRow = Nothing
         Dim terminal As DataRow = TerminalesDeTipo(TETerminal.RELE_CBTEC).FirstOrDefault
         Dim codTerminal As Long = If(terminal Is Nothing, 0, CLng(terminal("Codigo")))
-        Dim lectores As DataTable = ObtenerTablaDatos(Conexion, Tipo, "Select CodLector from Lectores where CodTerminal=" & codTerminal, Nothing, "")
+        Dim lectores As DataTable = ObtenerTablaDatos(Conexion, Tipo, "Select CodLector from Lectores where CodTerminal=@CodTerminal", New Dictionary(Of String, Object) From {{"@CodTerminal", codTerminal}}, "")
         Dim codLector As Long = If(lectores Is Nothing OrElse lectores.Rows.Count = 0, 0, CLng(lectores.Rows(0)(0)))
         GrabarFichaje(codTerminal, codLector, Codigo.Trim, codTarjeta, Codigo.Trim, "CB", Fecha, motivo = eMotivoRechazo.NINGUNO, 0, motivo,
                       TETerminal.RELE_CBTEC, 0, True, maestra, String.Empty, 0, 0, False, String.Empty, 0, False)
@@ -175,9 +175,9 @@ Public Class ControladorEnlace
                                          "VALUES(@CodTerminal,@CodLector,@CodTarjeta,@IdDispositivo,@TipoDispositivo,@Fecha,@Permitido,@TipoAcceso,@TipoTerminal,@MotivoRechazo,@Entrada)", valores, "", 0) <> 1 Then
             Return False
         End If
-        Dim nombreTerminal As Object = EjecutarConsultaPrimeraColumna(Conexion, Tipo, "Select Nombre from Terminales where Codigo=" & CodTerminal)
-        Dim nombreLector As Object = EjecutarConsultaPrimeraColumna(Conexion, Tipo, "Select Descripcion from Lectores where CodTerminal=" & CodTerminal & " and CodLector=" & CodLector)
-        Dim persona As DataTable = ObtenerTablaDatos(Conexion, Tipo, "Select CodPersonal,Descripcion from Tarjetas where Codigo=" & CodTarjeta, Nothing, "")
+        Dim nombreTerminal As Object = EjecutarConsultaPrimeraColumna(Conexion, Tipo, "Select Nombre from Terminales where Codigo=@CodTerminal", valores)
+        Dim nombreLector As Object = EjecutarConsultaPrimeraColumna(Conexion, Tipo, "Select Descripcion from Lectores where CodTerminal=@CodTerminal and CodLector=@CodLector", valores)
+        Dim persona As DataTable = ObtenerTablaDatos(Conexion, Tipo, "Select CodPersonal,Descripcion from Tarjetas where Codigo=@CodTarjeta", valores, "")
         Dim nombrePersonal As String = String.Empty
         If persona IsNot Nothing AndAlso persona.Rows.Count > 0 AndAlso CodTarjeta <> 0 Then
             If Not IsDBNull(persona.Rows(0)("CodPersonal")) Then CodPersonal = CLng(persona.Rows(0)("CodPersonal"))

@@ -54,9 +54,8 @@ Public Class ControladorTests
 
     <Fact>
     Public Sub ModoVisor_LeeLosFichajesNuevosUnaVez()
-        Dim Hoy As String = Date.Today.ToString("yyyy-MM-dd")
-        Principal = Arrancar({"INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,TipoTerminal,MotivoRechazo,Entrada) VALUES (1,2,1001,'" & Hoy & " 00:00:05',1,13,0,0)",
-                              "INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,TipoTerminal,MotivoRechazo,Entrada) VALUES (2,1,1002,'" & Hoy & " 00:00:09',0,14,3,1)",
+        Principal = Arrancar({"INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,TipoTerminal,MotivoRechazo,Entrada) VALUES (1,2,1001,date('now','localtime') || ' 00:00:05',1,13,0,0)",
+                              "INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,TipoTerminal,MotivoRechazo,Entrada) VALUES (2,1,1002,date('now','localtime') || ' 00:00:09',0,14,3,1)",
                               "INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,TipoTerminal,MotivoRechazo,Entrada) VALUES (2,1,1001,'2020-05-05 10:00:00',1,14,0,1)"},
                              "ServicioWindows|Version=1", "ServicioWindows|Ubicacion=/opt/servicio/AmServicio.exe", "General|ModoVisor=1", "General|IntervaloModoVisor=1")
         Assert.Contains("Servicio de Windows", Vigia.Vistos.Single)
@@ -72,7 +71,7 @@ Public Class ControladorTests
         Assert.Equal(Date.Today.ToString("dd/MM/yyyy"), Celda(0, "Fecha"))
         Assert.Equal(False, Celda(1, "Autorizado"))
         Assert.Equal("Torno", Celda(1, "Lector"))
-        UtilidadesAccesos.EjecutarConsultaSinResultados(General.oConexion, 0, "INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,Entrada) VALUES (1,1,1001,'" & Hoy & " 00:01:00',1,1)", Nothing, "", 0)
+        UtilidadesAccesos.EjecutarConsultaSinResultados(General.oConexion, 0, "INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,Entrada) VALUES (1,1,1001,date('now','localtime') || ' 00:01:00',1,1)", Nothing, "", 0)
         Esperar(1500)
         Assert.Equal(3, Principal.jgVisor.RowCount)
         Assert.Equal("Entrada", Celda(2, "Lector"))
@@ -147,11 +146,9 @@ Public Class ControladorTests
 
     <Fact>
     Public Sub Seguimiento_ListaLosDeDentroYReiniciaLosMarcados()
-        Dim Ahora As String = Date.Now.ToString("yyyy-MM-dd HH:mm:ss")
-        Dim Hoy As String = Date.Today.ToString("yyyy-MM-dd") & " 00:00:00"
         Principal = Arrancar({"INSERT INTO Accesos VALUES (10,'Ana García - 1001','')", "INSERT INTO Accesos VALUES (11,'Luis Pérez - 1002','')",
-                              "INSERT INTO AccesosEstado VALUES (10,'" & Hoy & "',1,1001,1,'" & Ahora & "',NULL)",
-                              "INSERT INTO AccesosEstado VALUES (11,'" & Hoy & "',1,1002,1,'" & Ahora & "',NULL)"})
+                              "INSERT INTO AccesosEstado VALUES (10,date('now','localtime') || ' 00:00:00',1,1001,1,datetime('now','localtime'),NULL)",
+                              "INSERT INTO AccesosEstado VALUES (11,date('now','localtime') || ' 00:00:00',1,1002,1,datetime('now','localtime'),NULL)"})
         Dim Listados As New List(Of Integer)
         Vigia.Responder = Function(Ventana)
                               Dim Seguimiento As frmSeguimiento = TryCast(Ventana, frmSeguimiento)
@@ -188,12 +185,13 @@ Public Class ControladorTests
 
     <Fact>
     Public Sub Historico_PasaLosFichajesAntiguosASuBaseYSporttiaDiceSuEstado()
-        Dim Historico As String = "hist" & Guid.NewGuid.ToString("N") & ".mdb"
+        Dim Historico As String = "historico.mdb"
+        File.Delete(Path.Combine(Path.GetTempPath, Historico))
         Principal = Arrancar({"INSERT INTO Parametros VALUES (-1,'General','ControlHistorico','1')", "INSERT INTO Parametros VALUES (-1,'General','DiasHistorico','30')",
-                              "INSERT INTO Parametros VALUES (-1,'General','BBDDHistorico','" & Historico & "')",
+                              "INSERT INTO Parametros VALUES (-1,'General','BBDDHistorico','historico.mdb')",
                               "INSERT INTO Parametros VALUES (-1,'Importacion','UrlSporttia','https://sporttia.invalid/api')",
                               "INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,Entrada) VALUES (1,1,1001,'2020-01-10 09:00:00',1,1)",
-                              "INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,Entrada) VALUES (1,1,1001,'" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "',1,1)"})
+                              "INSERT INTO Fichajes(CodTerminal,CodLector,CodTarjeta,Fecha,Permitido,Entrada) VALUES (1,1,1001,datetime('now','localtime'),1,1)"})
         Assert.Equal(1L, Consultar("Select count(*) from Fichajes"))
         Dim ConexionHistorico As IDbConnection = Nothing
         Assert.True(UtilidadesAccesos.AbrirConexion(ConexionHistorico, 0, Path.Combine(Path.GetTempPath, Historico), "", "", ""))
