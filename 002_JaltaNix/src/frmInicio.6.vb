@@ -125,11 +125,16 @@ Partial Public Class frmInicio
 
     ''' <summary>
     ''' Opens the program's online help (the address in the AyudaOnline setting): from the picture
-    ''' in the Help group and from the help's contents.
+    ''' in the Help group and from the help's contents. Where paths have no drive letters (Linux)
+    ''' the address goes to xdg-open, since Mono can't shell-execute an address.
     ''' </summary>
     Private Sub MostrarAyudaOnline()
         Try
-            Process.Start(New ProcessStartInfo(My.Settings.AyudaOnline) With {.UseShellExecute = True})
+            If IO.Path.VolumeSeparatorChar = ":"c Then
+                Process.Start(New ProcessStartInfo(My.Settings.AyudaOnline) With {.UseShellExecute = True})
+            Else
+                Process.Start("xdg-open", My.Settings.AyudaOnline)
+            End If
         Catch excepTabla As Exception
             UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "AYUDA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try

@@ -71,7 +71,7 @@ Friend Class Guion
                End Function
     End Function
 
-    ''' <summary>A step: a click on the main window's command (or menu item) of that name.</summary>
+    ''' <summary>A step: a click on the main window's command (or menu item, or picture) of that name.</summary>
     Public Function Pulsar(Nombre As String) As Func(Of Boolean)
         Return Function()
                    Dim Inicio As frmInicio = VentanaPrincipal()
@@ -80,7 +80,7 @@ Friend Class Guion
                    m_Pulsando += 1
                    Inicio.BeginInvoke(New Action(Sub()
                                                      Try
-                                                         Orden.PerformClick()
+                                                         If TypeOf Orden Is PictureBox Then GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Orden, {EventArgs.Empty}) Else Orden.PerformClick()
                                                      Finally
                                                          m_Pulsando -= 1
                                                      End Try

@@ -200,4 +200,21 @@ Public Class VentanaTests
         Assert.Equal("False|False|False|True|0", Estado)
     End Sub
 
+    <Fact>
+    Public Sub AyudaEnLínea_LaImagenDeAyudaPasaLaDirecciónAXdgOpen()
+        Dim Carpeta As String = CarpetaNueva()
+        Dim Abierto As String = Path.Combine(Carpeta, "abierto.txt")
+        File.WriteAllText(Path.Combine(Carpeta, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" > " & Abierto & ".tmp && mv " & Abierto & ".tmp " & Abierto & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(Carpeta, "xdg-open")).WaitForExit()
+        Dim Ruta As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Carpeta & ":" & Ruta)
+        Try
+            Dim Vistos = Usar(Sub(f) Return, Pulsar("picAyudaOnline"), Function(G) Function() File.Exists(Abierto) OrElse G.Responder()())
+            Assert.Empty(Vistos)
+            Assert.Equal("http://localhost/AyudaOnline/", File.ReadAllText(Abierto).Trim)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Ruta)
+        End Try
+    End Sub
+
 End Class
