@@ -5,6 +5,7 @@
 //   NBIO_FINGER environment variable names another file) as "NAME [QUALITY 1-5]", which it then
 //   deletes; with none set, Capture and Enroll fail as a reader that timed out.
 // - A FIR handle (HFIR) holds the template bytes; its text form is those bytes in Base64.
+// - Export to FDx gives each print as a 404-byte template derived from its bytes.
 // - NSearch does real 1:N identification in memory: a print matches the user whose stored
 //   template bytes equal its own; the database can be saved to and loaded from a file.
 using System;
@@ -228,12 +229,21 @@ namespace NITGEN.SDK.NBioBSP
                 return Error.NONE;
             }
 
-            /// <summary>The FDx minutiae an HFIR holds: one finger with its two samples.</summary>
+            /// <summary>Size of a template in either FDx format, as the callers read it.</summary>
+            const int FDxSize = 404;
+
+            /// <summary>The FDx minutiae of an HFIR: one finger with its two samples, each a template
+            /// of the format's size derived from the captured print (the same finger always gives the
+            /// same template, another finger another).</summary>
             public uint NBioBSPToFDx(Type.HFIR fir, out EXPORT_DATA exportData, Type.MINCONV_DATA_TYPE type)
             {
                 exportData = new EXPORT_DATA();
                 if (fir == null || fir.Template == null) return Error.INVALID_HANDLE;
-                var sample = new TEMPLATE_DATA { Data = (byte[])fir.Template.Clone() };
+                if (type != Type.MINCONV_DATA_TYPE.ISO_FDx && type != Type.MINCONV_DATA_TYPE.ANSI_FDx) return Error.INVALID_PARAMETER;
+                uint hash = 2166136261;
+                foreach (byte b in fir.Template) hash = (hash ^ b) * 16777619;
+                var sample = new TEMPLATE_DATA { Data = new byte[FDxSize] };
+                new Random((int)hash).NextBytes(sample.Data);
                 exportData.FingerNum = 1;
                 exportData.FingerData = new[] { new FINGER_DATA { FingerID = 1, Template = new[] { sample, sample } } };
                 return Error.NONE;

@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports NITGEN.SDK.NBioBSP
 
 ''' <summary>Issue 5: the off-line panel shown after setting the terminal up as KBio2 off-line.</summary>
 Public Class OfflineJobsTests
@@ -166,6 +168,23 @@ Public Class OfflineJobsTests
             Assert.EndsWith("00000000 00000001", P.Pulsar(P.Form.OF_cFPUserDel, "FIM22"))
             Assert.EndsWith("00000000 00000000", P.Pulsar(P.Form.OF_cFPUserDel, "FIM22"))
             Assert.EndsWith("00000000 0000000100000000", P.Pulsar(P.Form.OF_cFPUserDelAll, "FIM23"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FingerprintUsers_UsbCaptureGivesThePairToAddAndList_AnotherFingerAnotherPair()
+        Using P = Abrir()
+            P.Form.SSTab2.SelectedIndex = 1
+            Dim Huella = Function() CStr(GetType(frmDemoSyleTia2).GetField("m_sHuellaBio1", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(P.Form))
+            NBioAPI.PlaceFinger(Text.Encoding.UTF8.GetBytes("finger:Ana"))
+            P.Form.OF_cmdGetHamster.PerformClick()
+            Dim Ana As String = Huella()
+            Assert.Equal(808, Ana.Length)
+            Assert.Equal("AnsInputUART1: FIM35/len: 17 00000000 00000001", P.Pulsar(P.Form.OF_cFPUserAdd, "FIM35"))
+            Assert.EndsWith("00000001" & "0123456789".Aggregate("", Function(h, c) h & AscW(c).ToString("X2")) & "00", P.Pulsar(P.Form.OF_cFPUserGetList, "FIM30"))
+            NBioAPI.PlaceFinger(Text.Encoding.UTF8.GetBytes("finger:Bea"))
+            P.Form.OF_cmdGetHamster.PerformClick()
+            Assert.NotEqual(Ana, Huella())
         End Using
     End Sub
 
