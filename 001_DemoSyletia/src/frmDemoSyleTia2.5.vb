@@ -166,14 +166,14 @@ end_load:
         iRet = BioKSP.OpenServerTCP(Val(txtLocPortSvr.Text))
         If iRet = 0 Then
             m_bOpenServer = True
+            m_bUseBioNet = False
+            m_bOpenPort = True
             comtab.Controls.Remove(tcptab)
             comtab.Controls.Remove(udptab)
             comtab.Controls.Remove(ksptab)
             comtab.Controls.Remove(serialcom)
         End If
         SetTextStatus("OpenPortKSP: " & iRet)
-        m_bUseBioNet = False
-        m_bOpenPort = True
     End Sub
 
     Private Sub cmdCloseServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCloseServer.Click

@@ -99,6 +99,9 @@ Partial Public Class frmPrincipal
         Dim strModoDepuracion As String = String.Empty
         Dim dblTamaño As Double = 0
         Try
+            ' Mono raises Load again each time ShowInTaskbar changes (hiding to the tray and
+            ' showing again): the set-up below is done once.
+            If dicEstadisticasAcceso IsNot Nothing Then Exit Sub
             ' Disables the cross-thread check, so controls touched from other threads do not raise
             ' InvalidOperationException.
             Control.CheckForIllegalCrossThreadCalls = False

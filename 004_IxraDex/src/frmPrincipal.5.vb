@@ -52,6 +52,8 @@ Partial Public Class frmPrincipal
         Dim dr2 As DataRow = Nothing
 
         Try
+            ' The buttons of an earlier start go first.
+            LiberarPuntosControls()
 
             ' Codigo>0 leaves out terminals with a zero or negative code.
             sSql = "Select * from Terminales where Codigo>0"

@@ -40,6 +40,21 @@ Public Class StartJobsTests
     End Sub
 
     <Fact>
+    Public Sub RefusedServerOpen_LeavesOpenEnabledAndSetUpDisabled()
+        Using P As New Programa
+            P.Form.comtab.SelectedTab = P.Form.kspserver
+            P.Form.txtLocPortSvr.Text = "70000"
+            P.Form.cmdOpenServer.PerformClick()
+            Assert.NotEqual("OpenPortKSP: 0", P.Form.txtStatus.Text)
+            ' The buttons follow the link's state at each status shown: here Limpiar's.
+            P.Form.cmdClean.PerformClick()
+            Assert.True(P.Form.cmdOpenServer.Enabled)
+            Assert.False(P.Form.cmdCloseServer.Enabled)
+            Assert.False(P.Form.cmdSetUpSyleTia2.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TcpLink_OpensAndItsCloseIsAnswered()
         Using P As New Programa
             P.AbrirTCP()

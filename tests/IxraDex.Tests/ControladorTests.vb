@@ -80,6 +80,7 @@ Public Class ControladorTests
     <Fact>
     Public Sub DesconectarYConectar()
         Principal = Arrancar({}, "General|MostrarPuntosControl=1")
+        Dim Botones As Integer = Principal.ExplorerBarContainerControl4.Controls.Count
         Principal.btnDesconectar.PerformClick()
         Assert.Equal("BBDD ERROR", Principal.lblBaseDatos.Text)
         Assert.True(Principal.btnConectar.Enabled)
@@ -90,6 +91,8 @@ Public Class ControladorTests
         Assert.Equal("BBDD OK", Principal.lblBaseDatos.Text)
         Assert.True(Principal.btnDesconectar.Enabled)
         Assert.True(Principal.btnSeguimiento.Enabled)
+        Assert.Equal(4, Botones)
+        Assert.Equal(Botones, Principal.ExplorerBarContainerControl4.Controls.Count)
     End Sub
 
     <Fact>
@@ -172,8 +175,9 @@ Public Class ControladorTests
     End Sub
 
     <Fact>
-    Public Sub Cerrar_OcultaEnLaBandejaYMostrarLaDevuelve()
-        Principal = Arrancar({})
+    Public Sub Cerrar_OcultaEnLaBandejaYMostrarLaDevuelveConSusEstadisticas()
+        Principal = Arrancar({}, "General|MostrarEstadisticas=1")
+        Teclear(Principal, "1001")
         Principal.Close()
         Assert.False(Principal.IsDisposed)
         Assert.True(Principal.niTray.Visible)
@@ -181,6 +185,8 @@ Public Class ControladorTests
         Principal.tsmMostrar.PerformClick()
         Assert.False(Principal.niTray.Visible)
         Assert.True(Principal.ShowInTaskbar)
+        Teclear(Principal, "1002")
+        Assert.Equal("1 (" & 50.0.ToString("F") & "%)", Principal.fgEstadisticasAcceso(1, 2))
     End Sub
 
     <Fact>
