@@ -6,8 +6,7 @@ namespace KSearch
 	static class Program
 	{
 		/// <summary>
-		/// Punto de entrada: abre el formulario de busqueda de terminales. Un argumento opcional
-		/// es la direccion IP a la que se busca (por defecto, la de difusion).
+		/// Punto de entrada: abre el formulario de busqueda de terminales.
 		/// </summary>
 		[STAThread]
 		static void Main()

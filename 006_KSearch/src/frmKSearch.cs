@@ -1365,7 +1365,7 @@ namespace KSearch
 		{
 			string xSourcePath = AppDomain.CurrentDomain.BaseDirectory;
 			int iNumIdioma = 0;
-			System.Windows.Forms.PictureBox[] cFlags = { cIdioma01, cIdioma02, cIdioma03, cIdioma04, cIdioma05, cIdioma06, cIdioma07 };
+			System.Windows.Forms.PictureBox[] cFlags = Flags();
 
 			for (int iCount = MAX_IDIOMA; iCount >= 1; iCount--)
 			{
@@ -1416,7 +1416,7 @@ namespace KSearch
 
 		private void IniMis()
 		{
-			System.Windows.Forms.PictureBox[] cFlags = { cIdioma01, cIdioma02, cIdioma03, cIdioma04, cIdioma05, cIdioma06, cIdioma07 };
+			System.Windows.Forms.PictureBox[] cFlags = Flags();
 			for (int i = 0; i < MAX_IDIOMA; i++)
 			{
 				m_oToolTip.SetToolTip(cFlags[i], m_sMisApli[i, 1]);
@@ -1462,6 +1462,12 @@ namespace KSearch
 		private void cIdioma05_Click(object sender, EventArgs e) { SelectIdioma(5); }
 		private void cIdioma06_Click(object sender, EventArgs e) { SelectIdioma(6); }
 		private void cIdioma07_Click(object sender, EventArgs e) { SelectIdioma(7); }
+
+		// Banderas de los idiomas 1 a MAX_IDIOMA
+		private System.Windows.Forms.PictureBox[] Flags()
+		{
+			return new System.Windows.Forms.PictureBox[] { cIdioma01, cIdioma02, cIdioma03, cIdioma04, cIdioma05, cIdioma06, cIdioma07 };
+		}
 
 		private System.Windows.Forms.TextBox[] CfgFields()
 		{

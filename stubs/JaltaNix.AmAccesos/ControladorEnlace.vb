@@ -165,7 +165,7 @@ Public Class ControladorEnlace
         valores("@CodTarjeta") = CodTarjeta
         valores("@IdDispositivo") = IdDispositivo
         valores("@TipoDispositivo") = TipoDispositivo
-        valores("@Fecha") = If(Tipo = 0, CObj(Fecha.ToString("yyyy-MM-dd HH:mm:ss")), Fecha)
+        valores("@Fecha") = ValorFecha(Fecha)
         valores("@Permitido") = If(Permitido, 1, 0)
         valores("@TipoAcceso") = TipoAcceso
         valores("@TipoTerminal") = CInt(TipoTerminal)
@@ -211,7 +211,7 @@ Public Class ControladorEnlace
     ''' <summary>Moves the passages older than Dias days from the main database to the history database.</summary>
     Public Sub ProcesarHistoricoBBDD(ByVal BaseDatos As String, ByVal Dias As Integer)
         Dim limite As New Dictionary(Of String, Object)
-        limite("@Limite") = If(Tipo = 0, CObj(Date.Today.AddDays(-Dias).ToString("yyyy-MM-dd HH:mm:ss")), Date.Today.AddDays(-Dias))
+        limite("@Limite") = ValorFecha(Date.Today.AddDays(-Dias))
         Const Columnas As String = "CodTerminal,CodLector,CodTarjeta,IdDispositivo,TipoDispositivo,Fecha,Permitido,TipoAcceso,TipoTerminal,MotivoRechazo,Entrada"
         Dim movidos As Integer
         If Tipo = 0 Then
@@ -221,7 +221,7 @@ Public Class ControladorEnlace
             For Each fila As DataRow In antiguos.Rows
                 Dim valores As New Dictionary(Of String, Object)
                 For Each columna As DataColumn In antiguos.Columns
-                    valores("@" & columna.ColumnName) = If(TypeOf fila(columna) Is Date, CObj(CDate(fila(columna)).ToString("yyyy-MM-dd HH:mm:ss")), fila(columna))
+                    valores("@" & columna.ColumnName) = If(TypeOf fila(columna) Is Date, ValorFecha(CDate(fila(columna))), fila(columna))
                 Next
                 movidos += EjecutarConsultaSinResultados(historico, 0, "INSERT INTO Fichajes(" & Columnas & ") VALUES(@" & Columnas.Replace(",", ",@") & ")", valores, "", 0)
             Next
@@ -232,6 +232,12 @@ Public Class ControladorEnlace
         EjecutarConsultaSinResultados(General.oConexion, Tipo, "DELETE FROM Fichajes where Fecha<@Limite", limite, "", 0)
         RaiseEvent ActualizarEstado(String.Format("{0} fichajes pasados al histórico", movidos))
     End Sub
+
+    ''' <summary>A date as a parameter takes it: the stored text 'yyyy-MM-dd HH:mm:ss' on SQLite (Tipo 0), the date itself on SQL Server.</summary>
+    Private Function ValorFecha(ByVal Fecha As Date) As Object
+        If Tipo = 0 Then Return Fecha.ToString("yyyy-MM-dd HH:mm:ss")
+        Return Fecha
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Activo = False
