@@ -256,12 +256,14 @@ namespace RegistrarDLLNet
                 if (pr.ExitCode == 0)
                 {
                     Devolver = true;
+                    pr.Dispose();
                     GrabarLog(LogProceso, string.Format("Registro correcto para {0}", FicheroDLL));
                 }
                 else
                 {
                     p_str_MsgError = string.Format("Error al lanzar el proceso. Err number: {0}. FileName:{1}. Arguments:{2}",
                         pr.ExitCode.ToString(), pr.StartInfo.FileName, pr.StartInfo.Arguments);
+                    pr.Dispose();
 
                     GrabarLog(LogError, p_str_MsgError);
                     // Thrown so the shared catch sets Devolver to false in a single place.
