@@ -58,38 +58,39 @@ Module braveroLib
     ''' </summary>
     Public Function GetTimeInfo2FIM() As String
 
-        Dim yyyy As String = Now.Date.Year
+        Dim tNow As DateTime = DateTime.Now
+        Dim yyyy As String = tNow.Date.Year
         Dim mm, dd, hh, nn, ss, burk As String
 
-        If Now.Date.Month < 10 Then
-            mm = "0" & Convert.ToString(Now.Date.Month)
+        If tNow.Date.Month < 10 Then
+            mm = "0" & Convert.ToString(tNow.Date.Month)
         Else
-            mm = Convert.ToString(Now.Date.Month)
+            mm = Convert.ToString(tNow.Date.Month)
         End If
 
-        If Now.Date.Day < 10 Then
-            dd = "0" & Convert.ToString(Now.Date.Day)
+        If tNow.Date.Day < 10 Then
+            dd = "0" & Convert.ToString(tNow.Date.Day)
         Else
-            dd = Convert.ToString(Now.Date.Day)
+            dd = Convert.ToString(tNow.Date.Day)
         End If
 
-        hh = DateTime.Now.Hour
-        If DateTime.Now.Hour < 10 Then
-            hh = "0" & Convert.ToString(DateTime.Now.Hour)
+        hh = tNow.Hour
+        If tNow.Hour < 10 Then
+            hh = "0" & Convert.ToString(tNow.Hour)
         Else
-            hh = Convert.ToString(DateTime.Now.Hour)
+            hh = Convert.ToString(tNow.Hour)
         End If
 
-        If DateTime.Now.Minute < 10 Then
-            nn = "0" & Convert.ToString(DateTime.Now.Minute)
+        If tNow.Minute < 10 Then
+            nn = "0" & Convert.ToString(tNow.Minute)
         Else
-            nn = Convert.ToString(DateTime.Now.Minute)
+            nn = Convert.ToString(tNow.Minute)
         End If
 
-        If DateTime.Now.Second < 10 Then
-            ss = "0" & Convert.ToString(DateTime.Now.Second)
+        If tNow.Second < 10 Then
+            ss = "0" & Convert.ToString(tNow.Second)
         Else
-            ss = Convert.ToString(DateTime.Now.Second)
+            ss = Convert.ToString(tNow.Second)
         End If
         burk = yyyy & mm & dd & hh & nn & ss & "00"
 
