@@ -213,8 +213,9 @@ Partial Public Class frmDemoConfig
             ' The main form stores the number of the parameter it received an answer for in
             ' ucGetConfigNetParam, and it is reset to 0 just before each request. Zero therefore
             ' means no answer yet. DoEvents lets that answer be handled while this loop spins, and
-            ' the loop has no time limit.
-            Do While (frmDemoSyleTia2.ucGetConfigNetParam = 0)
+            ' Timer1 ticks end the wait once tTimeOut reaches zero.
+            tTimeOut = RESP_TIME_OUT
+            Do While (frmDemoSyleTia2.ucGetConfigNetParam = 0 And tTimeOut <> 0)
                 Call Application.DoEvents()
             Loop
             If (frmDemoSyleTia2.ucGetConfigNetParam <> ucParam) Then
@@ -343,7 +344,8 @@ ErrorHand:
 
             ' Same handshake as the network read: ucGetConfigParam is reset to 0 before the
             ' request and holds the answered parameter number when the reply arrives.
-            Do While (frmDemoSyleTia2.ucGetConfigParam = 0)
+            tTimeOut = RESP_TIME_OUT
+            Do While (frmDemoSyleTia2.ucGetConfigParam = 0 And tTimeOut <> 0)
                 Call Application.DoEvents()
             Loop
             ' The reply must be for exactly the requested parameter, iAddr + 1, or the read stops.
