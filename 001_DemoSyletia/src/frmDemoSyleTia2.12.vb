@@ -557,7 +557,7 @@ ErrHand:
 			' Text longer than 19 characters is split across two lines at its midpoint. For
 			' example, 24 characters become characters 1-12, a newline, then characters 13-24.
 			If Len(m_sHuella1) > 19 Then
-				m_sHuella1 = Mid(m_sHuella1, 1, Len(m_sHuella1) / 2) & vbNewLine & Mid(m_sHuella1, Len(m_sHuella1) / 2 + 1)
+				m_sHuella1 = Mid(m_sHuella1, 1, Len(m_sHuella1) \ 2) & vbNewLine & Mid(m_sHuella1, Len(m_sHuella1) \ 2 + 1)
 			End If
 			txtHamsterQuality.Text = m_sHuella1
 		End If
@@ -634,10 +634,11 @@ ErrHand:
 			filename = ""
 			filename = SaveFileDialog1.FileName
 			If filename <> "" Then 
+				Err.Clear()
 				dFlag = NSDK_SaveDB((filename))
-				' The success box appears only when the returned flag compares equal to 0. Any
-				' other result is silently ignored.
-				If dFlag = 0 Then
+				' The success box appears only when the save raised no error and the returned flag
+				' compares equal to 0. Any other result is silently ignored.
+				If Err.Number = 0 AndAlso dFlag = 0 Then
 					MsgBox("Save SearchDB to file success !", MsgBoxStyle.Information + MsgBoxStyle.OKOnly + MsgBoxStyle.SystemModal, "Success")
 				End If
 			Else
