@@ -112,7 +112,7 @@ fin:
 
     Private Sub OF_cmdMarSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OF_cmdMarSave.Click
         Dim ifile As Int16
-        Dim i1 As Int16
+        Dim i1 As Integer
         Dim sTextLine As String
         Dim rowsMarcaciones As Integer
         Dim colomnasMarcaciones As Int16
@@ -138,7 +138,7 @@ fin:
 
                     ' Rows run from 0 to RowCount - 2, so the grid's last row is never written.
                     ' With 5 rows, rows 0 to 3 are saved.
-                    For i1 = 0 To CShort(rowsMarcaciones)
+                    For i1 = 0 To rowsMarcaciones
                         sTextLine = ""
                         For colomnasMarcaciones = 0 To 7
                             ' Every one of the 8 cells must hold a value, because ToString is
@@ -206,8 +206,10 @@ fin:
         Dim ui As Int16
 
         Usu = (txtUserId.Text)
-        ' CShort throws on empty or non-numeric text and on values outside the Int16 range.
-        ui = CShort(Usu)
+        ' Empty or non-numeric text, or a value outside the Int16 range, adds nothing.
+        If Not Short.TryParse(Usu, ui) Then
+            Exit Sub
+        End If
 
         ret = NSDK.NSDK_AddFIR(hfir_global, ui)
 
