@@ -552,9 +552,9 @@ Partial Public Class frmDemoSyleTia2
             comtab.Controls.Remove(udptab)
             comtab.Controls.Remove(ksptab)
             comtab.Controls.Remove(kspserver)
+            m_bUseBioNet = True
         End If
         SetTextStatus("OpenPortCom: " & CStr(resp))
-        m_bUseBioNet = True
 
     End Sub
 
@@ -563,6 +563,7 @@ Partial Public Class frmDemoSyleTia2
         m_bOpenPort = False
         m_bSetUp = False
         SetTextStatus("ClosePort: Ok")
+        m_bUseBioNet = False
 
         ' Removing and re-adding the serial tab puts every tab back in its original order, which
         ' makes index 0 the serial tab.
