@@ -33,7 +33,7 @@ Partial Public Class frmDemoSyleTia2
                     ' A line ending in "~" continues on the next line, and that "~" becomes a line
                     ' break, e.g. "Hola~" + "amigo" gives "Hola" CRLF "amigo". Continuation lines
                     ' don't advance the message number.
-                    Do While Microsoft.VisualBasic.Right(sInData, 1) = "~"
+                    Do While Microsoft.VisualBasic.Right(sInData, 1) = "~" And Not EOF(InFile)
                         sInKey = LineInput(InFile)
                         sInData = sInData & sInKey
                     Loop
