@@ -28,6 +28,14 @@ Partial Public Class frmDemoSyleTia2
         Dim m_sDevice As Byte
         Dim err As Byte
         Dim csValue As String
+        Dim bNumAdaptive As Byte
+        Try
+            bNumAdaptive = CByte(txtNumAdaptive.Text)
+        Catch ex As InvalidCastException
+            GoTo Mal
+        Catch ex As OverflowException
+            GoTo Mal
+        End Try
         If Not m_bUseBioNet Then
             GetAddress(m_sId, m_sDevice)
 
@@ -68,9 +76,9 @@ Partial Public Class frmDemoSyleTia2
             If Not m_bResFIM44 Then GoTo Mal
             'Adaptive Number
             csValue = "0000004400000008000000"
-            ' CByte throws on an empty or non-numeric box or a value outside 0 to 255, ending the
-            ' handler with an exception rather than reaching the error message.
-            csValue = csValue + Byte2Hex(CByte(txtNumAdaptive.Text))
+            ' The adaptive number was converted before any write, so an empty or non-numeric box
+            ' or a value outside 0 to 255 reaches the error message with nothing sent.
+            csValue = csValue + Byte2Hex(bNumAdaptive)
             m_bResFIM44 = False
             err = BioKSP.OutputUART(m_sId, m_sDevice, 1, "FIMFF", csValue)
             SetTextStatus("OutputUART: " & err)
@@ -112,7 +120,7 @@ Partial Public Class frmDemoSyleTia2
             'Adaptive Number
             csValue = "0000004400000008000000"
             ' Same 0 to 255 limit on the adaptive number as the direct path.
-            csValue = csValue + Byte2Hex(CByte(txtNumAdaptive.Text))
+            csValue = csValue + Byte2Hex(bNumAdaptive)
             m_bResFIM44 = False
             err = BioNET.OutputUART(1, "FIMFF", csValue)
             SetTextStatus("OutputUART: " & err)
