@@ -376,6 +376,7 @@ Module NSDK
         If ret = NBioAPI.Error.NONE Then
             m_BioAPI.CloseDevice(255)
         Else
+            m_BioAPI.CloseDevice(255)
             MsgBox(NBioAPI.Error.GetErrorDescription(ret).ToString, vbCritical, "Error")
             ' On this path the form's shared fields keep their previous values.
             Return ""
@@ -496,6 +497,7 @@ Module NSDK
         If ret <> NBioAPI.Error.NONE Then
             m_BioAPI.CloseDevice(255)
             System.Windows.Forms.MessageBox.Show(NBioAPI.Error.GetErrorDescription(ret) + " [" + ret.ToString() + "]", "Error!", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+            result = 1
         ElseIf ret = NBioAPI.Error.NONE Then
             m_BioAPI.CloseDevice(255)
             ret = m_Export.NBioBSPToFDx(NewFIR, ExportHuella, NBioAPI.Type.MINCONV_DATA_TYPE.ANSI_FDx)
