@@ -111,7 +111,7 @@ Partial Public Class frmInicio
             Call CMInformes.ControlCristalReport(CristalReport)
             Call CMInformes.InformePersonal(Me, False)
         Catch ex As Exception
-            Call UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "INFORME GRUPOS USUARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+            Call UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "INFORME PERSONAL", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -178,7 +178,7 @@ Partial Public Class frmInicio
             Call CMInformes.ControlCristalReport(CristalReport)
             Call CMInformes.InformeVisitas(Me, False)
         Catch ex As Exception
-            Call UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "INFORME ACCESOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+            Call UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "INFORME VISITAS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
