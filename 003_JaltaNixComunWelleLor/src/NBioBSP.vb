@@ -21,7 +21,7 @@ Public Class NBioBSP
 
     ''' <summary>
     ''' Both dictionaries are keyed by user code. They keep the loaded FIRs alive and block
-    ''' reloading a code while the object lives.
+    ''' reloading a code until it is removed or the prints are cleared.
     ''' </summary>
     Private m_dicHuellasUsb As Dictionary(Of Long, NBioAPI.Type.INPUT_FIR)
     Private m_dicHuellas As Dictionary(Of Long, NBioAPI.Type.HFIR)
@@ -78,8 +78,9 @@ Public Class NBioBSP
             ' liberacion de recursos manejados
 
             If Me.m_dicHuellas IsNot Nothing Then
-                ' This class owns every HFIR stored in m_dicHuellas and releases them only here.
-                ' Callers must not dispose those handles themselves.
+                ' This class owns every HFIR stored in m_dicHuellas and releases them here, in
+                ' LimpiarHuellas and in BorrarHuellaUsbMemoria. Callers must not dispose those
+                ' handles themselves.
                 For Each valor As NBioAPI.Type.HFIR In Me.m_dicHuellas.Values
                     valor.Dispose()
                     valor = Nothing
@@ -172,23 +173,25 @@ Public Class NBioBSP
                         ' first print and still returns True.
                         If Not Me.m_dicHuellas.ContainsKey(CodUsuario) Then
                             Me.RegistrarLogFichero(String.Format("Añadiendo huella {0} al diccionario", CodUsuario), NOMBRE_MODULO, "CargarHuellaMemoria")
-                            ' The entry goes into the dictionary before AddFIR runs. If AddFIR
-                            ' fails, the key stays, so a later call with the same code hits the
-                            ' "already exists" branch and is skipped.
-                            Me.m_dicHuellas.Add(CodUsuario, FIR)
+                            ' The entry goes into the dictionary only after AddFIR succeeds, so
+                            ' a failed load can be retried with the same code.
                             ' CodUsuario is a Long converted to UInt32 here. A negative value or
                             ' one above 4294967295 throws OverflowException, which the outer Catch
-                            ' counts as an error after the dictionary entry has already been
-                            ' added.
+                            ' counts as an error.
                             If Not Me.CargarHuellaMemoria(FIR, CodUsuario) Then
                                 Me.RegistrarLogFichero(String.Format("La huella {0} con HFIR {1} no se ha cargado en el modulo NBioBSP", CodUsuario, FIR.hFIR), NOMBRE_MODULO, "CargarHuellaMemoria")
                                 numError += 1
+                                FIR.Dispose()
                             Else
+                                Me.m_dicHuellas.Add(CodUsuario, FIR)
                                 Me.RegistrarLogFichero(String.Format("La huella {0} con HFIR {1} se ha cargado en el modulo NBioBSP", CodUsuario, FIR.hFIR), NOMBRE_MODULO, "CargarHuellaMemoria")
                             End If
                         Else
                             Me.RegistrarLogFichero(String.Format("La huella {0} ya existe en el diccionario", CodUsuario), NOMBRE_MODULO, "CargarHuellaMemoria")
+                            FIR.Dispose()
                         End If
+                    Else
+                        FIR.Dispose()
                     End If
                 Else
                     Me.RegistrarLogFichero(String.Format("Usuario: {0}. No se ha podido calcular FIR. H1:<<{1}>>. H2:<<{2}>>", CodUsuario, Huella1, Huella2), NOMBRE_MODULO, "CargarHuellaMemoria")
@@ -211,11 +214,11 @@ Public Class NBioBSP
                 End If
                 If Not Me.m_dicHuellasUsb.ContainsKey(CodUsuario) Then
                     Me.RegistrarLogFichero(String.Format("Añadiendo huella nitgen {0} al diccionario", CodUsuario), NOMBRE_MODULO, "CargarHuellaMemoria")
-                    Me.m_dicHuellasUsb.Add(CodUsuario, m_ObjInputFIR)
                     If Not Me.CargarHuellaUsbMemoria(m_ObjInputFIR, CodUsuario) Then
                         Me.RegistrarLogFichero(String.Format("La huella nitgen {0} con HFIR {1} no se ha cargado en el modulo NBioBSP", CodUsuario, m_ObjInputFIR.InputFIR.FIRinBSP.hFIR), NOMBRE_MODULO, "CargarHuellaMemoria")
                         numError += 1
                     Else
+                        Me.m_dicHuellasUsb.Add(CodUsuario, m_ObjInputFIR)
                         Me.RegistrarLogFichero(String.Format("La huella nitgen {0} con HFIR {1} se ha cargado en el modulo NBioBSP", CodUsuario, m_ObjInputFIR.InputFIR.FIRinBSP.hFIR), NOMBRE_MODULO, "CargarHuellaMemoria")
                     End If
                 Else
@@ -256,12 +259,23 @@ Finalizar:
     Public Function LimpiarHuellas() As Boolean
 
         Dim numError As Long = 0
-        ' ClearDB empties only the search engine. m_dicHuellas and m_dicHuellasUsb keep their
-        ' keys, so loading the same user codes again is skipped as "already exists" until the
-        ' object is disposed.
+        ' ClearDB empties the search engine, and m_dicHuellas and m_dicHuellasUsb are emptied
+        ' too, so the same user codes can be loaded again.
         Try
             ' Para borrar todos los usuarios debemos instanciar un objeto NBioBSP.NBioAPI.NSearch
             objNSearch.ClearDB()
+            If Me.m_dicHuellas IsNot Nothing Then
+                For Each valor As NBioAPI.Type.HFIR In Me.m_dicHuellas.Values
+                    valor.Dispose()
+                Next
+                Me.m_dicHuellas.Clear()
+            End If
+            If Me.m_dicHuellasUsb IsNot Nothing Then
+                For Each valor As NBioAPI.Type.INPUT_FIR In Me.m_dicHuellasUsb.Values
+                    If valor.InputFIR.FIRinBSP IsNot Nothing Then valor.InputFIR.FIRinBSP.Dispose()
+                Next
+                Me.m_dicHuellasUsb.Clear()
+            End If
         Catch ex As Exception
 
             Me.RegistrarLogFichero("Error: " + ex.Message(), NOMBRE_MODULO, "LimpiarHuellas")
@@ -462,11 +476,14 @@ Finalizar:
     Public Function BorrarHuellaUsbMemoria(ByVal IdUsuario As UInt32) As Boolean
         Dim numError As Long = 0
         Try
-            ' Only an exception makes this return False. A nonzero SDK result is logged and the
-            ' method still returns True.
+            ' An exception or a nonzero SDK result makes this return False. On success the code
+            ' is also removed from the dictionaries.
             Dim ret As UInt32 = objNSearch.RemoveUser(IdUsuario)
             If ret <> 0 Then
                 Me.RegistrarLogFichero("Error: " + NBioAPI.Error.GetErrorDescription(ret).ToString(), NOMBRE_MODULO, "BorrarHuellaUsbMemoria")
+                numError += 1
+            Else
+                Me.QuitarHuellaDiccionarios(IdUsuario)
             End If
         Catch ex As Exception
             Me.RegistrarLogFichero("Error: " + ex.Message(), NOMBRE_MODULO, "BorrarHuellaUsbMemoria")
@@ -475,6 +492,17 @@ Finalizar:
 
         Return (numError = 0)
     End Function
+    Private Sub QuitarHuellaDiccionarios(ByVal CodUsuario As Long)
+        If Me.m_dicHuellas IsNot Nothing AndAlso Me.m_dicHuellas.ContainsKey(CodUsuario) Then
+            Me.m_dicHuellas(CodUsuario).Dispose()
+            Me.m_dicHuellas.Remove(CodUsuario)
+        End If
+        If Me.m_dicHuellasUsb IsNot Nothing AndAlso Me.m_dicHuellasUsb.ContainsKey(CodUsuario) Then
+            Dim valor As NBioAPI.Type.INPUT_FIR = Me.m_dicHuellasUsb(CodUsuario)
+            If valor.InputFIR.FIRinBSP IsNot Nothing Then valor.InputFIR.FIRinBSP.Dispose()
+            Me.m_dicHuellasUsb.Remove(CodUsuario)
+        End If
+    End Sub
     ''' <summary>
     ''' Obtiene el identificador interno de nitgen del dispositivo usb
     ''' </summary>
@@ -519,15 +547,14 @@ Finalizar:
                 End If
                 ' Capture shows the SDK capture window and blocks until it returns.
                 Dim ret As UInt32 = m_BioAPI.Capture(dataHFir)
+                ' The reader is closed after the capture, whether it succeeded or not.
+                Me.CerrarDispositivoCapturaUsb()
 
                 If ret <> 0 Then
                     Me.RegistrarLogFichero("Error: " + NBioAPI.Error.GetErrorDescription(ret).ToString(), NOMBRE_MODULO, "AbrirDispositivoCapturaUsb")
                     numError += 1
                     GoTo Finalizar
                 End If
-                ' The reader is closed only after a successful capture. On a capture error, the
-                ' jump to Finalizar leaves it open.
-                Me.CerrarDispositivoCapturaUsb()
             Else
                 Me.RegistrarLogFichero("La instancia NBioBSP no existe", NOMBRE_MODULO, "ObtenerHuellaUSB")
                 numError += 1
@@ -584,15 +611,13 @@ Finalizar:
                 HFIR = 0
 
                 ret = m_BioAPI.Enroll(m_Hdata, fPhandle, m_Payload, -1, m_ObjFIR_PDR, options1)
-
+                Me.CerrarDispositivoCapturaUsb()
 
                 If ret <> 0 Then
                     Me.RegistrarLogFichero("Error: " + NBioAPI.Error.GetErrorDescription(ret).ToString(), NOMBRE_MODULO, "CapturarHuellaUsb")
                     numError += 1
                     GoTo Finalizar
                 End If
-
-                Me.CerrarDispositivoCapturaUsb()
 
                 m_BioAPI.GetTextFIRFromHandle(fPhandle, textFIR, True)
                 DatosHuella = textFIR.TextFIR
@@ -646,6 +671,8 @@ Finalizar:
             ' Unlike the other methods, failures here propagate to the caller instead of only
             ' returning False.
             Throw
+        Finally
+            If m_ObjFIR_PDR IsNot Nothing Then m_ObjFIR_PDR.Dispose()
         End Try
 Finalizar:
 

@@ -70,6 +70,9 @@ Public Class NBioBSPTests
             Assert.True(bio.LimpiarHuellas())
             Assert.Equal(0UI, bio.ObtenerNumHuellasMemoria())
             Assert.Equal(0UI, Identificar(bio, h1))
+            ' The same user loads again after the clean.
+            Assert.True(bio.CargarHuellaMemoria(1001, h1, "", 9, 0, 5))
+            Assert.Equal(1001UI, Identificar(bio, h1))
         End Using
     End Sub
 
@@ -138,6 +141,7 @@ Public Class LectorUsbTests
         NBioAPI.PlaceFinger(Nothing)
         Using bio As New NBioBSP()
             Assert.Null(bio.ObtenerHuellaUSB())
+            Assert.Equal(0, bio.ObtenerIdDispositivoUSB())
             Dim datos As String = "x"
             Dim hfir As Integer = 1
             Assert.False(bio.CapturarHuellaUsb(datos, hfir))
