@@ -8,6 +8,7 @@ Imports AmAccComunSW.Comun
 Imports AmAccControladorEnlace.EnlaceConfiguración
 Imports AmUtilidadesNet
 Imports System.Threading
+Imports System.Threading.Tasks
 
 
 Partial Public Class frmConfiguracion
@@ -88,7 +89,7 @@ Partial Public Class frmConfiguracion
 #End Region
 
 #Region " Servicio de Windows "
-    Private Sub btnInstalar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInstalar.Click
+    Private Async Sub btnInstalar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInstalar.Click
         Dim EnlaceServicioWindows As ServicioWindows = Nothing
         Dim RutaSW As String = String.Empty
         Try
@@ -122,9 +123,9 @@ Partial Public Class frmConfiguracion
                     GesParametros.VersionSW = EnlaceServicioWindows.ObtenerVersionServicioCompatibleConnector()
                     Call CargarInformacionServicioWindows()
                     lblEstado.Text = "Esperando 10 seg antes de iniciar..."
-                    ' Blocks the calling thread for 10 s between the install and the start. The
+                    ' Waits 10 s between the install and the start without blocking the form. The
                     ' status label is set just before the pause.
-                    Thread.Sleep(10000)
+                    Await Task.Delay(10000)
                     lblEstado.Text = ""
                     ' The argument ServicioWindows here is the form field, not the class of the
                     ' same name used for the local link object. It is the value left by
@@ -132,7 +133,7 @@ Partial Public Class frmConfiguracion
                     If Not EnlaceServicioWindows.IniciarServicio(ServicioWindows) Then MessageBox.Show("No se ha podido iniciar el servicio de windows", "Atención!!", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
                     ' Exit Sub still runs the Finally block, so this 5 s pause delays the final
                     ' CargarInformacionServicioWindows refresh.
-                    Thread.Sleep(5000)
+                    Await Task.Delay(5000)
                     Exit Sub
                 End If
 
@@ -179,6 +180,8 @@ Partial Public Class frmConfiguracion
                         GesParametros.VersionSW = 0
                         Exit Sub
                     End If
+                    MessageBox.Show("No se encuentra la instalación del servicio de windows", "Atención!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 Else
                     MessageBox.Show("No se ha podido encontrar la ubicación del servicio de windows", "Atención!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
@@ -278,6 +281,8 @@ Partial Public Class frmConfiguracion
             End If
         Catch ex As Exception
             Call ProcesarError(ex.Message, NombreFormulario, "txtRutaCSVSincroDispID_Click", MessageBoxButtons.OK, MessageBoxIcon.Error, True, IIf(ModoDepuracion, False, True))
+        Finally
+            If OpenFicheroCSV IsNot Nothing Then OpenFicheroCSV.Dispose()
         End Try
     End Sub
 End Class
