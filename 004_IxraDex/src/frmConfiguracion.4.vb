@@ -135,6 +135,11 @@ Partial Public Class frmConfiguracion
             If AdaptadorSql IsNot Nothing Then
                 AdaptadorSql = Nothing
             End If
+            If Conexion IsNot Nothing Then
+                Conexion.Close()
+                Conexion.Dispose()
+                Conexion = Nothing
+            End If
             dr = Nothing
         End Try
     End Sub
