@@ -146,9 +146,10 @@ Partial Public Class frmPrincipal
 
     Private Sub frmPrincipal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Every close request is cancelled whatever the reason, and the window is hidden to
+            ' A close request made by the user is cancelled, and the window is hidden to
             ' the tray instead. Quitting has to go through a path that does not rely on this
             ' handler closing the form.
+            If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
             e.Cancel = True
             Me.niTray.Visible = True
             Me.WindowState = FormWindowState.Minimized
