@@ -102,7 +102,7 @@ Partial Public Class frmPrincipal
                 ' As with the database, an unknown port state counts as failure. That keeps
                 ' Desconectar and Seguimiento disabled.
                 Me.gPuertoEscucha = False
-                Me.lblPuertoEscucha.Text = "BBDD ERROR"
+                Me.lblPuertoEscucha.Text = "TCP ERROR"
                 Me.lblPuertoEscucha.ForegroundStyle.ForeColor = Color.Red
             End If
 
