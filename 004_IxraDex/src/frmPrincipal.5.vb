@@ -198,6 +198,7 @@ Partial Public Class frmPrincipal
                                 For Each dr2 In dt2.Rows
 
                                     'Recorrer los lectores del terminal
+                                    DireccionHW = ""
                                     If IsDBNull(dr2("Direccion")) = False Then
                                         DireccionHW = dr2("Direccion").ToString
                                     End If
@@ -320,7 +321,12 @@ Partial Public Class frmPrincipal
         Try
             ' Removes all relay buttons. A later MostrarPuntosControls starts its layout from the
             ' first cell again because contador is local to that method.
+            Dim aControles(ExplorerBarContainerControl4.Controls.Count - 1) As Control
+            ExplorerBarContainerControl4.Controls.CopyTo(aControles, 0)
             ExplorerBarContainerControl4.Controls.Clear()
+            For Each oControl As Control In aControles
+                oControl.Dispose()
+            Next
         Catch ex As Exception
             If General.ModoDepuracion Then
                 UtilidadesAccesos.ProcesarError(ex.Message, NombreFormulario, "LiberarPuntosControls")
