@@ -167,6 +167,20 @@ Partial Public Class frmPrincipal
         If Not oConsulta Is Nothing Then
           NombreLector = oConsulta.ToString
         End If
+        Dim ValoresPunto As New Dictionary(Of String, Object) From {{"@CodTerminal", CodTerminal}, {"@CodLector", CodLector}}
+        oConsulta = EjecutarConsultaPrimeraColumna(General.oConexion, GesParametros.Tipo, "Select TipoTerminal from Terminales where Codigo=@CodTerminal", ValoresPunto, FicheroLog)
+        If Not oConsulta Is Nothing AndAlso Not IsDBNull(oConsulta) Then
+          Byte.TryParse(oConsulta.ToString, BytTipoTerminal)
+          TipoTerminal = BytTipoTerminal
+        End If
+        oConsulta = EjecutarConsultaPrimeraColumna(General.oConexion, GesParametros.Tipo, "Select TipoAcceso from Terminales where Codigo=@CodTerminal", ValoresPunto, FicheroLog)
+        If Not oConsulta Is Nothing AndAlso Not IsDBNull(oConsulta) Then
+          Byte.TryParse(oConsulta.ToString, tipoAcceso)
+        End If
+        oConsulta = EjecutarConsultaPrimeraColumna(General.oConexion, GesParametros.Tipo, "Select TipoAcceso from Lectores where CodTerminal=@CodTerminal and CodLector=@CodLector", ValoresPunto, FicheroLog)
+        If Not oConsulta Is Nothing AndAlso Not IsDBNull(oConsulta) Then
+          Byte.TryParse(oConsulta.ToString, tipoAcceso)
+        End If
 
       End If
 
@@ -190,6 +204,8 @@ Partial Public Class frmPrincipal
                   RegistrarLog("No se ha podido grabar el acceso manual " & (Bucle + 1) & " en terminal " & CodTerminal & " y lector " & CodLector, NombreFormulario, "RegistrarAccesoManual")
                   Errores = Errores + 1
                 End If
+              Else
+                Errores = Errores + 1
               End If
             Next
 

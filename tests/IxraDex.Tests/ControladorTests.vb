@@ -141,6 +141,8 @@ Public Class ControladorTests
         Assert.Empty(Respuestas)
         Assert.Equal("Avería del torno", Consultar("Select Descripcion from Eventos where Tipo=99 and IdDispositivo='MANUAL' and CodTerminal=1"))
         Assert.Equal(3L, Consultar("Select count(*) from Fichajes where CodTerminal=1 and CodLector=1 and Entrada=1 and IdDispositivo='MANUAL'"))
+        ' The default checkpoint's terminal type and its reader's access type go with each passage.
+        Assert.Equal(3L, Consultar("Select count(*) from Fichajes where TipoTerminal=13 and TipoAcceso=1 and IdDispositivo='MANUAL'"))
         Assert.Equal(4, Principal.jgVisor.RowCount)
         Assert.Equal("Entrada", Celda(0, "Lector"))
         Assert.Equal("3 : Avería del torno", Celda(3, "NombrePersonal"))
