@@ -187,6 +187,7 @@ Public Class frmSeguimiento
                         Select Case btEstado
                             Case 0
                                 Dentro = "No ha entrado"
+                                FechaRecuperada = UltimaSalida
                             Case 1
                                 Dentro = "Dentro"
                                 FechaRecuperada = UltimaEntrada
@@ -209,6 +210,7 @@ Public Class frmSeguimiento
                                 ' The grid shows a 50x50 thumbnail; RutaFoto itself is kept in its
                                 ' own column.
                                 fGrid.Cells("Foto").Value = Imagen.GetThumbnailImage(50, 50, funcallback, New System.IntPtr)
+                                Imagen.Dispose()
                             End If
                         End If
                         fGrid.EndEdit()
@@ -338,6 +340,7 @@ Public Class frmSeguimiento
             End If
 
         Catch ex As Exception
+            iCorrectas += 1
             UtilidadesAccesos.ProcesarError(ex.Message, NombreFormulario, "Procesar", MessageBoxButtons.OK, MessageBoxIcon.Error, True, _
           IIf(ModoDepuracion, False, True))
         Finally
@@ -350,7 +353,7 @@ Public Class frmSeguimiento
             End If
         End Try
 
-        ' True only when no processed update affected zero rows.
+        ' True only when no processed update affected zero rows and no exception occurred.
         Return iCorrectas = 0
 
     End Function
