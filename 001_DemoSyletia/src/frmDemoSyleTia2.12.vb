@@ -508,11 +508,11 @@ Partial Public Class frmDemoSyleTia2
 		End If
 	End Sub
 	''' <summary>
-	''' CShort throws if the box is empty, not numeric, or outside -32768..32767. No handler here
-	''' catches that, so ActInfoDB is then skipped.
+	''' A box that is empty, not numeric, or outside -32768..32767 deletes nothing.
 	''' </summary>
 	Private Sub cmdUserDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUserDel.Click
-		NSDK_DelUser(CShort(txtUserId.Text))
+		Dim ui As Short
+		If Short.TryParse(txtUserId.Text, ui) Then NSDK_DelUser(ui)
 		Call ActInfoDB()
 	End Sub
 	''' <summary>

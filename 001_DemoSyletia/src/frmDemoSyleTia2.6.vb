@@ -446,11 +446,13 @@ Partial Public Class frmDemoSyleTia2
             resp = BioKSP.WriteDisplay2(uiAppId, uiNodeId, vMsg, 35, 2)
         ElseIf m_iTipHard = 2 Then
             ' The flag is raised before the first output is sent and is cleared elsewhere when the
-            ' answer arrives. The second output is switched only after that. DoEvents keeps the
-            ' form and its other event handlers running while waiting.
+            ' answer arrives. The second output is switched only after that, or once Timer1 has
+            ' brought tTimeOut to zero. DoEvents keeps the form and its other event handlers
+            ' running while waiting.
             bEspAnsActDigOut = True
+            tTimeOut = 10
             resp = BioKSP.ActivateDigitalOutput(uiAppId, uiNodeId, 0, 2)
-            Do While bEspAnsActDigOut
+            Do While bEspAnsActDigOut And tTimeOut <> 0
                 Application.DoEvents()
             Loop
             resp = BioKSP.ActivateDigitalOutput(uiAppId, uiNodeId, 3, 2)
@@ -481,8 +483,9 @@ Partial Public Class frmDemoSyleTia2
         ElseIf m_iTipHard = 2 Then
             ' Same wait as the KSP version, through the BioNET port.
             bEspAnsActDigOut = True
+            tTimeOut = 10
             resp = BioNET.ActivateDigitalOutput(0, 2)
-            Do While bEspAnsActDigOut
+            Do While bEspAnsActDigOut And tTimeOut <> 0
                 Application.DoEvents()
             Loop
             resp = BioNET.ActivateDigitalOutput(3, 2)
@@ -502,8 +505,9 @@ Partial Public Class frmDemoSyleTia2
         ElseIf m_iTipHard = 2 Then
             ' Same wait pattern as the welcome, with different outputs and arguments.
             bEspAnsActDigOut = True
+            tTimeOut = 10
             resp = BioKSP.ActivateDigitalOutput(uiAppId, uiNodeId, 1, 6)
-            Do While bEspAnsActDigOut
+            Do While bEspAnsActDigOut And tTimeOut <> 0
                 Application.DoEvents()
             Loop
             resp = BioKSP.ActivateDigitalOutput(uiAppId, uiNodeId, 3, 5)
@@ -524,8 +528,9 @@ Partial Public Class frmDemoSyleTia2
             resp = BioNET.WriteDisplay2(vMsg, 35, 7)
         ElseIf m_iTipHard = 2 Then
             bEspAnsActDigOut = True
+            tTimeOut = 10
             resp = BioNET.ActivateDigitalOutput(1, 6)
-            Do While bEspAnsActDigOut
+            Do While bEspAnsActDigOut And tTimeOut <> 0
                 Application.DoEvents()
             Loop
             resp = BioNET.ActivateDigitalOutput(3, 5)

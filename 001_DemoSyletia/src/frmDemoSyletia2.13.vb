@@ -163,9 +163,8 @@ Bien:
         ' Nothing is added unless both templates are present. ActInfoDB still runs either way.
         If m_sHuellaBio1 <> "" And m_sHuellaBio2 <> "" Then
             Dim uUserID As Short
-            ' CShort throws on non-numeric text or values outside -32768 to 32767.
-            uUserID = CShort(txtUserId.Text)
-            If NSDK_AddBio(uUserID, m_sHuellaBio1, m_sHuellaBio2) = 1 Then
+            ' Non-numeric text or a value outside -32768 to 32767 adds nothing.
+            If Short.TryParse(txtUserId.Text, uUserID) AndAlso NSDK_AddBio(uUserID, m_sHuellaBio1, m_sHuellaBio2) = 1 Then
                 ' Moves the id box on to the next user, padded to four digits. For example 41
                 ' gives "0042", while 9999 gives "000010000" and keeps only the last four, "0000".
                 txtUserId.Text = Strings.Right("0000" + CStr(uUserID + 1), 4)
