@@ -48,16 +48,19 @@ namespace KNet
 
         void RaiseNext()
         {
+            KeyValuePair<string, object[]> a;
             lock (answers)
             {
                 if (answers.Count == 0) return;
-                var a = answers.Dequeue();
-                var field = GetType().GetField(a.Key, BindingFlags.Instance | BindingFlags.NonPublic);
-                var handler = field == null ? null : field.GetValue(this) as Delegate;
-                if (handler == null) return;
-                try { handler.DynamicInvoke(a.Value); }
-                catch (TargetInvocationException e) { ExceptionDispatchInfo.Capture(e.InnerException).Throw(); }
+                a = answers.Dequeue();
             }
+            // Raised outside the lock: a handler may call the terminal, whose own lock a timer may
+            // hold while it queues an answer.
+            var field = GetType().GetField(a.Key, BindingFlags.Instance | BindingFlags.NonPublic);
+            var handler = field == null ? null : field.GetValue(this) as Delegate;
+            if (handler == null) return;
+            try { handler.DynamicInvoke(a.Value); }
+            catch (TargetInvocationException e) { ExceptionDispatchInfo.Capture(e.InnerException).Throw(); }
         }
 
         readonly HashSet<Timer> waiting = new HashSet<Timer>();   // keeps pending timers alive
