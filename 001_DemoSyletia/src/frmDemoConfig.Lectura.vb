@@ -36,9 +36,9 @@ Partial Public Class frmDemoConfig
     End Sub
 
     Private Sub EnableButtons()
-        Dim bEspera As Boolean
+        Dim bHabilitar As Boolean
 
-        bEspera = False
+        bHabilitar = False
         ' Buttons are enabled only when this form allows it and the main form has buttons enabled,
         ' the port open and setup done.
         If (m_bEnableButtons _
@@ -46,52 +46,52 @@ Partial Public Class frmDemoConfig
             And frmDemoSyleTia2.m_bOpenPort _
             And frmDemoSyleTia2.m_bSetUp) Then
 
-            bEspera = True
+            bHabilitar = True
 
         End If
 
-        cmdGetConfig.Enabled = bEspera
-        cmdFactoryConfig0.Enabled = bEspera
-        cmdGetConfigNet.Enabled = bEspera
-        cmdFactoryConfig1.Enabled = bEspera
-        cmdApplyConfig.Enabled = bEspera
-        cmdEnviaCfg_0.Enabled = bEspera
-        cmdEnviaCfg_1.Enabled = bEspera
-        cmdEnviaCfg_2.Enabled = bEspera
-        cmdEnviaCfg_3.Enabled = bEspera
-        cmdEnviaCfg_4.Enabled = bEspera
-        cmdEnviaCfg_5.Enabled = bEspera
-        cmdEnviaCfg_6.Enabled = bEspera
-        cmdEnviaCfg_7.Enabled = bEspera
-        cmdEnviaCfg_8.Enabled = bEspera
-        cmdEnviaCfg_9.Enabled = bEspera
-        cmdEnviaCfg_10.Enabled = bEspera
-        cmdEnviaCfg_11.Enabled = bEspera
-        cmdEnviaCfg_12.Enabled = bEspera
-        cmdEnviaCfg_13.Enabled = bEspera
-        cmdEnviaCfg_14.Enabled = bEspera
-        cmdEnviaCfg_15.Enabled = bEspera
-        cmdEnviaCfg_16.Enabled = bEspera
-        cmdEnviaCfg_17.Enabled = bEspera
-        cmdEnviaCfg_18.Enabled = bEspera
-        cmdEnviaCfg_19.Enabled = bEspera
-        cmdEnviaCfg_20.Enabled = bEspera
-        cmdEnviaCfg_21.Enabled = bEspera
-        cmdEnviaCfg_22.Enabled = bEspera
-        cmdEnviaCfg_23.Enabled = bEspera
-        cmdEnviaCfg_24.Enabled = bEspera
-        cmdEnviaCfg_25.Enabled = bEspera
-        cmdEnviaCfg_26.Enabled = bEspera
-        cmdEnviaCfg_27.Enabled = bEspera
-        cmdEnviaCfg_28.Enabled = bEspera
-        cmdEnviaCfg_29.Enabled = bEspera
-        cmdEnviaCfg_30.Enabled = bEspera
-        cmdEnviaCfg_31.Enabled = bEspera
-        cmdEnviaCfg_32.Enabled = bEspera
-        cmdEnviaCfg_33.Enabled = bEspera
-        cmdEnviaCfg_34.Enabled = bEspera
+        cmdGetConfig.Enabled = bHabilitar
+        cmdFactoryConfig0.Enabled = bHabilitar
+        cmdGetConfigNet.Enabled = bHabilitar
+        cmdFactoryConfig1.Enabled = bHabilitar
+        cmdApplyConfig.Enabled = bHabilitar
+        cmdEnviaCfg_0.Enabled = bHabilitar
+        cmdEnviaCfg_1.Enabled = bHabilitar
+        cmdEnviaCfg_2.Enabled = bHabilitar
+        cmdEnviaCfg_3.Enabled = bHabilitar
+        cmdEnviaCfg_4.Enabled = bHabilitar
+        cmdEnviaCfg_5.Enabled = bHabilitar
+        cmdEnviaCfg_6.Enabled = bHabilitar
+        cmdEnviaCfg_7.Enabled = bHabilitar
+        cmdEnviaCfg_8.Enabled = bHabilitar
+        cmdEnviaCfg_9.Enabled = bHabilitar
+        cmdEnviaCfg_10.Enabled = bHabilitar
+        cmdEnviaCfg_11.Enabled = bHabilitar
+        cmdEnviaCfg_12.Enabled = bHabilitar
+        cmdEnviaCfg_13.Enabled = bHabilitar
+        cmdEnviaCfg_14.Enabled = bHabilitar
+        cmdEnviaCfg_15.Enabled = bHabilitar
+        cmdEnviaCfg_16.Enabled = bHabilitar
+        cmdEnviaCfg_17.Enabled = bHabilitar
+        cmdEnviaCfg_18.Enabled = bHabilitar
+        cmdEnviaCfg_19.Enabled = bHabilitar
+        cmdEnviaCfg_20.Enabled = bHabilitar
+        cmdEnviaCfg_21.Enabled = bHabilitar
+        cmdEnviaCfg_22.Enabled = bHabilitar
+        cmdEnviaCfg_23.Enabled = bHabilitar
+        cmdEnviaCfg_24.Enabled = bHabilitar
+        cmdEnviaCfg_25.Enabled = bHabilitar
+        cmdEnviaCfg_26.Enabled = bHabilitar
+        cmdEnviaCfg_27.Enabled = bHabilitar
+        cmdEnviaCfg_28.Enabled = bHabilitar
+        cmdEnviaCfg_29.Enabled = bHabilitar
+        cmdEnviaCfg_30.Enabled = bHabilitar
+        cmdEnviaCfg_31.Enabled = bHabilitar
+        cmdEnviaCfg_32.Enabled = bHabilitar
+        cmdEnviaCfg_33.Enabled = bHabilitar
+        cmdEnviaCfg_34.Enabled = bHabilitar
 
-        ' These lines must stay after the bulk assignments above. Otherwise bEspera would enable
+        ' These lines must stay after the bulk assignments above. Otherwise bHabilitar would enable
         ' them again. General fields 35 to 39 and network fields 4, 10, 11 and 12 stay read-only
         ' in every state and get a pale yellow background.
         cmdEnviaCfg_36.Enabled = False
@@ -109,23 +109,23 @@ Partial Public Class frmDemoConfig
         eParCfg_39.Enabled = False
         eParCfg_39.BackColor = ColorTranslator.FromOle(RGB(255, 255, 192))
 
-        cmdEnviaCfgNet_1.Enabled = bEspera
-        cmdEnviaCfgNet_2.Enabled = bEspera
-        cmdEnviaCfgNet_3.Enabled = bEspera
-        cmdEnviaCfgNet_4.Enabled = bEspera
-        cmdEnviaCfgNet_5.Enabled = bEspera
-        cmdEnviaCfgNet_6.Enabled = bEspera
-        cmdEnviaCfgNet_7.Enabled = bEspera
-        cmdEnviaCfgNet_8.Enabled = bEspera
-        cmdEnviaCfgNet_9.Enabled = bEspera
-        cmdEnviaCfgNet_10.Enabled = bEspera
-        cmdEnviaCfgNet_11.Enabled = bEspera
-        cmdEnviaCfgNet_12.Enabled = bEspera
-        cmdEnviaCfgNet_13.Enabled = bEspera
-        cmdEnviaCfgNet_14.Enabled = bEspera
-        cmdEnviaCfgNet_15.Enabled = bEspera
-        cmdEnviaCfgNet_16.Enabled = bEspera
-        cmdEnviaCfgNet_17.Enabled = bEspera
+        cmdEnviaCfgNet_1.Enabled = bHabilitar
+        cmdEnviaCfgNet_2.Enabled = bHabilitar
+        cmdEnviaCfgNet_3.Enabled = bHabilitar
+        cmdEnviaCfgNet_4.Enabled = bHabilitar
+        cmdEnviaCfgNet_5.Enabled = bHabilitar
+        cmdEnviaCfgNet_6.Enabled = bHabilitar
+        cmdEnviaCfgNet_7.Enabled = bHabilitar
+        cmdEnviaCfgNet_8.Enabled = bHabilitar
+        cmdEnviaCfgNet_9.Enabled = bHabilitar
+        cmdEnviaCfgNet_10.Enabled = bHabilitar
+        cmdEnviaCfgNet_11.Enabled = bHabilitar
+        cmdEnviaCfgNet_12.Enabled = bHabilitar
+        cmdEnviaCfgNet_13.Enabled = bHabilitar
+        cmdEnviaCfgNet_14.Enabled = bHabilitar
+        cmdEnviaCfgNet_15.Enabled = bHabilitar
+        cmdEnviaCfgNet_16.Enabled = bHabilitar
+        cmdEnviaCfgNet_17.Enabled = bHabilitar
 
         'Canviar OEM Code [4]
         cmdEnviaCfgNet_4.Enabled = False

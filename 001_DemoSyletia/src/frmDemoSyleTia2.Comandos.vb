@@ -29,7 +29,7 @@ Partial Public Class frmDemoSyleTia2
 	''' This clears the event log, the status line and the scanner status together. The device state
 	''' is not touched.
 	''' </summary>
-	Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClean.Click
+	Private Sub cmdClean_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClean.Click
 		txtEvent.Text = ""
 		SetTextStatus("")
 		txtStatusHamster.Text = ""
@@ -572,7 +572,7 @@ ErrHand:
 		txtResult.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
 		txtResult.Text = ""
 		vTimeIni = DateAndTime.Timer
-		Dim hfir_temp As NITGEN.SDK.NBioBSP.NBioAPI.Type.HFIR = NDSK_GetHuella()
+		Dim hfir_temp As NITGEN.SDK.NBioBSP.NBioAPI.Type.HFIR = NSDK_GetHuella()
 		vTimeMid = DateAndTime.Timer
 		iResult = UserIdentify(hfir_temp)
 	End Sub

@@ -519,7 +519,7 @@ Bien:
         Dim bMinBio1(403) As Byte
         Dim bMinBio2(403) As Byte
         Dim iCont As Short
-        iErr = NDSK_GetHuellaHV(mTemplate1, mTemplate2)
+        iErr = NSDK_GetHuellaHV(mTemplate1, mTemplate2)
         ' On a non-zero result the previous templates are kept and the buttons are not refreshed.
         If iErr = 0 Then
             m_sHuellaBio1 = ""

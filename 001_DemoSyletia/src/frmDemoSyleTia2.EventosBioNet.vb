@@ -203,7 +203,7 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub TrataFP_COM(ByRef Ins As String, ByRef Data As String)
-        Dim Media As Short
+        Dim iQuality As Short
         Dim tt As String
 
         ' Only replies whose first 8-character field is "00000000" are handled. Each instruction
@@ -279,15 +279,15 @@ Partial Public Class frmDemoSyleTia2
             If Mid$(Data, 10, 8) = "00000001" Then
                 ' The quality value is the 8 hex digits from position 19, parsed through the "&H"
                 ' prefix.
-                Media = Val("&H" & Mid$(Data, 19, 8))
+                iQuality = Val("&H" & Mid$(Data, 19, 8))
                 ' The quality goes to the box of the newest filled slot, slot 2 before slot 1.
                 ' With both slots empty it is dropped.
                 If m_sHuellaBio2 <> "" Then
-                    txtQuality2.Text = CStr(Media)
+                    txtQuality2.Text = CStr(iQuality)
                     EnableButtons()
                 Else
                     If m_sHuellaBio1 <> "" Then
-                        txtQuality1.Text = CStr(Media)
+                        txtQuality1.Text = CStr(iQuality)
                         EnableButtons()
                     End If
                 End If

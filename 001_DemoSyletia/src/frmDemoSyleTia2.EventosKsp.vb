@@ -355,7 +355,7 @@ Partial Public Class frmDemoSyleTia2
         vTimeMid = DateAndTime.Timer()
         ' Only a successful conversion (return 0) goes on to identify. On failure, neither welcome
         ' nor refusal is shown and the timing boxes stay unchanged.
-        If NSDK.NDSK_SyleTiaFP2NSearchFP(sUserFP, "", sUserFIR) = 0 Then
+        If NSDK.NSDK_SyleTiaFP2NSearchFP(sUserFP, "", sUserFIR) = 0 Then
             vResul = UserIdentify(sUserFIR)
             If vResul <> "----" Then
                 ShowWelcome_KSP(uiAppId, uiNodeId, vResul)
@@ -373,7 +373,7 @@ Partial Public Class frmDemoSyleTia2
         Dim sUserFIR As NITGEN.SDK.NBioBSP.NBioAPI.Type.HFIR = Nothing
 
         vTimeMid = DateAndTime.Timer()
-        If NSDK.NDSK_SyleTiaFP2NSearchFP(sUserFP, "", sUserFIR) = 0 Then
+        If NSDK.NSDK_SyleTiaFP2NSearchFP(sUserFP, "", sUserFIR) = 0 Then
             vResul = UserIdentify(sUserFIR)
             If vResul <> "----" Then
                 ShowWelcome_COM(vResul)
@@ -389,7 +389,7 @@ Partial Public Class frmDemoSyleTia2
     Private Function UserIdentify(ByRef sUserFIR As NITGEN.SDK.NBioBSP.NBioAPI.Type.HFIR) As String
         Dim vResul As String = ""
 
-        vResul = NSDK.NDSK_IdentifyUser(sUserFIR, CShort(5))
+        vResul = NSDK.NSDK_IdentifyUser(sUserFIR, CShort(5))
 
         vTimeFin = DateAndTime.Timer()
         txtTimeScan.Text = Str(vTimeMid - vTimeIni)

@@ -115,7 +115,7 @@ fin:
         Dim i1 As Integer
         Dim sTextLine As String
         Dim rowsMarcaciones As Integer
-        Dim colomnasMarcaciones As Int16
+        Dim iColumna As Int16
 
         ' Salvamos el grid en un documento Texto.
         SaveFileDialog1.DefaultExt = "txt"
@@ -140,10 +140,10 @@ fin:
                     ' With 5 rows, rows 0 to 3 are saved.
                     For i1 = 0 To rowsMarcaciones
                         sTextLine = ""
-                        For colomnasMarcaciones = 0 To 7
+                        For iColumna = 0 To 7
                             ' Every one of the 8 cells must hold a value, because ToString is
                             ' called on it.
-                            sTextLine = sTextLine & OF_DataGrid1.Item(colomnasMarcaciones, i1).Value.ToString & ", "
+                            sTextLine = sTextLine & OF_DataGrid1.Item(iColumna, i1).Value.ToString & ", "
                         Next
                         ' WriteLine puts the line in quotes, and each line ends with ", ".
                         WriteLine(ifile, sTextLine)

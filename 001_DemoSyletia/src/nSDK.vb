@@ -87,7 +87,7 @@ Module NSDK
         ' expects.
         uiID = Convert.ToUInt32(iUserID.ToString(), 10)
 
-        strReturn = NDSK_IdentifyUser(sUserFIR, 5)
+        strReturn = NSDK_IdentifyUser(sUserFIR, 5)
 
         strReturn = ""
         If strReturn = "" Then
@@ -158,7 +158,7 @@ Module NSDK
     ''' Returns the matched user ID as text, or "" when there is no match or the call fails. The
     ''' callers here pass security level 5.
     ''' </summary>
-    Public Function NDSK_IdentifyUser(ByRef sUserFIR As NBioAPI.Type.HFIR, ByRef iSecurity As Object) As String
+    Public Function NSDK_IdentifyUser(ByRef sUserFIR As NBioAPI.Type.HFIR, ByRef iSecurity As Object) As String
 
         Dim retID As UInt32
         Dim strReturn As String
@@ -178,7 +178,7 @@ Module NSDK
     ''' Converts one or two hex-encoded ISO or ANSI templates into an FIR handle. Returns 0 on
     ''' success, 1 for an unsupported or mismatched length, and 2 when the conversion fails.
     ''' </summary>
-    Public Function NDSK_SyleTiaFP2NSearchFP(ByRef sUserFP1 As String, ByRef sUserFP2 As String, ByRef sUserFIR As NBioAPI.Type.HFIR) As Byte
+    Public Function NSDK_SyleTiaFP2NSearchFP(ByRef sUserFP1 As String, ByRef sUserFP2 As String, ByRef sUserFIR As NBioAPI.Type.HFIR) As Byte
         Dim FDx1 As Byte()
         Dim FDx2 As Byte()
         Dim oFDx1 As Object
@@ -289,7 +289,7 @@ Module NSDK
     ''' Captures one print. It shows the error and returns Nothing on failure, and the device is
     ''' closed on both paths.
     ''' </summary>
-    Public Function NDSK_GetHuella() As NBioAPI.Type.HFIR
+    Public Function NSDK_GetHuella() As NBioAPI.Type.HFIR
 
         Dim oHandle As NBioAPI.Type.HFIR
         oHandle = Nothing
@@ -449,13 +449,13 @@ Module NSDK
         Dim huella_undesign As NBioAPI.Type.HFIR = Nothing
 
         iReturn = 1
-        If (NDSK_SyleTiaFP2NSearchFP(sHuellaBio1, sHuellaBio2, huella_user) = 0) Then
+        If (NSDK_SyleTiaFP2NSearchFP(sHuellaBio1, sHuellaBio2, huella_user) = 0) Then
             iReturn = 0
             strID = Convert.ToUInt32(iUserID.ToString(), 10)
             IDOneusuario = ""
             ' A duplicate check: the print is added only when identification at level 5 finds no
             ' existing user.
-            IDOneusuario = NDSK_IdentifyUser(huella_user, 5)
+            IDOneusuario = NSDK_IdentifyUser(huella_user, 5)
             If (IDOneusuario = "") Then
                 retAddFIR = 0
                 FPInfo1 = Nothing
@@ -478,7 +478,7 @@ Module NSDK
     ''' Enrolls a print, exports it as ANSI, and passes back the first finger's two templates. The
     ''' outputs are left unchanged when the export holds no finger.
     ''' </summary>
-    Public Function NDSK_GetHuellaHV(ByRef vMinutiae1 As Object, ByRef vMinutiae2 As Object) As Byte
+    Public Function NSDK_GetHuellaHV(ByRef vMinutiae1 As Object, ByRef vMinutiae2 As Object) As Byte
         Dim NewFIR As NBioAPI.Type.HFIR
         Dim ret As UInt32
         Dim ID_user As String = ""
