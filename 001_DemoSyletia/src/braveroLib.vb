@@ -74,7 +74,6 @@ Module braveroLib
             dd = Convert.ToString(tNow.Date.Day)
         End If
 
-        hh = tNow.Hour
         If tNow.Hour < 10 Then
             hh = "0" & Convert.ToString(tNow.Hour)
         Else

@@ -181,8 +181,6 @@ Module NSDK
     Public Function NSDK_SyleTiaFP2NSearchFP(ByRef sUserFP1 As String, ByRef sUserFP2 As String, ByRef sUserFIR As NBioAPI.Type.HFIR) As Byte
         Dim FDx1 As Byte()
         Dim FDx2 As Byte()
-        Dim oFDx1 As Object
-        Dim oFDx2 As Object
         Dim retEx As UInt32
         Dim i1 As Short
         Dim UnitFIR_Form As UInt32
@@ -228,24 +226,20 @@ Module NSDK
                 FDx1(i1) = Val("&H" + Mid(sUserFP1, i1 * 2 + 1, 2))
             Next
 
-            oFDx1 = CObj(FDx1)
             ' Sized from the first template's length, which equals the second's after the check
             ' above. When the second is empty the loop runs zero times.
             ReDim FDx2(Len(sUserFP1) / 2 - 1)
             For i1 = 0 To Len(sUserFP2) / 2 - 1
                 FDx2(i1) = Val("&H" + Mid(sUserFP2, i1 * 2 + 1, 2))
             Next
-            oFDx2 = CObj(FDx2)
-            Dim b As Boolean = True
-            Dim i As Int32 = 0
             ' Only the second buffer is converted in this branch, and only the first in the other.
             If sUserFP2 <> "" Then
                 Dim OutHandle2 As NBioAPI.Type.HFIR = Nothing
-                retEx = m_Export.FDxToNBioBSPEx(CType(oFDx2, Byte()), UnitFIR_Form, FDxType, 2, OutHandle2)
+                retEx = m_Export.FDxToNBioBSPEx(FDx2, UnitFIR_Form, FDxType, 2, OutHandle2)
                 sUserFIR = OutHandle2
             Else
                 Dim OutHandle2 As NBioAPI.Type.HFIR = Nothing
-                retEx = m_Export.FDxToNBioBSPEx(CType(oFDx1, Byte()), UnitFIR_Form, FDxType, 2, OutHandle2)
+                retEx = m_Export.FDxToNBioBSPEx(FDx1, UnitFIR_Form, FDxType, 2, OutHandle2)
 
                 m_BioAPI.GetTextFIRFromHandle(OutHandle2, OutTextFIR, True)
 
@@ -389,9 +383,9 @@ Module NSDK
         ' The form reads the enrolled print from these two fields after this call.
         frmDemoSyleTia2.string_hfir_global = oText.TextFIR.ToString
         frmDemoSyleTia2.hfir_global = TheCapturedFIR
-        m_AddInputFIR.Form = CType(NBioAPI.Type.INPUT_FIR_FORM.HANDLE, NBioAPI.Type.INPUT_FIR_FORM)
+        m_AddInputFIR.Form = NBioAPI.Type.INPUT_FIR_FORM.HANDLE
         m_AddInputFIR.InputFIR.FIRinBSP = TheCapturedFIR
-        m_VerifyInputFIR.Form = CType(NBioAPI.Type.INPUT_FIR_FORM.HANDLE, NBioAPI.Type.INPUT_FIR_FORM)
+        m_VerifyInputFIR.Form = NBioAPI.Type.INPUT_FIR_FORM.HANDLE
         m_VerifyInputFIR.InputFIR.FIRinBSP = pAuditData
 
         ' Compares the enrolled handle with the audit data captured during the same enroll.
