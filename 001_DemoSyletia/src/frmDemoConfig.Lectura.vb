@@ -233,7 +233,7 @@ Partial Public Class frmDemoConfig
 
             ' A pause of up to 500 DoEvents passes between requests. Timer1 ticks handled inside
             ' DoEvents also lower tTimeOut, so the pause can end sooner.
-            tTimeOut = 500
+            tTimeOut = ESP_ENTRE_PREG
             Do While (tTimeOut <> 0)
                 tTimeOut = tTimeOut - 1
                 Call Application.DoEvents()
@@ -356,7 +356,7 @@ ErrorHand:
             ' in the SetConfig handlers reads the text back as 10.
             pcFila(iAddr) = "&H" + LTrim(Strings.Right("00" + Hex(frmDemoSyleTia2.ucGetConfigVal), 2))
 
-            tTimeOut = 500
+            tTimeOut = ESP_ENTRE_PREG
             Do While (tTimeOut <> 0)
                 tTimeOut = tTimeOut - 1
                 Call Application.DoEvents()

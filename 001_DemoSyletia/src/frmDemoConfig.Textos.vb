@@ -12,10 +12,10 @@ Partial Public Class frmDemoConfig
         ' set until IniMis runs again. Any value other than 2 or 3, including 0 or an unknown
         ' type, falls back to the type-1 message blocks.
         Select Case frmDemoSyleTia2.m_iTipHard
-            Case 2
+            Case TIP_KBIO2_ON
                 nIni = INI_MIS_PARCFG2
                 nIniTip = INI_MIS_TIP_CFG2
-            Case 3
+            Case TIP_KBIO2_OF
                 nIni = INI_MIS_PARCFG3
                 nIniTip = INI_MIS_TIP_CFG3
             Case Else
@@ -25,7 +25,7 @@ Partial Public Class frmDemoConfig
 		
 		' The window title is the same message for every hardware type. Only the parameter
 		' captions and their tooltips depend on the type.
-		Me.Text = frmDemoSyleTia2.GetMis(415)
+		Me.Text = frmDemoSyleTia2.GetMis(INI_MIS_WIN2)
 
 		' Each label takes the entry at block start plus its own index, so every block must hold
 		' 40 consecutive messages. For example, with a block start of 100, lParCfg_0 reads entry

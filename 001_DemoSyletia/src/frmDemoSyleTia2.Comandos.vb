@@ -592,7 +592,7 @@ ErrHand:
 					GetAddress(bAdd0, bAdd1)
 					iRet = BioKSP.EnableOptBar(bAdd0, bAdd1)
 				ElseIf tTOutFinMis = 1 Then 
-					If m_iTipHard = 1 And chkAutoWriteDisplay.CheckState = System.Windows.Forms.CheckState.Checked Then
+					If m_iTipHard = TIP_SYLETIA2 And chkAutoWriteDisplay.CheckState = System.Windows.Forms.CheckState.Checked Then
 						GetAddress(bAdd0, bAdd1)
 						iRet = BioKSP.WriteDisplay2(bAdd0, bAdd1, GetMis( 250), 0, 0)
 					End If
@@ -609,7 +609,7 @@ ErrHand:
 				If tTOutFinMis = 2 Then 
 					iRet = BioNET.EnableOptBar()
 				ElseIf tTOutFinMis = 1 Then 
-					If m_iTipHard = 1 And chkAutoWriteDisplay.Checked = True Then
+					If m_iTipHard = TIP_SYLETIA2 And chkAutoWriteDisplay.Checked = True Then
 						iRet = BioNET.WriteDisplay2(GetMis( 250), 0, 0)
 					End If
 				End If

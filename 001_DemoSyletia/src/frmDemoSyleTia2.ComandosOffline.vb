@@ -571,7 +571,7 @@ Bien:
         End If
         ' Mode 1 leaves m_iTipHard as "3". Mode 0 in cmdSetUpKBio2On sets "2" and also runs
         ' IniMisKBio2.
-        m_iTipHard = 3
+        m_iTipHard = TIP_KBIO2_OF
         SetTextStatus("SetUpKBIO2[1]: " & err)
     End Sub
 
@@ -589,7 +589,7 @@ Bien:
         Else
             err = BioNET.SetUpKBio2(0)
         End If
-        m_iTipHard = 2
+        m_iTipHard = TIP_KBIO2_ON
         ' Runs after the mode switch is sent, whatever err returned.
         IniMisKBio2()
         SetTextStatus("SetUpKBIO2[0]: " & err)

@@ -213,7 +213,7 @@ Partial Public Class frmDemoSyleTia2
             ' m_iTipHard is a String compared with a number, so it must hold numeric text. When it
             ' equals 3 the selected tab is ignored and every capture goes through the two-slot
             ' rotation below.
-            If m_iTipHard <> 3 Then
+            If m_iTipHard <> TIP_KBIO2_OF Then
                 Select Case m_iSelTab1
                     Case 0 'Adquisición
                         ' The template is the 808 characters from position 18. A shorter Data

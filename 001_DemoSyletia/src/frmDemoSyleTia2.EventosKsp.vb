@@ -442,9 +442,9 @@ Partial Public Class frmDemoSyleTia2
 
         ' Only hardware types 1 (display) and 2 (digital outputs) act. Any other value leaves only
         ' tTOutFinMis set.
-        If m_iTipHard = 1 Then
+        If m_iTipHard = TIP_SYLETIA2 Then
             resp = BioKSP.WriteDisplay2(uiAppId, uiNodeId, vMsg, 35, 2)
-        ElseIf m_iTipHard = 2 Then
+        ElseIf m_iTipHard = TIP_KBIO2_ON Then
             ' The flag is raised before the first output is sent and is cleared elsewhere when the
             ' answer arrives. The second output is switched only after that, or once Timer1 has
             ' brought tTimeOut to zero. DoEvents keeps the form and its other event handlers
@@ -478,9 +478,9 @@ Partial Public Class frmDemoSyleTia2
 
         tTOutFinMis = 40
 
-        If m_iTipHard = 1 Then
+        If m_iTipHard = TIP_SYLETIA2 Then
             resp = BioNET.WriteDisplay2(vMsg, 35, 2)
-        ElseIf m_iTipHard = 2 Then
+        ElseIf m_iTipHard = TIP_KBIO2_ON Then
             ' Same wait as the KSP version, through the BioNET port.
             bEspAnsActDigOut = True
             tTimeOut = 10
@@ -498,11 +498,11 @@ Partial Public Class frmDemoSyleTia2
         Dim vMsg As String
 
         tTOutFinMis = 40
-        If m_iTipHard = 1 Then
+        If m_iTipHard = TIP_SYLETIA2 Then
             vMsg = GetMis(255)
             tTOutFinMis = 40
             resp = BioKSP.WriteDisplay2(uiAppId, uiNodeId, vMsg, 35, 7)
-        ElseIf m_iTipHard = 2 Then
+        ElseIf m_iTipHard = TIP_KBIO2_ON Then
             ' Same wait pattern as the welcome, with different outputs and arguments.
             bEspAnsActDigOut = True
             tTimeOut = 10
@@ -522,11 +522,11 @@ Partial Public Class frmDemoSyleTia2
         Dim vMsg As String
 
         tTOutFinMis = 40
-        If m_iTipHard = 1 Then
+        If m_iTipHard = TIP_SYLETIA2 Then
             vMsg = GetMis(255)
             tTOutFinMis = 40
             resp = BioNET.WriteDisplay2(vMsg, 35, 7)
-        ElseIf m_iTipHard = 2 Then
+        ElseIf m_iTipHard = TIP_KBIO2_ON Then
             bEspAnsActDigOut = True
             tTimeOut = 10
             resp = BioNET.ActivateDigitalOutput(1, 6)

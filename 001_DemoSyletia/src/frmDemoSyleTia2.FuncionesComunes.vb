@@ -136,21 +136,21 @@ Partial Public Class frmDemoSyleTia2 : Inherits System.Windows.Forms.Form
         ' Ajuste del panel activo, ofline o hamster
         Select Case m_iTipHard
             ' Any type other than 2 or 3 gets the same panel and commands as type 1.
-            Case Is = 1 ' Si es un Kaptor Bio2
+            Case Is = TIP_SYLETIA2 ' Si es un Kaptor Bio2
                 frmEquipOn.Visible = True
                 frmEquipOff.Visible = False
                 bSyleTia2 = bActivate
                 bHamster = False
                 bOffline = False
 
-            Case Is = 2 ' Si es un Hamster 
+            Case Is = TIP_KBIO2_ON ' Si es un Hamster 
                 frmEquipOn.Visible = True
                 frmEquipOff.Visible = False
                 bSyleTia2 = False
                 bHamster = bActivate
                 bOffline = False
 
-            Case Is = 3 ' Si es un equipo offline
+            Case Is = TIP_KBIO2_OF ' Si es un equipo offline
                 frmEquipOn.Visible = False
                 frmEquipOff.Visible = True
                 bSyleTia2 = False
@@ -526,7 +526,7 @@ Partial Public Class frmDemoSyleTia2 : Inherits System.Windows.Forms.Form
         End If
         ' The type is set before IniMisSyleTia2 and EnableButtons so the Kaptor Bio2 panel is
         ' shown, whatever iResFun returned.
-        m_iTipHard = 1
+        m_iTipHard = TIP_SYLETIA2
         ' Inicializacion de la Base de Datos Syletia
         IniMisSyleTia2()
         EnableButtons()
@@ -542,7 +542,7 @@ Partial Public Class frmDemoSyleTia2 : Inherits System.Windows.Forms.Form
         ' the 808 characters from position 18.
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
             ' Offline units (type 3) always fill the enrolment pair, whatever tab is selected.
-            If Not m_iTipHard = 3 Then
+            If Not m_iTipHard = TIP_KBIO2_OF Then
                 ' Se recibio la imagen de una huella Kaptor Bio, tomarla   
                 ' Data -> N_FIR (8) + FIR      
                 Select Case m_iSelTab1

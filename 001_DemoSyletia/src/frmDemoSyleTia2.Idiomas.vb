@@ -28,7 +28,7 @@ Partial Public Class frmDemoSyleTia2
             If strIni = Dir(xSourcePath & strIni, FileAttribute.Normal) And strBmp = Dir(xSourcePath & strBmp, FileAttribute.Normal) Then
                 FileOpen((InFile), (xSourcePath & strIni), OpenMode.Input)
                 ' Messages are numbered from 1, at most 799 per file.
-                Do While Not EOF(InFile) And iNumLin < 800
+                Do While Not EOF(InFile) And iNumLin < MAX_NUM_MIS
                     sInData = LineInput(InFile)
                     ' A line ending in "~" continues on the next line, and that "~" becomes a line
                     ' break, e.g. "Hola~" + "amigo" gives "Hola" CRLF "amigo". Continuation lines

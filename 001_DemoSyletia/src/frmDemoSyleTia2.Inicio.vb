@@ -59,7 +59,7 @@ Partial Public Class frmDemoSyleTia2
         m_iSelTab1 = SSTab1.SelectedIndex
 
         'Solo lectora de huella. (ESP)
-        Me.m_iTipHard = 1
+        Me.m_iTipHard = TIP_SYLETIA2
         'default user id. user=0
         txtUserId.Text = "0001"
         txtUserNum.Text = "0"

@@ -270,7 +270,7 @@ Partial Public Class frmDemoSyleTia2
 
 		' A value of 2 selects the KBio2 texts. Every other value, including 0, falls through to
 		' the SyleTia2 texts.
-		If m_iTipHard = 2 Then
+		If m_iTipHard = TIP_KBIO2_ON Then
 			Call IniMisKBio2()
 		Else
 			Call IniMisSyleTia2()

@@ -14,7 +14,7 @@ Partial Public Class frmDemoSyleTia2
     ''' <summary>
     ''' Bounds are upper indices, giving 7 languages (0 to 6) by 801 messages (0 to 800).
     ''' </summary>
-    Private m_sMisApli As String(,) = New String(MAX_IDIOMA - 1, 800) {}
+    Private m_sMisApli As String(,) = New String(MAX_IDIOMA - 1, MAX_NUM_MIS) {}
 
 #End Region
 
