@@ -11,7 +11,7 @@ Partial Public Class frmDemoSyleTia2
 #End Region 
 	
 	
-#Region "Seccion codigo en step 14, Applications - Syletia"
+#Region "Applications - Syletia"
 	
 	''' <summary>
 	''' Captions and the tooltip come from GetMis message ids 230-234, so this must run again
