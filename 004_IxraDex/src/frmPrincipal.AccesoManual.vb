@@ -156,7 +156,7 @@ Partial Public Class frmPrincipal
         End If
 
       Else
-        'BUG#0004563/RQ#00003469: Si no chequeamos TerminalSalidaPredeterminada, existen posibilidades
+        'Si no chequeamos TerminalSalidaPredeterminada, existen posibilidades
         'de que pueda retornar null, lo que provoca que más adelante CodTerminal, elemento no nullable y a 0
         'en este punto, intente parsear el Code retornado, generando InvalidCastException.
         oConsulta = EjecutarConsultaPrimeraColumna(General.oConexion, GesParametros.Tipo, "Select Nombre from Terminales where Codigo=" & CodTerminal, Nothing, FicheroLog)
