@@ -119,7 +119,7 @@ Module Principal
         Dim dominio As AppDomain = AppDomain.CurrentDomain
         ' The handler is registered before the form starts, so unhandled errors on any thread are
         ' logged. The process still ends afterwards.
-        AddHandler dominio.UnhandledException, AddressOf MyHandler
+        AddHandler dominio.UnhandledException, AddressOf RegistrarExcepcionNoControlada
 
         Try
             Application.Run(New frmPrincipal())
@@ -128,7 +128,7 @@ Module Principal
         End Try
     End Sub
 
-    Public Sub MyHandler(ByVal sender As Object, ByVal args As UnhandledExceptionEventArgs)
+    Public Sub RegistrarExcepcionNoControlada(ByVal sender As Object, ByVal args As UnhandledExceptionEventArgs)
         Dim e As Exception = DirectCast(args.ExceptionObject, Exception)
         Funciones.RegistrarLog(e.Message, "Main", "UnhandledException")
     End Sub

@@ -167,7 +167,7 @@ Partial Public Class frmConfiguracion
     End Sub
 
 
-    Private Function SeleccionarTerminal(ByVal kontrol As EditBox, ByRef CodTerminal As Long, ByRef NombreTerminal As String) As Boolean
+    Private Function SeleccionarTerminal(ByVal CajaTexto As EditBox, ByRef CodTerminal As Long, ByRef NombreTerminal As String) As Boolean
         Dim Frm As JaltaNix.Comun.SimuladorCombo.AmCombo = Nothing
         Dim CodigoEntrada As Byte = 0   ' Codigo de la entrada
         Dim TipoTerminal As TiposGenerales.TETerminal = TiposGenerales.TETerminal.None
@@ -203,24 +203,24 @@ Partial Public Class frmConfiguracion
                 ' A non-numeric type leaves tipoTer at 0, and any type not listed below goes to
                 ' Case Else, which disables the matching manual reader box.
                 TipoTerminal = CType(tipoTer, TiposGenerales.TETerminal)
-                kontrol.Text = Frm.Valor(2)
+                CajaTexto.Text = Frm.Valor(2)
                 ' The Tag keeps the selected terminal code for later use, separate from the
                 ' displayed name.
-                kontrol.Tag = CodTerminal
+                CajaTexto.Tag = CodTerminal
                 ' Only the two manual terminal boxes have a linked reader box, matched by control
                 ' name without regard to case. Any other control only receives the text and tag.
                 Select Case TipoTerminal
                     Case TiposGenerales.TETerminal.AccesoEntrada, TiposGenerales.TETerminal.AccesoSalida, _
                       TiposGenerales.TETerminal.AccesoTelefonico, TiposGenerales.TETerminal.BiometricoEntrada, TiposGenerales.TETerminal.BiometricoSalida, TiposGenerales.TETerminal.EntradaSalidaManual
-                        If kontrol.Name.ToUpper = txtTerminalEntradaManual.Name.ToUpper Then
+                        If CajaTexto.Name.ToUpper = txtTerminalEntradaManual.Name.ToUpper Then
                             txtLectorEntradaManual.Enabled = True
-                        ElseIf kontrol.Name.ToUpper = txtTerminalSalidaManual.Name.ToUpper Then
+                        ElseIf CajaTexto.Name.ToUpper = txtTerminalSalidaManual.Name.ToUpper Then
                             txtLectorSalidaManual.Enabled = True
                         End If
                     Case Else
-                        If kontrol.Name.ToUpper = txtTerminalEntradaManual.Name.ToUpper Then
+                        If CajaTexto.Name.ToUpper = txtTerminalEntradaManual.Name.ToUpper Then
                             txtLectorEntradaManual.Enabled = False
-                        ElseIf kontrol.Name.ToUpper = txtTerminalSalidaManual.Name.ToUpper Then
+                        ElseIf CajaTexto.Name.ToUpper = txtTerminalSalidaManual.Name.ToUpper Then
                             txtLectorSalidaManual.Enabled = False
                         End If
                 End Select
@@ -231,7 +231,7 @@ Partial Public Class frmConfiguracion
         End Try
     End Function
 
-    Private Function SeleccionarLector(ByVal kontrol As EditBox, ByVal CodTerminal As Long, ByRef CodLector As Long, _
+    Private Function SeleccionarLector(ByVal CajaTexto As EditBox, ByVal CodTerminal As Long, ByRef CodLector As Long, _
     ByRef NombreLector As String) As Boolean
         Dim Frm As JaltaNix.Comun.SimuladorCombo.AmCombo = Nothing
         Dim Sql As String = String.Empty
@@ -262,8 +262,8 @@ Partial Public Class frmConfiguracion
             End With
             If Long.TryParse(Frm.Valor(1), CodLector) Then
                 Byte.TryParse(Frm.Valor(3), TipoAcceso)
-                kontrol.Text = Frm.Valor(2)
-                kontrol.Tag = CodLector
+                CajaTexto.Text = Frm.Valor(2)
+                CajaTexto.Tag = CodLector
             End If
         Catch ex As Exception
             UtilidadesAccesos.ProcesarError(ex.Message, NombreFormulario, "SeleccionarLector", _

@@ -28,10 +28,10 @@ Partial Public Class frmConfiguracion
 #Region " Parametros - PRESENCIA "
 #Region " Parametros - PRESENCIA - Entrada Manual "
     Private Sub txtTerminalEntradaManual_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTerminalEntradaManual.Click
-        Dim IdLector As Long = 0
-        Dim DescLector As String = String.Empty
+        Dim IdTerminal As Long = 0
+        Dim NombreTerminal As String = String.Empty
         Try
-            Call SeleccionarTerminal(txtTerminalEntradaManual, IdLector, DescLector)
+            Call SeleccionarTerminal(txtTerminalEntradaManual, IdTerminal, NombreTerminal)
         Catch ex As Exception
             ' The last argument is True except when ModoDepuracion is set.
             Call ProcesarError(ex.Message, NombreFormulario, "txtTerminalEntradaManual_Click", MessageBoxButtons.OK, MessageBoxIcon.Error, True, IIf(ModoDepuracion, False, True))
@@ -58,10 +58,10 @@ Partial Public Class frmConfiguracion
 #End Region
 #Region " Parametros - PRESENCIA - Salida Manual "
     Private Sub txtTerminalSalidaManual_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTerminalSalidaManual.Click
-        Dim IdLector As Long = 0
-        Dim DescLector As String = String.Empty
+        Dim IdTerminal As Long = 0
+        Dim NombreTerminal As String = String.Empty
         Try
-            Call SeleccionarTerminal(txtTerminalSalidaManual, IdLector, DescLector)
+            Call SeleccionarTerminal(txtTerminalSalidaManual, IdTerminal, NombreTerminal)
         Catch ex As Exception
             Call ProcesarError(ex.Message, NombreFormulario, "txtTerminalSalidaManual_Click", MessageBoxButtons.OK, MessageBoxIcon.Error, True, IIf(ModoDepuracion, False, True))
         End Try

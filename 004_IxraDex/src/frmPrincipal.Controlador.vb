@@ -32,9 +32,7 @@ Partial Public Class frmPrincipal
         Dim fila As GridEXRow
         Dim DetallesRechazo As String
         Dim imagen As System.Drawing.Image
-        Dim DevolverCliente As System.IntPtr
 
-        DevolverCliente = Nothing
         imagen = Nothing
 
         Dim oCallBack As AñadirLineaAccesoCallBack = Nothing
@@ -135,9 +133,9 @@ Partial Public Class frmPrincipal
 
                         ' GetThumbnailImage returns a new 50x50 bitmap, stretched to that size
                         ' whatever the photo's shape. Because of that, the full image can be
-                        ' disposed in Finally while the cell keeps the thumbnail. DevolverCliente
+                        ' disposed in Finally while the cell keeps the thumbnail. The callback data
                         ' is IntPtr.Zero, as the method requires.
-                        fila.Cells("Foto").Value = imagen.GetThumbnailImage(50, 50, Nothing, DevolverCliente)
+                        fila.Cells("Foto").Value = imagen.GetThumbnailImage(50, 50, Nothing, IntPtr.Zero)
                     End If
                 End If
 

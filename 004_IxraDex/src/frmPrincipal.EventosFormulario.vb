@@ -122,7 +122,7 @@ Partial Public Class frmPrincipal
 
             ' The result includes this process, so more than one match means another instance is
             ' already running.
-            Procesos = Process.GetProcessesByName(Application.ProductName.ToString)
+            Procesos = Process.GetProcessesByName(Application.ProductName)
             If Procesos.Length > 1 Then
                 MessageBox.Show("La aplicación controlador ya esta activa.", "Am/Controlador", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Salir()

@@ -84,7 +84,7 @@ Partial Public Class frmPrincipal
                 'Recorrer los terminales
                 For Each dr In dt.Rows
 
-                    Dim TipoTerminal As TETerminal = 0
+                    Dim TipoTerminal As TETerminal = TETerminal.None
                     Dim bValorTipoTerminal As Byte = 0
                     ' TipoTerminal is only converted when the stored value fits in a Byte.
                     ' Otherwise it stays 0.
@@ -259,7 +259,7 @@ Partial Public Class frmPrincipal
     ''' Builds one relay test button at the given position. It is the same size as btnConectar,
     ''' starts disabled and is wired to ProcesarPeticionBotonRele.
     ''' </summary>
-    Private Function CrearBoton(ByVal CodTerminal As Long, TipoPeticion As String, ByVal CodLector As String, ByVal Nombre As String, ByVal PosLeft As Integer, ByVal PostTop As Integer) As Janus.Windows.EditControls.UIButton
+    Private Function CrearBoton(ByVal CodTerminal As Long, TipoPeticion As String, ByVal DireccionHW As String, ByVal Nombre As String, ByVal PosLeft As Integer, ByVal PosTop As Integer) As Janus.Windows.EditControls.UIButton
         Dim oNuevoControl As Janus.Windows.EditControls.UIButton = Nothing
         Dim sTag As String = String.Empty
 
@@ -281,16 +281,16 @@ Partial Public Class frmPrincipal
 
             ' The tag is the only data a relay button hands to ProcesarPeticion. It holds the
             ' request type padded to ten characters, then the terminal code, a semicolon and the
-            ' value passed as CodLector. For example, terminal 7 of type RELE_SSBIO with an empty
-            ' CodLector gives "RELE_SSBIO7;". A type longer than ten characters is not cut, so the
+            ' value passed as DireccionHW. For example, terminal 7 of type RELE_SSBIO with an empty
+            ' DireccionHW gives "RELE_SSBIO7;". A type longer than ten characters is not cut, so the
             ' terminal code would then start later in the string.
-            sTag = sTag & CodTerminal & ";" & CodLector
+            sTag = sTag & CodTerminal & ";" & DireccionHW
 
             oNuevoControl.Tag = sTag
             oNuevoControl.Width = btnConectar.Width
             oNuevoControl.Height = btnConectar.Height
             oNuevoControl.Left = PosLeft
-            oNuevoControl.Top = PostTop
+            oNuevoControl.Top = PosTop
 
             oNuevoControl.Visible = True
             oNuevoControl.VisualStyleManager = vsmPerfil

@@ -15,7 +15,7 @@ Public Class frmSeguimiento
     Private GesParametros As Parametros
 
 
-    Private Sub frmAntiPassBack_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmSeguimiento_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         'Activacion del formulario de Antipassback
         Dim FicParam As String = String.Empty
@@ -84,7 +84,6 @@ Public Class frmSeguimiento
         Dim FechaRecuperada As Date
         Dim fGrid As GridEXRow
         Dim CodTarjeta As Long
-        Dim funcallback As Image.GetThumbnailImageAbort
         btEstado = Nothing
         Dentro = String.Empty
         RutaFoto = String.Empty
@@ -141,7 +140,7 @@ Public Class frmSeguimiento
             ' The grid is emptied before the query, so a query that returns nothing or fails
             ' leaves the grid empty.
             jgVisor.ClearItems()
-            dtDatos = UtilidadesAccesos.ObtenerTablaDatos(General.oConexion, GesParametros.Tipo, Sql.ToString, Nothing, FicheroLog)
+            dtDatos = UtilidadesAccesos.ObtenerTablaDatos(General.oConexion, GesParametros.Tipo, Sql, Nothing, FicheroLog)
 
             If dtDatos IsNot Nothing Then
                 If dtDatos.Rows.Count > 0 Then
@@ -209,7 +208,7 @@ Public Class frmSeguimiento
                                 Imagen = System.Drawing.Image.FromFile(RutaFoto)
                                 ' The grid shows a 50x50 thumbnail; RutaFoto itself is kept in its
                                 ' own column.
-                                fGrid.Cells("Foto").Value = Imagen.GetThumbnailImage(50, 50, funcallback, New System.IntPtr)
+                                fGrid.Cells("Foto").Value = Imagen.GetThumbnailImage(50, 50, Nothing, New System.IntPtr)
                                 Imagen.Dispose()
                             End If
                         End If
@@ -247,7 +246,7 @@ Public Class frmSeguimiento
         Dim btEstado As Byte
         Dim dtFecha As Date
         Dim iFila As Long = 0
-        Dim iCorrectas As Integer
+        Dim iErrores As Integer
         Dim btEstadoDest As Byte
         Dim lngRegistros As Long
         Dim lngAfectados As Long
@@ -261,7 +260,7 @@ Public Class frmSeguimiento
         btEstadoDest = Nothing
         btEstado = Nothing
         lngAfectados = Nothing
-        iCorrectas = 0
+        iErrores = 0
         Dim Sel As Boolean = False
         Dim CodTarjeta As Long
 
@@ -329,8 +328,8 @@ Public Class frmSeguimiento
                                 End If
                                 Long.TryParse(EjecutarConsultaSinResultados(General.oConexion, GesParametros.Tipo, Sql, Nothing, FicheroLog, 0).ToString, lngAfectados)
                                 ' The returned value is read as the number of rows affected. An
-                                ' update that touches no row adds one to iCorrectas.
-                                If lngAfectados < 1 Then iCorrectas += 1
+                                ' update that touches no row adds one to iErrores.
+                                If lngAfectados < 1 Then iErrores += 1
                             End If
                         End If
                     End If
@@ -340,13 +339,13 @@ Public Class frmSeguimiento
             End If
 
         Catch ex As Exception
-            iCorrectas += 1
+            iErrores += 1
             UtilidadesAccesos.ProcesarError(ex.Message, NombreFormulario, "Procesar", MessageBoxButtons.OK, MessageBoxIcon.Error, True, _
           IIf(ModoDepuracion, False, True))
         Finally
             ' This runs in Finally, so one of the two messages also appears after an exception has
             ' already been reported.
-            If iCorrectas = 0 Then
+            If iErrores = 0 Then
                 MessageBox.Show("El proceso ha concluido satisfactoriamente", "Reset AntiPassBack", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("El proceso ha concluido con errores", "Reset AntiPassBack", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -354,7 +353,7 @@ Public Class frmSeguimiento
         End Try
 
         ' True only when no processed update affected zero rows and no exception occurred.
-        Return iCorrectas = 0
+        Return iErrores = 0
 
     End Function
 
