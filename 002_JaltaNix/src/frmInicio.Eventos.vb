@@ -178,11 +178,7 @@ Partial Public Class frmInicio
     RevisarEstructura()
   End Sub
 
-  ''' <summary>
-  ''' The sub name says tsmbConvertirSQL, but the item it handles is tsmTraspasarSQL. Search by the
-  ''' Handles clause, not the sub name.
-  ''' </summary>
-  Private Sub tsmbConvertirSQL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTraspasarSQL.Click
+  Private Sub tsmTraspasarSQL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTraspasarSQL.Click
     ConvertirDatosAccessSQL()
   End Sub
 

@@ -32,16 +32,16 @@ Partial Public Class frmInicio
     ''' </summary>
     Public Sub EmpresaActiva()
         Try
-            Dim TerminalServer As String
+            Dim SufijoTS As String
             Dim TipoBaseDatos As String
 
             ' Example: version 3.2 with the Terminal Server file and SQL Server shows "3.2 TS
             ' SQLSERVER". Without either, only the version is shown.
-            If ExisteFicheroTerminalServer() Then TerminalServer = " TS" Else TerminalServer = ""
+            If ExisteFicheroTerminalServer() Then SufijoTS = " TS" Else SufijoTS = ""
             If Bases.SQLServer Then TipoBaseDatos = " SQLSERVER" Else TipoBaseDatos = ""
 
             ' The version label is left unchanged when there is no Aplicación object.
-            If Principal.Aplicación IsNot Nothing Then lblVersion.Text = Principal.Aplicación.Version & TerminalServer & TipoBaseDatos
+            If Principal.Aplicación IsNot Nothing Then lblVersion.Text = Principal.Aplicación.Version & SufijoTS & TipoBaseDatos
             ' An empty connection string on Activa means no company is active. The labels show
             ' that state and HayBase stays False.
             If Bases.Bases("Activa").CadenaConexión = "" Then
@@ -71,11 +71,11 @@ Partial Public Class frmInicio
                 End If
 
             End If
-            lblDetalle.Text = TerminalServer & TipoBaseDatos
-        Catch excepTabla As Exception
+            lblDetalle.Text = SufijoTS & TipoBaseDatos
+        Catch ex As Exception
             ' Errors are reported with the form name and the routine name so the message
             ' identifies where it happened.
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "EmpresaActiva", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "EmpresaActiva", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -96,8 +96,8 @@ Partial Public Class frmInicio
                 MessageBox.Show("Ocurrió un error y no se podrá crear una nueva empresa.", "Activar Empresa", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "CREAR EMPRESA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "CREAR EMPRESA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         Finally
             CrearBD = Nothing
         End Try
@@ -115,8 +115,8 @@ Partial Public Class frmInicio
             Else
                 MessageBox.Show("Ocurrió un error y no se podrá activar la empresa.", "Activar Empresa", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "ACTIVAR EMPRESA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "ACTIVAR EMPRESA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         Finally
             CrearBD = Nothing
         End Try
@@ -131,8 +131,8 @@ Partial Public Class frmInicio
             Else
                 MessageBox.Show("Ocurrió un error al intentar crear directorio de datos.", "Crear Directorio", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "DIRECTORIO", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "DIRECTORIO", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         Finally
             Directorio = Nothing
         End Try
@@ -156,8 +156,8 @@ Partial Public Class frmInicio
             Else
                 MessageBox.Show("Ocurrió un error al intentar ubicar las bases de datos.", "Ubicar Bases de Datos", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "UBICAR DATOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "UBICAR DATOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         Finally
             Ubicar = Nothing
         End Try
@@ -197,8 +197,8 @@ Partial Public Class frmInicio
             CMJornadas.ControlUsuario(Usuario)
             CMJornadas.MostrarZonasHorarias(Me, False)
 
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "ZONAS HORARIAS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "ZONAS HORARIAS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -207,8 +207,8 @@ Partial Public Class frmInicio
             CMJornadas.ControlBasesDatos(Bases)
             CMJornadas.ControlUsuario(Usuario)
             CMJornadas.MostrarCalendarios(Me, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "CALENDARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "CALENDARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -221,8 +221,8 @@ Partial Public Class frmInicio
             CMPersonal.ControlCristalReport(CristalReport)
 
             CMPersonal.MostrarCentros(Me, 0, 0, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "CALENDARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "CALENDARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -237,8 +237,8 @@ Partial Public Class frmInicio
             CMPersonal.ControlCristalReport(CristalReport)
 
             CMPersonal.MostrarPersonalCentros(Me, 0, 0, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "CALENDARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "CALENDARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -248,8 +248,8 @@ Partial Public Class frmInicio
             CMJornadas.ControlUsuario(Usuario)
             CMJornadas.MostrarGrupos(Me, False)
 
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "GRUPOS ACCESO", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "GRUPOS ACCESO", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -282,8 +282,8 @@ Partial Public Class frmInicio
                 Bases.Bases("InformesAuxiliar").Conexión.CommandTimeout = 0
             End If
 
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "REVISAR ESTRUCTURA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "REVISAR ESTRUCTURA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         Finally
             RevisarBD = Nothing
         End Try
@@ -301,8 +301,8 @@ Partial Public Class frmInicio
             Else
                 MessageBox.Show("Ocurrió un error al intentar convertir la bases de datos a sql server.", "Conversión de base de datos", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "TRASPASAR DATOS A SQL SERVER", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "TRASPASAR DATOS A SQL SERVER", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         Finally
             ConvertirBD = Nothing
         End Try
@@ -313,8 +313,8 @@ Partial Public Class frmInicio
             CMPersonal.ControlBasesDatos(Bases)
             CMPersonal.ControlUsuario(Usuario)
             CMPersonal.MostrarGruposPersonal(Me, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "GRUPOS USUARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "GRUPOS USUARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -324,8 +324,8 @@ Partial Public Class frmInicio
             CMPersonal.ControlUsuario(Usuario)
             CMPersonal.ControlCristalReport(CristalReport)
             CMPersonal.MostrarPersonal(Me, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "USUARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "USUARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -334,8 +334,8 @@ Partial Public Class frmInicio
             CMPersonal.ControlBasesDatos(Bases)
             CMPersonal.ControlUsuario(Usuario)
             CMPersonal.MostrarTarjetas(Me, 0, 0, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "TARJETAS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "TARJETAS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -348,8 +348,8 @@ Partial Public Class frmInicio
             CMTerminales.ControlBasesDatos(Bases)
             CMTerminales.ControlUsuario(Usuario)
             CMTerminales.MostrarTerminales(Me, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "PUNTOS DE CONTROL", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "PUNTOS DE CONTROL", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -358,8 +358,8 @@ Partial Public Class frmInicio
             CMTerminales.ControlBasesDatos(Bases)
             CMTerminales.ControlUsuario(Usuario)
             CMTerminales.MostrarRecintos(Me, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "RECINTOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "RECINTOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -368,8 +368,8 @@ Partial Public Class frmInicio
             CMTerminales.ControlBasesDatos(Bases)
             CMTerminales.ControlUsuario(Usuario)
             CMTerminales.MostrarNiveles(Me, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "NIVELES", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "NIVELES", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -383,8 +383,8 @@ Partial Public Class frmInicio
             CMParametros.ControlUsuario(Usuario)
             CMParametros.MostrarParametros(Me, False)
 
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "Parametros", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Parametros", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -397,8 +397,8 @@ Partial Public Class frmInicio
             CMControlAccesos.ControlBasesDatos(Bases)
             CMControlAccesos.ControlUsuario(Usuario)
             CMControlAccesos.MostrarMantAccesos(Me, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "Accesos", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Accesos", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -407,8 +407,8 @@ Partial Public Class frmInicio
             CMControlAccesos.ControlBasesDatos(Bases)
             CMControlAccesos.ControlUsuario(Usuario)
             CMControlAccesos.MostrarSeguimiento(Me, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "Seguimiento", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Seguimiento", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -418,8 +418,8 @@ Partial Public Class frmInicio
             CMControlAccesos.ControlUsuario(Usuario)
 
             CMControlAccesos.MostrarAccesosDiario(Me, False)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "Accesos Diario", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "Accesos Diario", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 

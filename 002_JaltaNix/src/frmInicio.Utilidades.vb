@@ -34,8 +34,8 @@ Partial Public Class frmInicio
             Else
                 MessageBox.Show("Ocurrió un error y no se podrá borrar la empresa.", "Borrar Empresa", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "BORRAR EMPRESA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "BORRAR EMPRESA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         Finally
             BorrarBD = Nothing
         End Try
@@ -50,8 +50,8 @@ Partial Public Class frmInicio
             Else
                 MessageBox.Show("Ocurrió un error al intentar crear la copia de seguridad.", "Crear Copia", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "CREAR COPIA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "CREAR COPIA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         Finally
             CopiaBD = Nothing
         End Try
@@ -66,8 +66,8 @@ Partial Public Class frmInicio
             Else
                 MessageBox.Show("Ocurrió un error al intentar restaurar la copia de seguridad.", "Restaurar Copia", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "RESTAURAR COPIA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "RESTAURAR COPIA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         Finally
             CopiaBD = Nothing
         End Try
@@ -76,8 +76,8 @@ Partial Public Class frmInicio
     Private Sub MostrarAdminUsuarios()
         Try
             oPermisosUsuario.MostrarAdministrador(Me, Usuario)
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "ADMINISTRADOR USUARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "ADMINISTRADOR USUARIOS", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -92,8 +92,8 @@ Partial Public Class frmInicio
             Else
                 MessageBox.Show("Hay una versión nueva disponible: " & Nueva, "Buscar Actualizaciones", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "BUSCAR ACTUALIZACIONES", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "BUSCAR ACTUALIZACIONES", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
@@ -135,8 +135,8 @@ Partial Public Class frmInicio
             Else
                 Process.Start("xdg-open", My.Settings.AyudaOnline)
             End If
-        Catch excepTabla As Exception
-            UtilidadesAccesos.ProcesarError(excepTabla.Message, "Inicio", "AYUDA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
+        Catch ex As Exception
+            UtilidadesAccesos.ProcesarError(ex.Message, "Inicio", "AYUDA", MessageBoxButtons.OK, MessageBoxIcon.Hand, True, False)
         End Try
     End Sub
 
