@@ -469,7 +469,7 @@ namespace KSearch
 			this.Name = "frmKSearch";
 			this.StartPosition = System.Windows.Forms.FormStartPosition.Manual;
 			this.Load += new System.EventHandler(this.frmKSearch_Load);
-			this.FormClosed += new System.Windows.Forms.FormClosedEventHandler(this.frmKManager_FormClosed);
+			this.FormClosed += new System.Windows.Forms.FormClosedEventHandler(this.frmKSearch_FormClosed);
 			((System.ComponentModel.ISupportInitialize)(this.Picture1)).EndInit();
 			((System.ComponentModel.ISupportInitialize)(this.cIdioma01)).EndInit();
 			((System.ComponentModel.ISupportInitialize)(this.cIdioma02)).EndInit();

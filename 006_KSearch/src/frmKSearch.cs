@@ -1154,7 +1154,7 @@ namespace KSearch
 
 			// The default target is the limited broadcast address. Any command-line text replaces
 			// it as given, with no format check here.
-			txtAddrIP.Text = "255.255.255.255";
+			txtAddrIP.Text = BROADCAST;
 			// A null result from Command() is treated the same as an empty string, so the
 			// broadcast default is kept.
 			if ((Interaction.Command() ?? "") != (""))
@@ -1182,7 +1182,7 @@ namespace KSearch
 			SetEnableButton(ref bEnable);
 		}
 
-		private void frmKManager_FormClosed(object sender, System.Windows.Forms.FormClosedEventArgs e)
+		private void frmKSearch_FormClosed(object sender, System.Windows.Forms.FormClosedEventArgs e)
 		{
 			m_oToolTip = null;
 			//cerramos el puerto
@@ -1271,25 +1271,21 @@ namespace KSearch
 		/// <remarks></remarks>
 		private bool gatewaydefault()
 		{
-			string stringBuilder;
 			System.Net.NetworkInformation.NetworkInterface[] @interface = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces();
 
 			System.Net.NetworkInformation.IPInterfaceProperties properties = null;
-			System.Net.NetworkInformation.GatewayIPAddressInformationCollection add = null;
+			System.Net.NetworkInformation.GatewayIPAddressInformationCollection gateways = null;
 
-			stringBuilder = "";
 			foreach (var adapter in @interface)
 			{
 				properties = adapter.GetIPProperties();
-				add = properties.GatewayAddresses;
+				gateways = properties.GatewayAddresses;
 				// The index restarts at zero for every adapter. Gateways of later adapters
 				// therefore overwrite earlier entries at the same position in langateways.
 				int i = 0;
-				foreach (var dns in add)
+				foreach (var gateway in gateways)
 				{
-					stringBuilder = dns.Address.ToString();
-					langateways[i] = stringBuilder;
-					stringBuilder = "";
+					langateways[i] = gateway.Address.ToString();
 					i += 1;
 				}
 
