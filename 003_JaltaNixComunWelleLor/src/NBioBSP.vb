@@ -331,9 +331,6 @@ Finalizar:
         Dim FIRTextEncode As NBioAPI.Type.FIR_TEXTENCODE = New NBioAPI.Type.FIR_TEXTENCODE()
         Dim bMinconData As Byte()
         Dim bMinconData2 As Byte()
-        Dim minconData0 As [Object]
-        Dim minconData1 As [Object]
-        Dim bMinconDoForOld As Boolean
         Dim MCType As NBioAPI.Type.MINCONV_DATA_TYPE = 0
         Dim i As Short
         Dim numError As Int32 = 0
@@ -380,25 +377,19 @@ Finalizar:
                     ' 399, matching dataLen.
                     bMinconData(i) = Val("&H" + Mid(DatosHuella1, (i * 2) + 1, 2))
                 Next i
-                minconData0 = bMinconData
 
                 ReDim bMinconData2(Len(DatosHuella1) / 2 - 1)
                 For i = 0 To Len(DatosHuella2) / 2 - 1
                     bMinconData2(i) = Val("&H" + Mid(DatosHuella2, (i * 2) + 1, 2))
                 Next i
-                minconData1 = bMinconData2
-
-                bMinconDoForOld = True
-
-                Dim midAux As Integer = 0
 
                 ' When a second string is given, only its bytes are converted and Huella1 serves
                 ' only for the length check. With an empty second string, Huella1 is converted
                 ' instead.
                 If DatosHuella2 <> "" Then
-                    ret = m_Export.FDxToNBioBSPEx(DirectCast(minconData1, Byte()), dataLen, MCType, NBioAPI.Type.FIR_PURPOSE.IDENTIFY, I_outFIR)
+                    ret = m_Export.FDxToNBioBSPEx(bMinconData2, dataLen, MCType, NBioAPI.Type.FIR_PURPOSE.IDENTIFY, I_outFIR)
                 Else
-                    ret = m_Export.FDxToNBioBSPEx(DirectCast(minconData0, Byte()), dataLen, MCType, NBioAPI.Type.FIR_PURPOSE.IDENTIFY, I_outFIR)
+                    ret = m_Export.FDxToNBioBSPEx(bMinconData, dataLen, MCType, NBioAPI.Type.FIR_PURPOSE.IDENTIFY, I_outFIR)
                     m_BioAPI.GetTextFIRFromHandle(I_outFIR, FIRTextEncode, True)
                 End If
 
