@@ -168,14 +168,12 @@ namespace RegistrarDLLNet
         /// </summary>
         static bool DLLAplicacion(List<esTipoDLL> EjecutarDLL)
         {
-            bool ret = false;
-
             foreach (esTipoDLL registrar in EjecutarDLL)
             {
                 RegistrarDLL(registrar);
             }
 
-            return ret;
+            return false;
         }
 
         /// <summary>
