@@ -550,16 +550,16 @@ ErrHand:
 	''' The quality text is shown only when string_hfir_global is non-empty.
 	''' </summary>
 	Private Sub cmdGetHamsterTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetHamsterTemplate.Click
-		Dim m_sHuella1 As String
-		m_sHuella1 = ""
-		m_sHuella1 = NSDK_GetQuality()
+		Dim sCalidad As String
+		sCalidad = ""
+		sCalidad = NSDK_GetQuality()
 		If string_hfir_global <> "" Then 
 			' Text longer than 19 characters is split across two lines at its midpoint. For
 			' example, 24 characters become characters 1-12, a newline, then characters 13-24.
-			If Len(m_sHuella1) > 19 Then
-				m_sHuella1 = Mid(m_sHuella1, 1, Len(m_sHuella1) \ 2) & vbNewLine & Mid(m_sHuella1, Len(m_sHuella1) \ 2 + 1)
+			If Len(sCalidad) > 19 Then
+				sCalidad = Mid(sCalidad, 1, Len(sCalidad) \ 2) & vbNewLine & Mid(sCalidad, Len(sCalidad) \ 2 + 1)
 			End If
-			txtHamsterQuality.Text = m_sHuella1
+			txtHamsterQuality.Text = sCalidad
 		End If
 		Call EnableButtons()
 	End Sub

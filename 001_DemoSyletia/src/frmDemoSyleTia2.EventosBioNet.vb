@@ -204,7 +204,7 @@ Partial Public Class frmDemoSyleTia2
 
     Private Sub TrataFP_COM(ByRef Ins As String, ByRef Data As String)
         Dim iQuality As Short
-        Dim tt As String
+        Dim sTemp As String
 
         ' Only replies whose first 8-character field is "00000000" are handled. Each instruction
         ' below reads fixed 1-based positions in Data, so a shorter or shifted reply gives short
@@ -309,24 +309,24 @@ Partial Public Class frmDemoSyleTia2
             If Mid$(Data, 10, 8) = "00000001" Then
                 Select Case m_iResFIM45
                     Case 1
-                        tt = "&H" & Mid$(Data, 18, 8)
+                        sTemp = "&H" & Mid$(Data, 18, 8)
                         ' Val of the "&H" text gives the field's number, and CheckState accepts
                         ' only 0, 1 or 2.
-                        chOpLatent.CheckState = Val(tt)
+                        chOpLatent.CheckState = Val(sTemp)
                         m_iResFIM45 = 2
                         BioNET.OutputUART(1, "FIMFF", "000000450000000200000000")
                         Exit Sub
                     Case 2
-                        tt = "&H" & Mid$(Data, 18, 8)
-                        chOpAdaptive.CheckState = Val(tt)
+                        sTemp = "&H" & Mid$(Data, 18, 8)
+                        chOpAdaptive.CheckState = Val(sTemp)
                         m_iResFIM45 = 8
                         BioNET.OutputUART(1, "FIMFF", "000000450000000800000000")
                         Exit Sub
                     Case 8
                         ' Only the last two hex digits of the 8-character field from position 18
                         ' are shown. The text keeps its "&H" prefix.
-                        tt = "&H" & Mid$(Data, 24, 2)
-                        txtNumAdaptive.Text = tt
+                        sTemp = "&H" & Mid$(Data, 24, 2)
+                        txtNumAdaptive.Text = sTemp
                         m_iResFIM45 = 0
                     Case Else
                         ' In state 0 or any unexpected state a FIM45 reply is ignored, so the

@@ -5,7 +5,7 @@ Partial Public Class frmDemoSyleTia2
         Dim xSourcePath As String = My.Application.Info.DirectoryPath
         Dim InFile As Int16
         Dim iCount As Int16, iNumLin As Int16
-        Dim sInKey As String, sInData As String
+        Dim sSiguienteLinea As String, sInData As String
         Dim strIni, strBmp As String
         Dim strCulture As String
         Dim i As Int16
@@ -34,8 +34,8 @@ Partial Public Class frmDemoSyleTia2
                     ' break, e.g. "Hola~" + "amigo" gives "Hola" CRLF "amigo". Continuation lines
                     ' don't advance the message number.
                     Do While Microsoft.VisualBasic.Right(sInData, 1) = "~" And Not EOF(InFile)
-                        sInKey = LineInput(InFile)
-                        sInData = sInData & sInKey
+                        sSiguienteLinea = LineInput(InFile)
+                        sInData = sInData & sSiguienteLinea
                     Loop
                     m_sMisApli(iNumIdioma, iNumLin) = Replace(sInData, "~", vbCrLf)
                     iNumLin = iNumLin + 1

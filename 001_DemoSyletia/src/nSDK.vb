@@ -111,13 +111,13 @@ Module NSDK
         ' statement, so nothing is raised to the caller.
         On Error Resume Next
 
-        Dim strID2 As UInt32
+        Dim uiID As UInt32
         Dim intReturn As Byte
         Dim retDel As UInt32
 
         intReturn = 0
-        strID2 = CInt(iUserID)
-        retDel = objNSearch.RemoveUser(strID2)
+        uiID = CInt(iUserID)
+        retDel = objNSearch.RemoveUser(uiID)
         If retDel <> NBioAPI.Error.NONE Then
             MsgBox(NBioAPI.Error.GetErrorDescription(retDel).ToString, vbCritical, "DelUser")
             intReturn = 1
@@ -332,8 +332,8 @@ Module NSDK
 
         Dim calidad As Integer
         Dim nCaptureDevice As Short
-        Dim surcarga As String
-        surcarga = ""
+        Dim sCalidades As String
+        sCalidades = ""
 
 
         m_AddInputFIR = New NBioAPI.Type.INPUT_FIR
@@ -414,7 +414,7 @@ Module NSDK
                         End Select
                         ' Each entry appends the numeric enum value plus "-", so every entry adds
                         ' at least two chars.
-                        surcarga = surcarga & calidad & "-"
+                        sCalidades = sCalidades & calidad & "-"
                     End If
 
                 Next
@@ -422,11 +422,11 @@ Module NSDK
         End If
 
         ' Removes the trailing "-". An empty result is left as it is.
-        If Len(surcarga) > 1 Then
-            surcarga = Mid(surcarga, 1, Len(surcarga) - 1)
+        If Len(sCalidades) > 1 Then
+            sCalidades = Mid(sCalidades, 1, Len(sCalidades) - 1)
         End If
 
-        Return surcarga
+        Return sCalidades
     End Function
 
     ''' <summary>
@@ -436,7 +436,7 @@ Module NSDK
     Public Function NSDK_AddBio(ByRef iUserID As Short, ByRef sHuellaBio1 As String, ByRef sHuellaBio2 As String) As Byte
         Dim iReturn As Byte
         Dim strID As UInt32
-        Dim IDOneusuario As String
+        Dim sIdUsuario As String
         Dim FPInfo1() As NBioAPI.NSearch.FP_INFO
         Dim retAddFIR As UInt32
         Dim huella_user As NBioAPI.Type.HFIR = Nothing
@@ -446,11 +446,11 @@ Module NSDK
         If (NSDK_SyleTiaFP2NSearchFP(sHuellaBio1, sHuellaBio2, huella_user) = 0) Then
             iReturn = 0
             strID = Convert.ToUInt32(iUserID.ToString(), 10)
-            IDOneusuario = ""
+            sIdUsuario = ""
             ' A duplicate check: the print is added only when identification at level 5 finds no
             ' existing user.
-            IDOneusuario = NSDK_IdentifyUser(huella_user, 5)
-            If (IDOneusuario = "") Then
+            sIdUsuario = NSDK_IdentifyUser(huella_user, 5)
+            If (sIdUsuario = "") Then
                 retAddFIR = 0
                 FPInfo1 = Nothing
                 retAddFIR = objNSearch.AddFIR(huella_user, strID, FPInfo1)
