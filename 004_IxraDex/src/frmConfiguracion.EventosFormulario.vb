@@ -32,9 +32,7 @@ Partial Public Class frmConfiguracion
     ''' exists, the update succeeded and the parameters were saved.
     ''' </summary>
     Private Function ActualizarServicioWindows() As Boolean
-        ' This local shadows the ServiceController field of the same name, so the field is reached
-        ' through Me.
-        Dim ServicioWindows As Global.ServicioWindows = Nothing
+        Dim EnlaceServicioWindows As Global.ServicioWindows = Nothing
 
         Dim ErroresEvento As Long = 0
 
@@ -42,21 +40,21 @@ Partial Public Class frmConfiguracion
             ' The button stays disabled during the update. Finally turns it back on, even after an
             ' exception.
             btnActualizar.Enabled = False
-            ServicioWindows = New Global.ServicioWindows
-            Me.ServicioWindows = ServicioWindows.ObtenerServicioWindows
+            EnlaceServicioWindows = New Global.ServicioWindows
+            Me.ServicioWindows = EnlaceServicioWindows.ObtenerServicioWindows
             If Not Me.ServicioWindows Is Nothing Then
                 ' The label text is used as the path to the service file. An empty path or a path
                 ' to a missing file stops the update.
                 If Not String.IsNullOrEmpty(lblUbicacionSW.Text) Then
                     If System.IO.File.Exists(lblUbicacionSW.Text) Then
-                        ServicioWindows.RutaServicioWindows = lblUbicacionSW.Text
-                        If Not ServicioWindows.ActualizarServicioWindows Then
+                        EnlaceServicioWindows.RutaServicioWindows = lblUbicacionSW.Text
+                        If Not EnlaceServicioWindows.ActualizarServicioWindows Then
                             MessageBox.Show("No se ha podido parar el servicio de windows", "Atención!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             ErroresEvento += 1
                         Else
                             ' The version is shown and the parameters are saved only after a
                             ' successful update.
-                            lblVersionSW.Text = ServicioWindows.VersionServicioWindows.ToString
+                            lblVersionSW.Text = EnlaceServicioWindows.VersionServicioWindows.ToString
                             Call GuardarParametros()
                         End If
                     Else
@@ -76,7 +74,7 @@ Partial Public Class frmConfiguracion
             ErroresEvento += 1
         Finally
             btnActualizar.Enabled = True
-            ServicioWindows = Nothing
+            EnlaceServicioWindows = Nothing
             ' The state is reloaded after every attempt, so the labels show the service as it is
             ' now.
             Call CargarInformacionServicioWindows()

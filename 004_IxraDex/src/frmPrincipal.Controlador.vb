@@ -444,7 +444,7 @@ Partial Public Class frmPrincipal
         Dim NombreTerminal As String = String.Empty
         Dim CodLector As Long = 0
         Dim NombreLector As String = String.Empty
-        Dim CodTarjeta As Long = 0
+        Dim CodPersonal As Long = 0
         Dim NombrePersonal As String = String.Empty
         Dim FechaAcceso As DateTime = Date.MinValue
         Dim MotivoRechazo As Integer = 0
@@ -512,9 +512,9 @@ Partial Public Class frmPrincipal
                         NombreLector = FilaAux("NombreLector").ToString()
                     End If
 
-                    CodTarjeta = 0
+                    CodPersonal = 0
                     If Not IsDBNull(FilaAux("CodigoPersonal")) Then
-                        Long.TryParse(FilaAux("CodigoPersonal").ToString(), CodTarjeta)
+                        Long.TryParse(FilaAux("CodigoPersonal").ToString(), CodPersonal)
                     End If
 
                     NombrePersonal = String.Empty
@@ -546,7 +546,7 @@ Partial Public Class frmPrincipal
                     End If
 
                     ' Viewer mode never passes a photo path, so viewer rows have no photo.
-                    AñadirLineaAccesos(Permitido <> 0, CodTerminal, NombreTerminal, CodLector, NombreLector, CodTarjeta, NombrePersonal, FechaAcceso, String.Empty, MotivoRechazo, EsMaestra <> 0, Entrada <> 0)
+                    AñadirLineaAccesos(Permitido <> 0, CodTerminal, NombreTerminal, CodLector, NombreLector, CodPersonal, NombrePersonal, FechaAcceso, String.Empty, MotivoRechazo, EsMaestra <> 0, Entrada <> 0)
                 Next
 
             End If
@@ -567,10 +567,10 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Private Sub Iniciar()
 
-        Dim ServicioWindows As Global.ServicioWindows
+        Dim EnlaceServicioWindows As Global.ServicioWindows
         Dim RutaAuxiliar As String = String.Empty
         Dim RutaBBDDHistorico As String = String.Empty
-        Dim ControlHistoricoAux As Double = 0
+        Dim ValorParametro As Double = 0
         Dim error_presencia As Boolean
 
         Try
@@ -594,9 +594,9 @@ Partial Public Class frmPrincipal
                 btnConfiguracion.Enabled = True
                 btnSalir.Enabled = True
 
-                ServicioWindows = New Global.ServicioWindows
+                EnlaceServicioWindows = New Global.ServicioWindows
                 ' Comprobamos versiones del servicio y la interface
-                If ServicioWindows.ObtenerVersionServicioCompatibleConnector > GesParametros.VersionSW Then
+                If EnlaceServicioWindows.ObtenerVersionServicioCompatibleConnector > GesParametros.VersionSW Then
                     If MessageBox.Show("Hay una nueva versión de servicio de windows, ¿deseas actualizarlo?", NombreFormulario, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.Yes Then
                         Dim ofrmConfiguracion As New frmConfiguracion
                         ofrmConfiguracion.ActualizacionAutomaticaServicioWindows = True
@@ -635,9 +635,9 @@ Partial Public Class frmPrincipal
                 DiasControlHistorico = 0
 
                 ' Any nonzero value of the parameter turns on history control.
-                ControlHistoricoAux = UtilidadesAccesos.ObtenerValorParametroNumero(oConexion, GesParametros.Tipo, "General", "ControlHistorico", 0)
+                ValorParametro = UtilidadesAccesos.ObtenerValorParametroNumero(oConexion, GesParametros.Tipo, "General", "ControlHistorico", 0)
 
-                If ControlHistoricoAux = 0 Then
+                If ValorParametro = 0 Then
 
                     ControlHistorico = False
 
@@ -727,12 +727,12 @@ Partial Public Class frmPrincipal
 
                 If EnlaceControlador.Iniciar(oConexion, oConexionHistorico, oConexionPresencia, error_presencia) Then
 
-                    ' ControlHistoricoAux is reused here for an unrelated parameter. Any nonzero
+                    ' ValorParametro is reused here for an unrelated parameter. Any nonzero
                     ' value turns on barcode authorisations.
-                    ControlHistoricoAux = UtilidadesAccesos.ObtenerValorParametroNumero(oConexion, GesParametros.Tipo, "Dispositivos", "CodigosBarrasEuroWin", 0)
+                    ValorParametro = UtilidadesAccesos.ObtenerValorParametroNumero(oConexion, GesParametros.Tipo, "Dispositivos", "CodigosBarrasEuroWin", 0)
 
                     'general en las autorizaiones 
-                    If ControlHistoricoAux <> 0 Then
+                    If ValorParametro <> 0 Then
                         AutorizacionesCB = True
                     Else
                         AutorizacionesCB = False
@@ -804,7 +804,7 @@ Partial Public Class frmPrincipal
             RegistrarLog(ex.Message, NombreFormulario, "Iniciar")
         Finally
 
-            ServicioWindows = Nothing
+            EnlaceServicioWindows = Nothing
 
         End Try
 

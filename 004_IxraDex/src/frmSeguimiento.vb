@@ -73,7 +73,7 @@ Public Class frmSeguimiento
         Dim dtFecha As Date
         Dim iFila As Integer
         Dim Descripcion As String
-        Dim Filas As DataRow
+        Dim Fila As DataRow
         Dim Imagen As Image
         Dim dtDatos As DataTable = Nothing
         Descripcion = String.Empty
@@ -90,7 +90,7 @@ Public Class frmSeguimiento
         dtFecha = Nothing
         lngCodAcceso = Nothing
         lngCodTramo = Nothing
-        Filas = Nothing
+        Fila = Nothing
         iFila = Nothing
         fGrid = Nothing
         Imagen = Nothing
@@ -146,40 +146,40 @@ Public Class frmSeguimiento
                 If dtDatos.Rows.Count > 0 Then
                     'recorremos las filas del datatable para obtener los codigos
                     For iFila = 0 To dtDatos.Rows.Count - 1
-                        Filas = dtDatos.Rows(iFila)
+                        Fila = dtDatos.Rows(iFila)
 
                         'Codigo
                         lngCodAcceso = 0
-                        If Not IsDBNull(Filas("CodAcceso")) Then
-                            Long.TryParse(Filas("CodAcceso").ToString, lngCodAcceso)
+                        If Not IsDBNull(Fila("CodAcceso")) Then
+                            Long.TryParse(Fila("CodAcceso").ToString, lngCodAcceso)
                         End If
                         dtFecha = FechaVaciaVB((IIf(GesParametros.Tipo = 1, True, False)))
-                        If Not IsDBNull(Filas("Fecha")) Then
-                            Date.TryParse(Filas("Fecha").ToString, dtFecha)
+                        If Not IsDBNull(Fila("Fecha")) Then
+                            Date.TryParse(Fila("Fecha").ToString, dtFecha)
                         End If
                         lngCodTramo = 0
-                        If Not IsDBNull(Filas("CodTramo")) Then
-                            Long.TryParse(Filas("CodTramo").ToString, lngCodTramo)
+                        If Not IsDBNull(Fila("CodTramo")) Then
+                            Long.TryParse(Fila("CodTramo").ToString, lngCodTramo)
                         End If
                         CodTarjeta = 0
-                        If Not IsDBNull(Filas("CodTarjeta")) Then
-                            Long.TryParse(Filas("CodTarjeta").ToString, CodTarjeta)
+                        If Not IsDBNull(Fila("CodTarjeta")) Then
+                            Long.TryParse(Fila("CodTarjeta").ToString, CodTarjeta)
                         End If
                         Descripcion = String.Empty
-                        If Not IsDBNull(Filas("DescripcionDispositivo")) Then
-                            Descripcion = Filas("DescripcionDispositivo").ToString
+                        If Not IsDBNull(Fila("DescripcionDispositivo")) Then
+                            Descripcion = Fila("DescripcionDispositivo").ToString
                         End If
                         UltimaEntrada = FechaVaciaVB((IIf(GesParametros.Tipo = 1, True, False)))
-                        If Not IsDBNull(Filas("UltimaEntrada")) Then
-                            Date.TryParse(Filas("UltimaEntrada").ToString, UltimaEntrada)
+                        If Not IsDBNull(Fila("UltimaEntrada")) Then
+                            Date.TryParse(Fila("UltimaEntrada").ToString, UltimaEntrada)
                         End If
                         UltimaSalida = FechaVaciaVB((IIf(GesParametros.Tipo = 1, True, False)))
-                        If Not IsDBNull(Filas("UltimaSalida")) Then
-                            Date.TryParse(Filas("UltimaSalida").ToString, UltimaSalida)
+                        If Not IsDBNull(Fila("UltimaSalida")) Then
+                            Date.TryParse(Fila("UltimaSalida").ToString, UltimaSalida)
                         End If
                         btEstado = 0
-                        If Not IsDBNull(Filas("Estado")) Then
-                            Byte.TryParse(Filas("Estado").ToString, btEstado)
+                        If Not IsDBNull(Fila("Estado")) Then
+                            Byte.TryParse(Fila("Estado").ToString, btEstado)
                         End If
                         ' The state code sets both the text shown and which of the two dates is
                         ' displayed for the row.
@@ -195,8 +195,8 @@ Public Class frmSeguimiento
                                 FechaRecuperada = UltimaSalida
                         End Select
                         RutaFoto = String.Empty
-                        If Not IsDBNull(Filas("RutaFoto")) Then
-                            RutaFoto = Filas("RutaFoto").ToString
+                        If Not IsDBNull(Fila("RutaFoto")) Then
+                            RutaFoto = Fila("RutaFoto").ToString
                         End If
 
                         'Agregamos la fila
@@ -223,7 +223,7 @@ Public Class frmSeguimiento
             UtilidadesAccesos.ProcesarError(ex.Message, NombreFormulario, "CargarAccesosEstados", MessageBoxButtons.OK, MessageBoxIcon.Error, True, _
             IIf(ModoDepuracion, False, True))
         Finally
-            Filas = Nothing
+            Fila = Nothing
         End Try
 
     End Sub
