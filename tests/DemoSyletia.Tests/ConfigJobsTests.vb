@@ -1,4 +1,4 @@
-''' <summary>Issue 5: the configuration dialog, reading and writing the stand-in terminal's parameters.</summary>
+''' <summary>The configuration dialog, reading and writing the stand-in terminal's parameters.</summary>
 Public Class ConfigJobsTests
 
     <Fact>

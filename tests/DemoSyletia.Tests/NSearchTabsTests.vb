@@ -1,7 +1,7 @@
 Imports System.IO
 Imports NITGEN.SDK.NBioBSP
 
-''' <summary>Issue 6: the two NSearch fingerprint tabs, with prints from the terminal's reader (the KNet
+''' <summary>The two NSearch fingerprint tabs, with prints from the terminal's reader (the KNet
 ''' stand-in) and from the local USB reader (the NITGEN stand-in), through the program's own main form.</summary>
 Public Class NSearchTabsTests
 

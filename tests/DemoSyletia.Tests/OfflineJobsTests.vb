@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports NITGEN.SDK.NBioBSP
 
-''' <summary>Issue 5: the off-line panel shown after setting the terminal up as KBio2 off-line.</summary>
+''' <summary>The off-line panel shown after setting the terminal up as KBio2 off-line.</summary>
 Public Class OfflineJobsTests
 
     Private Shared Function Abrir() As Programa

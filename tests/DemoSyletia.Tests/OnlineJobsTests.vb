@@ -1,4 +1,4 @@
-''' <summary>Issue 5: the jobs of the on-line terminal's "General" tab, answered by the stand-in terminal.</summary>
+''' <summary>The jobs of the on-line terminal's "General" tab, answered by the stand-in terminal.</summary>
 Public Class OnlineJobsTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Issue 4: the start, the connection and set-up jobs, through the program's own main form.</summary>
+''' <summary>The start, the connection and set-up jobs, through the program's own main form.</summary>
 Public Class StartJobsTests
 
     <Fact>
