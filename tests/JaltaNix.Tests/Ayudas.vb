@@ -148,8 +148,10 @@ Friend Module Ayudas
     End Sub
 
     ''' <summary>The main window, once open and activated for the first time (its company shown);
-    ''' until then it is asked to activate.</summary>
+    ''' until then it is asked to activate. None while the program runs Application.DoEvents (its
+    ''' activation repaints that way): a window closed in there leaves Application.Run waiting.</summary>
     Public Function VentanaPrincipal() As frmInicio
+        If New StackTrace().GetFrames().Any(Function(f) f.GetMethod().DeclaringType Is GetType(Application) AndAlso f.GetMethod().Name = "DoEvents") Then Return Nothing
         For Each Ventana As Form In Application.OpenForms
             Dim Inicio = TryCast(Ventana, frmInicio)
             If Inicio Is Nothing Then Continue For
