@@ -264,18 +264,12 @@ Finalizar:
         Try
             ' Para borrar todos los usuarios debemos instanciar un objeto NBioBSP.NBioAPI.NSearch
             objNSearch.ClearDB()
-            If Me.m_dicHuellas IsNot Nothing Then
-                For Each valor As NBioAPI.Type.HFIR In Me.m_dicHuellas.Values
-                    valor.Dispose()
-                Next
-                Me.m_dicHuellas.Clear()
-            End If
-            If Me.m_dicHuellasUsb IsNot Nothing Then
-                For Each valor As NBioAPI.Type.INPUT_FIR In Me.m_dicHuellasUsb.Values
-                    If valor.InputFIR.FIRinBSP IsNot Nothing Then valor.InputFIR.FIRinBSP.Dispose()
-                Next
-                Me.m_dicHuellasUsb.Clear()
-            End If
+            Dim Codigos As New List(Of Long)
+            If Me.m_dicHuellas IsNot Nothing Then Codigos.AddRange(Me.m_dicHuellas.Keys)
+            If Me.m_dicHuellasUsb IsNot Nothing Then Codigos.AddRange(Me.m_dicHuellasUsb.Keys)
+            For Each CodUsuario As Long In Codigos
+                Me.QuitarHuellaDiccionarios(CodUsuario)
+            Next
         Catch ex As Exception
 
             Me.RegistrarLogFichero("Error: " + ex.Message(), NOMBRE_MODULO, "LimpiarHuellas")

@@ -168,14 +168,11 @@ Partial Public Class frmPrincipal
           NombreLector = oConsulta.ToString
         End If
         Dim ValoresPunto As New Dictionary(Of String, Object) From {{"@CodTerminal", CodTerminal}, {"@CodLector", CodLector}}
-        oConsulta = EjecutarConsultaPrimeraColumna(General.oConexion, GesParametros.Tipo, "Select TipoTerminal from Terminales where Codigo=@CodTerminal", ValoresPunto, FicheroLog)
-        If Not oConsulta Is Nothing AndAlso Not IsDBNull(oConsulta) Then
-          Byte.TryParse(oConsulta.ToString, BytTipoTerminal)
+        Dim Punto As DataTable = ObtenerTablaDatos(General.oConexion, GesParametros.Tipo, "Select TipoTerminal,TipoAcceso from Terminales where Codigo=@CodTerminal", ValoresPunto, FicheroLog)
+        If Punto IsNot Nothing AndAlso Punto.Rows.Count > 0 Then
+          Byte.TryParse(Punto.Rows(0)("TipoTerminal").ToString, BytTipoTerminal)
           TipoTerminal = BytTipoTerminal
-        End If
-        oConsulta = EjecutarConsultaPrimeraColumna(General.oConexion, GesParametros.Tipo, "Select TipoAcceso from Terminales where Codigo=@CodTerminal", ValoresPunto, FicheroLog)
-        If Not oConsulta Is Nothing AndAlso Not IsDBNull(oConsulta) Then
-          Byte.TryParse(oConsulta.ToString, tipoAcceso)
+          Byte.TryParse(Punto.Rows(0)("TipoAcceso").ToString, tipoAcceso)
         End If
         oConsulta = EjecutarConsultaPrimeraColumna(General.oConexion, GesParametros.Tipo, "Select TipoAcceso from Lectores where CodTerminal=@CodTerminal and CodLector=@CodLector", ValoresPunto, FicheroLog)
         If Not oConsulta Is Nothing AndAlso Not IsDBNull(oConsulta) Then
