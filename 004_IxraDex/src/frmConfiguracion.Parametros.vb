@@ -222,7 +222,7 @@ Partial Public Class frmConfiguracion
                 End With
 
                 ' The database is touched only for manual entry and exit, and only to turn saved
-                ' terminal and reader codes into display names.
+                ' terminal and reader codes into display names; each box keeps its code in Tag.
                 If chkEntradaSalidaManual.Checked Then
                     chkEntradaSalidaManualMotivo.Checked = GesParametros.EntradaSalidaManualMotivo
                     ' CerrarConexion records whether this method opened the connection, so a
@@ -241,6 +241,7 @@ Partial Public Class frmConfiguracion
 
                         If oDataRead IsNot Nothing Then
                             txtTerminalEntradaManual.Text = oDataRead.ToString
+                            txtTerminalEntradaManual.Tag = GesParametros.TerminalEntradaPredeterminada
                         End If
                     End If
 
@@ -255,6 +256,7 @@ Partial Public Class frmConfiguracion
 
                         If oDataRead IsNot Nothing Then
                             txtLectorEntradaManual.Text = oDataRead.ToString
+                            txtLectorEntradaManual.Tag = GesParametros.LectorEntradaPredeterminada
                         End If
                     End If
 
@@ -265,6 +267,7 @@ Partial Public Class frmConfiguracion
 
                         If oDataRead IsNot Nothing Then
                             txtTerminalSalidaManual.Text = oDataRead.ToString
+                            txtTerminalSalidaManual.Tag = GesParametros.TerminalSalidaPredeterminada
                         End If
                     End If
 
@@ -276,6 +279,7 @@ Partial Public Class frmConfiguracion
 
                         If oDataRead IsNot Nothing Then
                             txtLectorSalidaManual.Text = oDataRead.ToString
+                            txtLectorSalidaManual.Tag = GesParametros.LectorSalidaPredeterminada
                         End If
                     End If
 
@@ -492,7 +496,7 @@ Partial Public Class frmConfiguracion
         If chkEntradaSalidaManual.Checked Then
             iniControlador.IniWrite(Ubicacion, "General", "EntradaSalidaManualMotivo", IIf(chkEntradaSalidaManualMotivo.Checked, 1, 0).ToString)
             ' The saved code comes from the Tag, not from the text shown. Both must be present;
-            ' otherwise "0" is written. CargarParametros fills only the text of these boxes.
+            ' otherwise "0" is written. CargarParametros fills both for a saved code it finds.
             If Not String.IsNullOrEmpty(txtTerminalEntradaManual.Text) AndAlso txtTerminalEntradaManual.Tag IsNot Nothing Then
                 iniControlador.IniWrite(Ubicacion, "General", "TerminalEntradaPredeterminada", txtTerminalEntradaManual.Tag.ToString)
             Else

@@ -59,7 +59,10 @@ Public Class ConfiguracionTests
                 Assert.Equal("3001", Otra.txtPuertoTCP.Text)
                 Assert.True(Otra.chkSoloVisor.Checked)
                 Assert.Equal("Recepción", Otra.txtTerminalEntradaManual.Text)
+                Otra.btnGuardar.PerformClick()
+                Assert.Empty(Vigia.Vistos)
             End Using
+            Assert.Equal(4, Parametros.RecuperarParametros(FicheroIni).TerminalEntradaPredeterminada)
         Finally
             CerrarConexiones()
         End Try
