@@ -188,6 +188,10 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub BioNet_AnsHotReset() Handles BioNET.AnsHotReset
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioNet_AnsHotReset()))
+            Exit Sub
+        End If
         ' After a hot reset the link is marked set up and the timeout is set again before the
         ' firmware version is requested. The reply updates fwversion through AnsGetFirmwareVersion
         ' or AnsGetFirmwareVersion3.
@@ -198,6 +202,10 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub BioNET_AnsInputFP(ByVal Ins As String, ByVal Data As String) Handles BioNET.AnsInputFP
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioNET_AnsInputFP(Ins, Data)))
+            Exit Sub
+        End If
         SetTextEvent_COM("AnsInputFP: " & Ins & "/len: " & Len(Data) & " " & Data)
         TrataFP_COM(Ins, Data)
     End Sub
@@ -339,6 +347,10 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub BioNET_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles BioNET.AnsInputUART
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioNET_AnsInputUART(NumUART, Ins, Data)))
+            Exit Sub
+        End If
         SetTextEvent_COM("AnsInputUART" & LTrim(Str(NumUART)) & ": " & Ins & "/len: " & Len(Data) & " " & Data)
         ' UART input and FP input share one parser, so the same instruction names are handled the
         ' same way on both paths.
@@ -456,6 +468,10 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub BioNET_IdentificationRequest(ByVal FPID As String) Handles BioNET.IdentificationRequest
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioNET_IdentificationRequest(FPID)))
+            Exit Sub
+        End If
         SetTextEvent_COM("Identification Request. ID: " & FPID)
         ' A terminal identification request runs the same path as a click on the access validation
         ' button.
@@ -463,6 +479,10 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub BioNET_IdentificationRequestV2(ByVal FPID As String) Handles BioNET.IdentificationRequestV2
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioNET_IdentificationRequestV2(FPID)))
+            Exit Sub
+        End If
         SetTextEvent_COM("Identification Request. ID: " & FPID)
         OF_cmdAccessValidation_Click(OF_cmdAccessValidation, New System.EventArgs)
     End Sub
@@ -489,6 +509,10 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub BioNET_OnKey(ByVal Key As String) Handles BioNET.OnKey
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioNET_OnKey(Key)))
+            Exit Sub
+        End If
         SetTextEvent_COM("OnKey: " & Key)
         ' Key "A" starts an identification only in auto mode while the identification tab (index
         ' 2) is selected.

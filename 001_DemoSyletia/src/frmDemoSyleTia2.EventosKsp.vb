@@ -106,6 +106,10 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub BioKSP_AnsHotReset(ByVal uiAppId As Byte, ByVal uiNodeId As Byte) Handles BioKSP.AnsHotReset
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioKSP_AnsHotReset(uiAppId, uiNodeId)))
+            Exit Sub
+        End If
         ' A hot reset counts as set up again. It sets tTOutFinMis to 10 and immediately asks for
         ' the firmware version.
         m_bSetUp = True
@@ -116,6 +120,10 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub BioKSP_AnsInputUART(ByVal uiAppId As Byte, ByVal uiNodeId As Byte, ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles BioKSP.AnsInputUART
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioKSP_AnsInputUART(uiAppId, uiNodeId, NumUART, Ins, Data)))
+            Exit Sub
+        End If
         ' Str puts a leading space before positive numbers and LTrim removes it, so reader 1 logs
         ' as "AnsInputUART1". The data is logged before it is handed to TrataFP_KSP.
         SetTextEvent_KSP(uiAppId, uiNodeId, "AnsInputUART" & LTrim(Str(NumUART)) & ": " & Ins & "/len: " & Len(Data) & " " & Data)
@@ -212,6 +220,10 @@ Partial Public Class frmDemoSyleTia2
     End Sub
 
     Private Sub BioKSP_IdentificationRequestV2(ByVal uiAppId As Byte, ByVal uiNodeId As Byte, ByVal FPID As String) Handles BioKSP.IdentificationRequestV2
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioKSP_IdentificationRequestV2(uiAppId, uiNodeId, FPID)))
+            Exit Sub
+        End If
         ' Access validation runs before the request is logged.
         OF_cmdAccessValidation_Click(OF_cmdAccessValidation, New System.EventArgs())
         SetTextEvent_KSP(uiAppId, uiNodeId, "Identification Request. ID: " & FPID)
@@ -278,6 +290,10 @@ Partial Public Class frmDemoSyleTia2
     ' Evento para control del interface en modo "Keyboard".
     ' Key = Tecla pulsada
     Private Sub BioKSP_OnKey(ByVal uiAppId As Byte, ByVal uiNodeId As Byte, ByVal Key As String) Handles BioKSP.OnKey
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(Sub() BioKSP_OnKey(uiAppId, uiNodeId, Key)))
+            Exit Sub
+        End If
         SetTextEvent_KSP(uiAppId, uiNodeId, "OnKey: " & Key)
         ' Key "A" starts identification only when auto mode is checked and the third tab (index 2)
         ' is selected. Other keys are only logged.

@@ -29,8 +29,9 @@ Partial Public Class frmDemoSyleTia2
         BioNET = New KNet.BioNet()
 
         ' With this off, touching a control from a thread other than the one that created it no
-        ' longer raises InvalidOperationException. Handlers below write to controls directly with
-        ' no Invoke.
+        ' longer raises InvalidOperationException. Device answers may come on another thread: the
+        ' handlers log through SetTextEvent_KSP/SetTextEvent_COM, which pass to the UI thread, and
+        ' those that work on other controls pass themselves to it with BeginInvoke.
         Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
 
         clabel_33.Text = "BioNet - ver." & Replace(BioNET.GetVersion().ToString, "VER", "")
