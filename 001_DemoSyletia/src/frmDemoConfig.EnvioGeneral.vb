@@ -9,20 +9,17 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_10.Text) Then Exit Sub
 
         ' m_bUseBioNet alone picks the path. The direct path needs the id and port, while the
         ' network path sends only the setting number and value.
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             ' id and port start at 0 and reach SetConfig as whatever GetAddress leaves in them.
-            ' The conversion sits inside the SetConfig argument, so GetAddress still runs when the
-            ' box holds a value that then fails to convert.
             frmDemoSyleTia2.GetAddress(id, port)
             ' Setting 11 comes from box 10. This one-step offset holds for every eParCfg handler,
-            ' up to box 34 sending setting 35. CByte runs before SetConfig is called. An empty box
-            ' or non-numeric text raises InvalidCastException, and a value below 0 or above 255
-            ' raises OverflowException. In either case nothing is sent and the status line keeps
-            ' its old text. A fractional entry is rounded to the nearest even number, so "2.5"
-            ' sends 2 and "3.5" sends 4.
+            ' up to box 34 sending setting 35. An empty box, non-numeric text or a value below 0
+            ' or above 255 sends nothing, and the status line keeps its old text. A fractional
+            ' entry is rounded to the nearest even number, so "2.5" sends 2 and "3.5" sends 4.
             ret = frmDemoSyleTia2.BioKSP.SetConfig(id, port, 11, CByte(eParCfg_10.Text))
             ' The reply Byte is shown in decimal, so a reply of 0 reads "SetConfig: 0".
             SetTextStatus("SetConfig: " & ret)
@@ -41,6 +38,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_11.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -59,6 +57,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_12.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -77,6 +76,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_13.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -95,6 +95,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_14.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -113,6 +114,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_15.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -131,6 +133,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_16.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -149,6 +152,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_17.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -167,6 +171,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_18.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -185,6 +190,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_19.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -203,6 +209,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_20.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -221,6 +228,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_21.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -239,6 +247,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_22.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -257,6 +266,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_23.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -275,6 +285,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_24.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -293,6 +304,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_25.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -311,6 +323,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_26.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -329,6 +342,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_27.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -347,6 +361,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_28.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -365,6 +380,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_29.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -383,6 +399,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_30.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -401,6 +418,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_31.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -419,6 +437,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_32.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -437,6 +456,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_33.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)
@@ -456,6 +476,7 @@ Partial Public Class frmDemoConfig
         Dim ret As Byte
         Dim id As Byte, port As Byte
         Dim ret2 As Byte
+        If Not EsByte(eParCfg_34.Text) Then Exit Sub
 
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             frmDemoSyleTia2.GetAddress(id, port)

@@ -154,6 +154,18 @@ Partial Public Class frmDemoConfig
         frmDemoSyleTia2.SetTextStatus(sTextStatus)
     End Sub
 
+    ''' <summary>
+    ''' True when CByte converts the text, the check that each send button makes first.
+    ''' </summary>
+    Private Function EsByte(ByVal sTexto As String) As Boolean
+        Try
+            Dim bValor As Byte = CByte(sTexto)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
     Private Sub cmdLlegirTotNet_Click()
         Dim tData, tData2, tData3 As Byte
         Dim iAddr As Short
@@ -486,11 +498,11 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_0.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Writes field 0 as parameter 1, the same offset as the read. CByte accepts decimal or
-            ' "&H" hex text. Empty text or a value outside 0 to 255 throws before anything is
-            ' sent.
+            ' "&H" hex text. Empty text or a value outside 0 to 255 sends nothing.
             bRes = frmDemoSyleTia2.BioKSP.SetConfig _
                     (tData2, _
                      tData3, _
@@ -508,6 +520,7 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_1.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Field 1 is written as parameter 2.
@@ -528,6 +541,7 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_2.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Field 2 is written as parameter 3.
@@ -548,6 +562,7 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_3.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Field 3 is written as parameter 4.
@@ -568,6 +583,7 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_4.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Field 4 is written as parameter 5.
@@ -588,6 +604,7 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_5.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Field 5 is written as parameter 6.
@@ -608,6 +625,7 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_6.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Field 6 is written as parameter 7.
@@ -628,6 +646,7 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_7.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Field 7 is written as parameter 8.
@@ -648,6 +667,7 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_8.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Field 8 is written as parameter 9.
@@ -668,6 +688,7 @@ ErrorHand:
         Dim bRes As Byte
         Dim tData2, tData3 As Byte
         Dim bRes2 As Byte
+        If Not EsByte(eParCfg_9.Text) Then Exit Sub
         If (frmDemoSyleTia2.m_bUseBioNet = False) Then
             Call frmDemoSyleTia2.GetAddress(tData2, tData3)
             ' Field 9 is written as parameter 10.

@@ -28,6 +28,7 @@ Public Class ConfigJobsTests
                     d.eParCfgNet_16.Text = "PUERTA"
                     Assert.Equal("AnsSetConfigNet: P10", P.Pulsar(d.cmdEnviaCfgNet_16, "AnsSetConfigNet"))
                     d.eParCfg_4.Text = ""
+                    d.cmdEnviaCfg_4.PerformClick()
                     d.cmdGetConfig.PerformClick()
                     d.cmdGetConfigNet.PerformClick()
                     Assert.Equal("&H2A", d.eParCfg_4.Text)
