@@ -40,9 +40,8 @@ Partial Public Class frmDemoSyleTia2
         cLabel_36.Text = "BioKSP - ver." & Replace(BioKSP.GetVersion().ToString, "VER", "")
         cLabel_37.Text = "BioKSP - ver." & Replace(BioKSP.GetVersion().ToString, "VER", "")
 
-        ' The relative path is resolved against the current directory. If KNet.dll is not there,
-        ' this throws and the rest of Load does not run.
-        dllversion.Text = "KNet.dll - ver. " & System.Reflection.AssemblyName.GetAssemblyName("KNet.dll").Version.ToString()
+        ' The version of the KNet.dll that the program has loaded, wherever it was started from.
+        dllversion.Text = "KNet.dll - ver. " & GetType(KNet.BioNet).Assembly.GetName().Version.ToString()
 
         m_oToolTip = New System.Windows.Forms.ToolTip
         m_oToolTip.AutoPopDelay = 32000

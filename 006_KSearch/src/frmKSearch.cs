@@ -1127,9 +1127,8 @@ namespace KSearch
 			// The "VER" prefix is stripped from the SLK version so the label reads "SLK - ver."
 			// followed by the bare version.
 			lclasse.Text = "SLK - ver." + Strings.Replace(m_oSLK.GetVersion().ToString(), "VER", "");
-			// This reads the assembly version from the file KNet.dll, resolved against the current
-			// directory. It throws if that file cannot be found there.
-			dllversion.Text = "KNet.dll - ver. " + AssemblyName.GetAssemblyName("KNet.dll").Version.ToString();
+			// The version of the KNet.dll that the program has loaded, wherever it was started from.
+			dllversion.Text = "KNet.dll - ver. " + typeof(SLK).Assembly.GetName().Version.ToString();
 
 			//¿El puerto esta abierto?
 			m_bOpenCom = false;

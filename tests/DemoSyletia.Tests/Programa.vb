@@ -19,13 +19,13 @@ Friend Class Programa
     Public ReadOnly Eventos As New List(Of String)
     Private WithEvents Reloj As New Timer With {.Interval = 50}
 
-    Public Sub New()
-        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+    Public Sub New(Optional DirectorioActual As String = Nothing)
+        Environment.CurrentDirectory = If(DirectorioActual, AppDomain.CurrentDomain.BaseDirectory)
         ' The program reads its texts and looks for the fingerprint SDK in its folder, which under
         ' the test host is the host's folder: the files that the build puts beside the exe go there.
         Dim Carpeta = DemoSyletia.My.MyProject.Application.Info.DirectoryPath
         For Each Fichero In {"MisI01.dat", "MisI01.bmp", "nsearch.dll", "NBioBSP.dll"}
-            If Not File.Exists(Path.Combine(Carpeta, Fichero)) Then File.Copy(Fichero, Path.Combine(Carpeta, Fichero))
+            If Not File.Exists(Path.Combine(Carpeta, Fichero)) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Fichero), Path.Combine(Carpeta, Fichero))
         Next
         Reloj.Start()
         Form = DemoSyletia.My.MyProject.Forms.frmDemoSyleTia2

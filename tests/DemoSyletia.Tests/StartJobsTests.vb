@@ -3,7 +3,8 @@ Public Class StartJobsTests
 
     <Fact>
     Public Sub Start_ShowsTheSpanishCaptionsTheVersionsAndTheFingerprintTabs()
-        Using P As New Programa
+        ' Started from another folder: what it reads beside the exe is still found.
+        Using P As New Programa(IO.Path.GetTempPath())
             Assert.Equal("SyleTia2 - Programa de demostración", P.Form.Text)
             Assert.Equal("Abrir COM", P.Form.cmdOpenCOM.Text)
             Assert.Equal("KNet.dll - ver. 2.0.0.0", P.Form.dllversion.Text)

@@ -60,14 +60,22 @@ namespace KSearch.Tests
         [Fact]
         public void Start_ShowsCaptionsListsAdaptersAndOpensThePort()
         {
-            using (frmKSearch f = Start())
+            // Started from another folder: the version of KNet.dll beside the exe is still read.
+            string folder = Environment.CurrentDirectory;
+            Environment.CurrentDirectory = Path.GetTempPath();
+            try
             {
-                Assert.Equal("KSearch - Búsqueda y configuración de terminales KNet", f.Text);
-                Assert.Equal("Buscar", f.cmdBuscar.Text);
-                Assert.StartsWith("SLK - ver.", f.lclasse.Text);
-                Assert.True(f.networkcards.Items.Count > 0);
-                Assert.True(f.cmdAplica.Enabled);
+                using (frmKSearch f = Start())
+                {
+                    Assert.Equal("KSearch - Búsqueda y configuración de terminales KNet", f.Text);
+                    Assert.Equal("Buscar", f.cmdBuscar.Text);
+                    Assert.StartsWith("SLK - ver.", f.lclasse.Text);
+                    Assert.StartsWith("KNet.dll - ver.", f.dllversion.Text);
+                    Assert.True(f.networkcards.Items.Count > 0);
+                    Assert.True(f.cmdAplica.Enabled);
+                }
             }
+            finally { Environment.CurrentDirectory = folder; }
         }
 
         [Fact]
