@@ -1517,7 +1517,6 @@ namespace KSearch
 			}
 			System.Net.NetworkInformation.NetworkInterface adapter = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()[networkcards.SelectedIndex];
 			GetIPAddress();
-			gatewaydefault();
 			foreach (System.Net.NetworkInformation.UnicastIPAddressInformation oAddr in adapter.GetIPProperties().UnicastAddresses)
 			{
 				if (oAddr.Address.AddressFamily != System.Net.Sockets.AddressFamily.InterNetwork)
@@ -1541,7 +1540,16 @@ namespace KSearch
 				opStaticIP.Checked = true;
 				eParIPAddr.Text = new IPAddress(bAddr).ToString();
 				eParNetMask.Text = oAddr.IPv4Mask.ToString();
-				eParGateWay.Text = langateways[0] ?? "";
+				// The gateway proposed is the chosen adapter's own IPv4 gateway, if it has one.
+				eParGateWay.Text = "";
+				foreach (System.Net.NetworkInformation.GatewayIPAddressInformation oGate in adapter.GetIPProperties().GatewayAddresses)
+				{
+					if (oGate.Address.AddressFamily == System.Net.Sockets.AddressFamily.InterNetwork)
+					{
+						eParGateWay.Text = oGate.Address.ToString();
+						break;
+					}
+				}
 				return;
 			}
 		}
@@ -1643,10 +1651,17 @@ namespace KSearch
 				return;
 			}
 
+			byte bNodo;
+			if (!byte.TryParse(eParNodeID.Text.Trim(), out bNodo))
+			{
+				txtStatus.Text = GetMis(59);
+				return;
+			}
+
 			bool bEnable = false;
 			SetEnableButton(ref bEnable);
 			txtStatus.Text = GetMis(48);
-			m_oSLK.Configure(m_sMAC, eParIPAddr.Text.Trim(), (byte)Conversion.Val(eParNodeID.Text), eParDescrip.Text, (byte)(opDinamicIP.Checked ? 1 : 0), eParNetMask.Text.Trim(), eParGateWay.Text.Trim(), eParRemHost.Text.Trim(),
+			m_oSLK.Configure(m_sMAC, eParIPAddr.Text.Trim(), bNodo, eParDescrip.Text, (byte)(opDinamicIP.Checked ? 1 : 0), eParNetMask.Text.Trim(), eParGateWay.Text.Trim(), eParRemHost.Text.Trim(),
 				(int)Conversion.Val(eParRemKSP.Text), (int)Conversion.Val(eParRemUDP.Text), (int)Conversion.Val(eParRemTCP.Text), (int)Conversion.Val(eParTOutTCP.Text), eParBackUpHost.Text.Trim(), (byte)(chkComAllHost.Checked ? 1 : 0));
 		}
 

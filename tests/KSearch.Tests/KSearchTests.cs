@@ -157,6 +157,10 @@ namespace KSearch.Tests
                 f.eParNetMask.Text = "255.0.255.0";
                 f.cmdAplica.PerformClick();
                 Assert.Equal("Máscara de red incorrecta: bits sueltos tras el último octeto de red", f.txtStatus.Text);
+                f.eParNetMask.Text = "255.255.255.0";
+                f.eParNodeID.Text = "300";
+                f.cmdAplica.PerformClick();
+                Assert.Equal("Nodo incorrecto: escriba un número de 0 a 255", f.txtStatus.Text);
 
                 Search(f, "127.0.0.1");
                 Assert.Equal("Entrada", Cell(f, 0, f.DataGridViewTextBoxColumn1));
@@ -174,6 +178,7 @@ namespace KSearch.Tests
                 f.autoconfig.PerformClick();
                 Assert.Equal("127.0.0.3", f.eParIPAddr.Text);
                 Assert.Equal("255.0.0.0", f.eParNetMask.Text);
+                Assert.Equal("", f.eParGateWay.Text);
                 Assert.True(f.opStaticIP.Checked);
             }
         }
